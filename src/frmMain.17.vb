@@ -1,0 +1,479 @@
+Imports DTXP2_PCPS.Globals
+Imports DTXP2_PCPS.Structures
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "RX Frequency"
+
+    Private Sub rtbRXFreq_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbRXFreq.Leave
+        AdjRXFreq = False
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+        ' Leaving the frequency controls always puts the channel list on index 8. If it is already
+        ' there, only the text is reset.
+        If cmbSelectChan.SelectedIndex = 8 Then
+            cmbSelectChan.Text = "Channel Controlled by Hardware"
+        Else
+            cmbSelectChan.SelectedIndex = 8
+            LastChannel = 8
+        End If
+    End Sub
+
+    Private Sub hsRXFreq_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsRXFreq.Scroll
+        If Not AdjRXFreq Then
+            rtbRXFreq.Focus()
+        End If
+
+        If e.NewValue <> e.OldValue Then
+            rtbRXFreq.Text = e.NewValue
+            OldValue = rtbRXFreq.Text
+
+            rtbRXFreq.SelectionAlignment = HorizontalAlignment.Center
+            Me.Cursor = Cursors.WaitCursor
+
+            UpdateRXFreq()
+            ' Bits in ChangesMade mark what is waiting to be saved: 1024 for the RX frequency, 128
+            ' for deviation, 256 for modulation balance.
+            ChangesMade = ChangesMade Or 1024
+
+            Me.Cursor = Cursors.Default
+            hsRXFreq.Value = CInt(rtbRXFreq.Text)
+            lblRXFreq2.Text = rtbRXFreq.Text
+        End If
+    End Sub
+
+    Private Sub hsRXFreq_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsRXFreq.Leave
+        AdjRXFreq = False
+        If cmbSelectChan.SelectedIndex = 8 Then
+            cmbSelectChan.Text = "Channel Controlled by Hardware"
+        Else
+            cmbSelectChan.SelectedIndex = 8
+        End If
+    End Sub
+
+    Private Sub UpdateRXFreq()
+        SendChar("*96" & vbCr, 300)
+        Dim R0Val As Byte = TuningComm.hex2num(Mid(Echo, 5, 2))
+        ' Bit value 8 of the byte in characters 5–6 of the *96 reply means the radio is
+        ' transmitting, and then no frequency is sent.
+        If (R0Val And 8) = 8 Then
+            MsgBox("RX frequency can not be set while transmitting.", MsgBoxStyle.Critical, "Radio is Transmitting")
+            Exit Sub
+        End If
+
+        ' The radio gets (value + 150) × 15, as an explicit sign and four digits. For example, 10
+        ' gives 160 × 15 = 2400, sent as "*16+" with 2400, and -200 gives -50, sent as "*16-" with
+        ' 750.
+        Dim use As String = CStr(CDbl(rtbRXFreq.Text) + 150)
+
+        If Val(use) < 0 Then
+            SendCmd("*16-" + formattedString(Math.Abs(Val(CDbl(use) * 15)), 4) & vbCr, 11, 1, 3)
+        Else
+            SendCmd("*16+" & formattedString(Val(CDbl(use) * 15), 4) + vbCr, 11, 1, 3)
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "Data Table Functions"
+
+#Region "Dev High"
+
+    Private Sub rtbADEVH_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbADEVH.Enter
+        OldValue = sender.Text
+    End Sub
+
+    Private Sub rtbADEVH_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbADEVH.KeyPress
+        If TuningComm.EnterKeypress(rtbADEVH, e) And e.KeyChar = vbCr Then
+            ' Replacing the Enter key keeps a line break out of the box.
+            e.KeyChar = ""
+            sender.MaxLength = MyLength
+            ' An entry that is not a number, or that lies outside the scroll bar's range, throws
+            ' here before anything is sent to the radio.
+            hsADEVH.Value = CInt(rtbADEVH.Text)
+            OldValue = rtbADEVH.Text
+            Cursor = Cursors.WaitCursor
+            ' The order matters. The table request and the custom-channel rewrite run first, then
+            ' *20 sends the new value × 3, then SortADev refreshes the table from the saved reply.
+            UpdateADEVH()
+            SendCmd("*20" + formattedString(CDbl(rtbADEVH.Text) * 3, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 128
+            SortADev()
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbADEVH_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbADEVH.Leave
+        ' Text typed but not committed with Enter is discarded when focus leaves.
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+    Private Sub hsADEVH_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsADEVH.Enter
+        OldValue = rtbADEVH.Text
+    End Sub
+
+    Private Sub hsADEVH_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsADEVH.Scroll
+        ' With focus on the text box, its Leave handler later checks the text against OldValue.
+        If Not rtbADEVH.Focused Then
+            rtbADEVH.Focus()
+        End If
+
+        If (e.NewValue <> e.OldValue) Then
+            rtbADEVH.Text = e.NewValue
+            ' OldValue must match the new text, or the box's Leave handler would put the earlier
+            ' value back.
+            OldValue = e.NewValue
+
+            rtbADEVH.SelectionAlignment = HorizontalAlignment.Center
+            Me.Cursor = Cursors.WaitCursor
+
+            UpdateADEVH()
+            SendCmd("*20" + formattedString(CDbl(rtbADEVH.Text) * 3, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 128
+
+            SortADev()
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This requests the deviation table with *29, carrying the high value × 3 in four digits. It
+    ''' then rewrites each channel flagged in CustDev with its stored deviation.
+    ''' </summary>
+    Private Sub UpdateADEVH()
+        'Get the data
+        SendCmd("*29" & formattedString(CDbl(rtbADEVH.Text) * 3, 4) + vbCr, 50, 2, 3)
+        ' Echo2 keeps this table reply for SortADev, which reads it only after more commands have
+        ' been sent.
+        Echo2 = Echo
+
+        'Write to the chip if necessary to make the table read - only
+        For i As Integer = 0 To 7
+            If CustDev And 2 ^ i Then
+                ' The address per channel is i × 80 + 191, in four hex digits, so channel 0 is 191
+                ' and channel 7 is 751.
+                If Not SendCmd20(TuningComm.formattedHexInt(i * 80 + 136 + 54 + 1, 4), _
+                                 TuningComm.formattedString(currAlignmentData.DEVIATION(i, 0) * 3, 4), CByte(i)) Then
+                    ' A failed write ends the loop, so the CustDEV flags of later channels keep
+                    ' their previous values.
+                    BadWrite()
+                    Exit Sub
+                End If
+                ' This mirrors bit i of CustDev: &H80 when the bit is set, 0 when it is clear.
+                currAlignmentData.CustDEV(i) = &H80S
+            Else
+                currAlignmentData.CustDEV(i) = 0
+            End If
+        Next
+    End Sub
+
+#End Region
+
+#Region "Dev Low"
+
+    Private Sub rtbADEVL_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbADEVL.Enter
+        OldValue = sender.Text
+    End Sub
+
+    Private Sub rtbADEVL_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbADEVL.KeyPress
+        If TuningComm.EnterKeypress(rtbADEVL, e) And e.KeyChar = vbCr Then
+            e.KeyChar = ""
+            sender.MaxLength = MyLength
+            hsADEVL.Value = CInt(rtbADEVL.Text)
+            OldValue = rtbADEVL.Text
+            Cursor = Cursors.WaitCursor
+            UpdateADEVL()
+            SendCmd("*20" + formattedString(CDbl(rtbADEVL.Text) * 3, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 128
+            SortADev()
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbADEVL_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbADEVL.Leave
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+    Private Sub hsADEVL_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsADEVL.Enter
+        OldValue = rtbADEVL.Text
+    End Sub
+
+    Private Sub hsADEVL_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsADEVL.Scroll
+        If Not rtbADEVL.Focused Then
+            rtbADEVL.Focus()
+        End If
+
+        If (e.NewValue <> e.OldValue) Then
+            rtbADEVL.Text = e.NewValue
+            OldValue = e.NewValue
+
+            rtbADEVL.SelectionAlignment = HorizontalAlignment.Center
+            Me.Cursor = Cursors.WaitCursor
+
+            UpdateADEVL()
+            SendCmd("*20" + formattedString(CDbl(rtbADEVL.Text) * 3, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 128
+
+            SortADev()
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This is the same as UpdateADEVH, but the request is *27 with the low value.
+    ''' </summary>
+    Private Sub UpdateADEVL()
+        'Get the data
+        SendCmd("*27" & formattedString(CDbl(rtbADEVL.Text) * 3, 4) + vbCr, 50, 2, 3)
+        Echo2 = Echo
+
+        'Write to the chip if necessary to make the table read - only
+        For i As Integer = 0 To 7
+            If CustDev And 2 ^ i Then
+                If Not SendCmd20(TuningComm.formattedHexInt(i * 80 + 136 + 54 + 1, 4), _
+                                 TuningComm.formattedString(currAlignmentData.DEVIATION(i, 0) * 3, 4), CByte(i)) Then
+                    BadWrite()
+                    Exit Sub
+                End If
+                currAlignmentData.CustDEV(i) = &H80S
+            Else
+                currAlignmentData.CustDEV(i) = 0
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Refreshes the deviation of channels 0–7 from Echo2 and redraws the table.
+    ''' </summary>
+    Private Sub SortADev()
+        For i As Integer = 0 To 7
+            ' Channels flagged in CustDev keep their stored values, and only the other channels
+            ' take the radio's table.
+            If CustDev And 2 ^ i Then
+                Continue For
+            End If
+            ' Each channel field in Echo2 is four hex digits on a five-character stride: channel 0
+            ' at characters 9–12, channel 1 at 14–17. The radio holds three times the shown
+            ' deviation, so 0096 (150) becomes 50, and CInt rounds any remainder.
+            currAlignmentData.DEVIATION(i, 0) = CInt(TuningComm.hex2num(Mid(Echo2, 9 + 5 * i, 4)) / 3)
+        Next
+        LoadDevTable()
+    End Sub
+
+#End Region
+
+#Region "ABal High"
+
+    Private Sub rtbAbalH_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbABALH.Enter
+        OldValue = sender.Text
+    End Sub
+
+    Private Sub rtbAbalH_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbABALH.KeyPress
+        If TuningComm.EnterKeypress(rtbABALH, e) And e.KeyChar = vbCr Then
+            e.KeyChar = ""
+            sender.Maxlength = MyLength
+            hsABALH.Value = CInt(rtbABALH.Text)
+            OldValue = rtbABALH.Text
+            Cursor = Cursors.WaitCursor
+            UpdateAbalH()
+            ' Balance values are sent as entered, not multiplied by three as deviation is.
+            SendCmd("*19" + formattedString(rtbABALH.Text, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 256
+            SortABal()
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbABALH_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbABALH.Leave
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+    Private Sub hsAbalH_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsABALH.Enter
+        OldValue = rtbABALH.Text
+    End Sub
+
+    Private Sub hsAbalH_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsABALH.Scroll
+        If Not rtbABALH.Focused Then
+            rtbABALH.Focus()
+        End If
+
+        If (e.NewValue <> e.OldValue) Then
+            rtbABALH.Text = e.NewValue
+            OldValue = e.NewValue
+            rtbABALH.SelectionAlignment = HorizontalAlignment.Center
+            Me.Cursor = Cursors.WaitCursor
+            UpdateAbalH()
+            SendCmd("*19" + formattedString(rtbABALH.Text, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 256
+            SortABal()
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This requests the balance table with *26, then rewrites each channel flagged in CustModBAL
+    ''' with its stored balance.
+    ''' </summary>
+    Private Sub UpdateAbalH()
+        'Get the Data
+        SendCmd("*26" & formattedString(rtbABALH.Text, 3) + vbCr, 49, 2, 3)
+        Echo2 = Echo
+
+        'Write to the chip if necessary to make the table read - only
+        For i As Integer = 0 To 7
+            If CustModBAL And 2 ^ i Then
+                ' The address is i × 80 + 189, two below the deviation address of the same
+                ' channel.
+                If Not SendCmd19(TuningComm.formattedHexInt(i * 80 + 136 + 52 + 1, 4), _
+                                 formattedString(CInt(currAlignmentData.MODBAL(i, 0)), 4), CByte(i)) Then
+                    ' BadWrite does not end this loop, so the channel is still flagged &H80 and
+                    ' later channels are still written.
+                    BadWrite()
+                End If
+                currAlignmentData.CustMODBAL(i) = &H80S
+            Else
+                currAlignmentData.CustMODBAL(i) = 0
+            End If
+        Next
+    End Sub
+
+#End Region
+
+#Region "ABal Low"
+
+    Private Sub rtbABALL_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbABALL.Enter
+        OldValue = sender.Text
+    End Sub
+
+    Private Sub rtbAbalL_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbABALL.KeyPress
+        If TuningComm.EnterKeypress(rtbABALL, e) And e.KeyChar = vbCr Then
+            e.KeyChar = ""
+            sender.Maxlength = MyLength
+            hsABALL.Value = CInt(rtbABALL.Text)
+            OldValue = rtbABALL.Text
+            Cursor = Cursors.WaitCursor
+            UpdateAbalL()
+            SendCmd("*19" + formattedString(rtbABALL.Text, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 256
+            SortABal()
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbABALL_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbABALL.Leave
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+    Private Sub hsABALL_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsABALL.Enter
+        OldValue = rtbABALL.Text
+    End Sub
+
+    Private Sub hsAbalL_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsABALL.Scroll
+        If Not rtbABALL.Focused Then
+            rtbABALL.Focus()
+        End If
+
+        If (e.NewValue <> e.OldValue) Then
+            rtbABALL.Text = e.NewValue
+            OldValue = e.NewValue
+            rtbABALL.SelectionAlignment = HorizontalAlignment.Center
+            Me.Cursor = Cursors.WaitCursor
+            UpdateAbalL()
+            SendCmd("*19" + formattedString(rtbABALL.Text, 4) + vbCr, 10, 2, 3)
+            ChangesMade = ChangesMade Or 256
+            SortABal()
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub UpdateAbalL()
+        'Get the data
+        SendCmd("*24" & formattedString(rtbABALL.Text, 3) + vbCr, 49, 2, 3)
+        Echo2 = Echo
+
+        'Write to the chip if necessary to make the table read - only
+        For i As Integer = 0 To 7
+            If CustModBAL And 2 ^ i Then
+                If Not SendCmd19(TuningComm.formattedHexInt(i * 80 + 136 + 52 + 1, 4), _
+                                 formattedString(CInt(currAlignmentData.MODBAL(i, 0)), 4), CByte(i)) Then
+                    BadWrite()
+                End If
+                currAlignmentData.CustMODBAL(i) = &H80S
+            Else
+                currAlignmentData.CustMODBAL(i) = 0
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Refreshes both balance bytes of each non-custom channel from Echo2 and redraws the table.
+    ''' </summary>
+    Private Sub SortABal()
+        For i As Integer = 0 To 7
+            If CustModBAL And 2 ^ i Then
+                Continue For
+            End If
+            ' The same four-digit fields are split into bytes. For channel 0, characters 8–9 go to
+            ' column 1 and characters 10–11 go to column 0.
+            currAlignmentData.MODBAL(i, 0) = CByte(TuningComm.hex2num(Mid(Echo2, 10 + 5 * i, 2)))
+            currAlignmentData.MODBAL(i, 1) = CByte(TuningComm.hex2num(Mid(Echo2, 8 + 5 * i, 2)))
+        Next
+        LoadBalTable()
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' One handler pair serves all eight channel boxes. OldValue is shared, so only the box in
+    ''' focus is tracked.
+    ''' </summary>
+    Private Sub rtbDevCh_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbDevCh1.Enter, _
+                                                                                            rtbDevCh2.Enter, _
+                                                                                            rtbDevCh3.Enter, _
+                                                                                            rtbDevCh4.Enter, _
+                                                                                            rtbDevCh5.Enter, _
+                                                                                            rtbDevCh6.Enter, _
+                                                                                            rtbDevCh7.Enter, _
+                                                                                            rtbDevCh8.Enter
+        OldValue = sender.Text
+    End Sub
+
+    Private Sub rtbDevCh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbDevCh1.Leave, _
+                                                                                            rtbDevCh2.Leave, _
+                                                                                            rtbDevCh3.Leave, _
+                                                                                            rtbDevCh4.Leave, _
+                                                                                            rtbDevCh5.Leave, _
+                                                                                            rtbDevCh6.Leave, _
+                                                                                            rtbDevCh7.Leave, _
+                                                                                            rtbDevCh8.Leave
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+#End Region
+
+End Class

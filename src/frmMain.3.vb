@@ -1,0 +1,10 @@
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+
+    '==========================================
+    'Form and Controls Declarations
+    '==========================================
+
+
+End Class

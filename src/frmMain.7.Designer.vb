@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents QuitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RadioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReadRadioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloneRadioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TerminalModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpgradeFirmwareToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RadioPersonalityToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgramIDToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PTuneRadioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblTX_Freq As System.Windows.Forms.Label
+    Friend WithEvents gbterminal As System.Windows.Forms.GroupBox
+    Friend WithEvents rtbTerminal As System.Windows.Forms.RichTextBox
+    Friend WithEvents gbStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblProg As System.Windows.Forms.Label
+    Friend WithEvents rtbCustID As System.Windows.Forms.RichTextBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents lblModel As System.Windows.Forms.Label
+    Friend WithEvents SelcallMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cbComPorts As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tcMain As System.Windows.Forms.TabControl
+    Friend WithEvents tpFrequency As System.Windows.Forms.TabPage
+    Friend WithEvents tpSettings As System.Windows.Forms.TabPage
+    Friend WithEvents rtbRXFreq_8 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRXFreq_7 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRXFreq_6 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRXFreq_5 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRXFreq_4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRXFreq_2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRXFreq_1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbTXFreq_8 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbTXFreq_7 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbTXFreq_6 As System.Windows.Forms.RichTextBox
+End Class
