@@ -96,12 +96,12 @@ Score:
         Thread.Sleep(10)
 
         z2 = 0
-        TestTime = Timer
+        TestTime = DateAndTime.Timer
         ' Waits up to about 5 seconds for the full 1541-byte reply: 4 command bytes, 1536 data
         ' bytes and the status byte. The check below still accepts 1539 or more.
         Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
             z2 = SerialPort1.BytesToRead
-            RetryTime = Timer
+            RetryTime = DateAndTime.Timer
         Loop
 
         If z2 >= 1539 Then
@@ -233,10 +233,10 @@ ForceRetryIncrement:
 
 
             z2 = 0
-            TestTime = Timer
+            TestTime = DateAndTime.Timer
             Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
                 z2 = SerialPort1.BytesToRead
-                RetryTime = Timer
+                RetryTime = DateAndTime.Timer
             Loop
 
             If z2 >= 1539 Then
@@ -368,10 +368,10 @@ ForceRetryIncrement1:
 
 
                 z2 = 0
-                TestTime = Timer
+                TestTime = DateAndTime.Timer
                 Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
                     z2 = SerialPort1.BytesToRead
-                    RetryTime = Timer
+                    RetryTime = DateAndTime.Timer
                 Loop
 
                 If z2 >= 1539 Then
@@ -492,10 +492,10 @@ ForceRetryIncrement2:
 
 
                 z2 = 0
-                TestTime = Timer
+                TestTime = DateAndTime.Timer
                 Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
                     z2 = SerialPort1.BytesToRead
-                    RetryTime = Timer
+                    RetryTime = DateAndTime.Timer
                 Loop
 
                 If z2 >= 1539 Then
