@@ -282,7 +282,7 @@ Partial Public Class frmMain
             rtbAudPAGN.Text = e.NewValue
             OldValue = e.NewValue
             rtbAudPAGN.SelectionAlignment = HorizontalAlignment.Center
-            lblAudPAGN2.Text = sender.text
+            lblAudPAGN2.Text = rtbAudPAGN.Text
             Me.Cursor = Cursors.WaitCursor
             UpdateAudPAGN()
             ChangesMade = ChangesMade Or (2 ^ 6)
@@ -338,7 +338,7 @@ Partial Public Class frmMain
 
     Private Sub hsTXGN_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsTXGN.Enter
         OldValue = rtbTXGN.Text
-        MyLength = CInt(sender.MaxLength)
+        MyLength = CInt(rtbTXGN.MaxLength)
     End Sub
 
     Private Sub hsTXGN_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsTXGN.Scroll

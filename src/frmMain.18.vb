@@ -463,11 +463,11 @@ Partial Public Class frmMain
         WholeVal = outBuf(&HC6)
         audgain = Math.Round((((outBuf(&HC5) * 256 + outBuf(&HC4)) / 32768) * 100), 1) / 100
         WholeHz = CStr(WholeVal + audgain)
-        If Len(WholeHz) = 1 Then
+        If InStr(WholeHz, ".") < 1 Then
             sBoth = formattedString(WholeHz, 2)
             sq_level = "00"
         Else
-            sBoth = formattedString(Mid(WholeHz, InStr(WholeHz, ".") - 1, 1), 2)
+            sBoth = formattedString(Mid(WholeHz, 1, InStr(WholeHz, ".") - 1), 2)
             sq_level = Mid(WholeHz, InStr(WholeHz, ".") + 1, 2)
             If Len(sq_level) = 1 Then
                 sq_level = sq_level & "0"

@@ -349,9 +349,9 @@ Partial Public Class frmMain
 
             CurrComPort = 0
         ElseIf strarg <> "" Then
-            ' The port saved here is parsed from the combo box text, not from strarg.
+            ' The port saved here is the one the argument names.
             If CurrComPort <> Val(strarg) Then
-                CurrComPort = Mid$(cbComPorts.Text, 5)  'parse comport number
+                CurrComPort = Val(strarg)  'comport number from the argument
                 CurrFingerCode = "ATE"
                 ModelName = "DTXP-X60"
                 MyPort = FreeFile()

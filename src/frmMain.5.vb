@@ -378,7 +378,7 @@ Partial Public Class frmMain
         ' PreLoading the buffer with 0xFF is important as this preserves the
         ' UDID bytes, security and other special addresses.
 
-        For addrx = 0 To 38000
+        For addrx = 0 To UBound(Srec_image)
             ' Index 3 is never written from a record, so it stays 0xFF in both images.
             For n = 0 To 3
                 Srec_image(addrx, n) = &HFF
