@@ -474,6 +474,171 @@ Partial Public Class frmMain
         sender.SelectionAlignment = HorizontalAlignment.Center
     End Sub
 
+    ''' <summary>
+    ''' Enter within the box's Tag range sets that channel's deviation in the radio as custom: *20
+    ''' with the value times 3, then bit 7 at the channel's flag address (offset 55).
+    ''' </summary>
+    Private Sub rtbDevCh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbDevCh1.KeyPress, _
+                                                                                                                     rtbDevCh2.KeyPress, _
+                                                                                                                     rtbDevCh3.KeyPress, _
+                                                                                                                     rtbDevCh4.KeyPress, _
+                                                                                                                     rtbDevCh5.KeyPress, _
+                                                                                                                     rtbDevCh6.KeyPress, _
+                                                                                                                     rtbDevCh7.KeyPress, _
+                                                                                                                     rtbDevCh8.KeyPress
+        If TuningComm.EnterKeypress(sender, e) And e.KeyChar = vbCr Then
+            e.KeyChar = ""
+            Dim ChIndex As Integer = CInt(Microsoft.VisualBasic.Right(sender.Name, 1)) - 1
+            OldValue = sender.Text
+            Cursor = Cursors.WaitCursor
+            If Not SendCmd20(formattedHexInt(ChIndex * 80 + 136 + 54 + 1, 4), formattedString(CDbl(sender.Text) * 3, 4), ChIndex) Then
+                BadWrite()
+            End If
+            currAlignmentData.DEVIATION(ChIndex, 0) = CInt(sender.Text)
+            currAlignmentData.CustDEV(ChIndex) = &H80
+            LoadDevTable()
+            ChangesMade = ChangesMade Or 128
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbMODBALCh_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbMODBALCh1.Enter, _
+                                                                                               rtbMODBALCh2.Enter, _
+                                                                                               rtbMODBALCh3.Enter, _
+                                                                                               rtbMODBALCh4.Enter, _
+                                                                                               rtbMODBALCh5.Enter, _
+                                                                                               rtbMODBALCh6.Enter, _
+                                                                                               rtbMODBALCh7.Enter, _
+                                                                                               rtbMODBALCh8.Enter
+        OldValue = sender.Text
+    End Sub
+
+    ''' <summary>
+    ''' The same for balance: *19 with the value, then bit 7 at the channel's flag address (offset 53).
+    ''' </summary>
+    Private Sub rtbMODBALCh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbMODBALCh1.KeyPress, _
+                                                                                                                        rtbMODBALCh2.KeyPress, _
+                                                                                                                        rtbMODBALCh3.KeyPress, _
+                                                                                                                        rtbMODBALCh4.KeyPress, _
+                                                                                                                        rtbMODBALCh5.KeyPress, _
+                                                                                                                        rtbMODBALCh6.KeyPress, _
+                                                                                                                        rtbMODBALCh7.KeyPress, _
+                                                                                                                        rtbMODBALCh8.KeyPress
+        If TuningComm.EnterKeypress(sender, e) And e.KeyChar = vbCr Then
+            e.KeyChar = ""
+            Dim ChIndex As Integer = CInt(Microsoft.VisualBasic.Right(sender.Name, 1)) - 1
+            OldValue = sender.Text
+            Cursor = Cursors.WaitCursor
+            If Not SendCmd19(formattedHexInt(ChIndex * 80 + 136 + 52 + 1, 4), formattedString(CInt(sender.Text), 4), ChIndex) Then
+                BadWrite()
+            End If
+            currAlignmentData.MODBAL(ChIndex, 0) = CByte(sender.Text)
+            currAlignmentData.CustMODBAL(ChIndex) = &H80
+            LoadBalTable()
+            ChangesMade = ChangesMade Or 256
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbMODBALCh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbMODBALCh1.Leave, _
+                                                                                               rtbMODBALCh2.Leave, _
+                                                                                               rtbMODBALCh3.Leave, _
+                                                                                               rtbMODBALCh4.Leave, _
+                                                                                               rtbMODBALCh5.Leave, _
+                                                                                               rtbMODBALCh6.Leave, _
+                                                                                               rtbMODBALCh7.Leave, _
+                                                                                               rtbMODBALCh8.Leave
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+    Private Sub rtbPWRCh_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbPWRLCh1.Enter, _
+                                                                                            rtbPWRLCh2.Enter, _
+                                                                                            rtbPWRLCh3.Enter, _
+                                                                                            rtbPWRLCh4.Enter, _
+                                                                                            rtbPWRLCh5.Enter, _
+                                                                                            rtbPWRLCh6.Enter, _
+                                                                                            rtbPWRLCh7.Enter, _
+                                                                                            rtbPWRLCh8.Enter, _
+                                                                                            rtbPWRHCh1.Enter, _
+                                                                                            rtbPWRHCh2.Enter, _
+                                                                                            rtbPWRHCh3.Enter, _
+                                                                                            rtbPWRHCh4.Enter, _
+                                                                                            rtbPWRHCh5.Enter, _
+                                                                                            rtbPWRHCh6.Enter, _
+                                                                                            rtbPWRHCh7.Enter, _
+                                                                                            rtbPWRHCh8.Enter
+        OldValue = sender.Text
+    End Sub
+
+    ''' <summary>
+    ''' Enter within the Tag range sets that channel's low (*18) or high (*17) power, sent as watts
+    ''' times 100 with the channel digit, as InitTuneInfo sends them.
+    ''' </summary>
+    Private Sub rtbPWRCh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbPWRLCh1.KeyPress, _
+                                                                                                                     rtbPWRLCh2.KeyPress, _
+                                                                                                                     rtbPWRLCh3.KeyPress, _
+                                                                                                                     rtbPWRLCh4.KeyPress, _
+                                                                                                                     rtbPWRLCh5.KeyPress, _
+                                                                                                                     rtbPWRLCh6.KeyPress, _
+                                                                                                                     rtbPWRLCh7.KeyPress, _
+                                                                                                                     rtbPWRLCh8.KeyPress, _
+                                                                                                                     rtbPWRHCh1.KeyPress, _
+                                                                                                                     rtbPWRHCh2.KeyPress, _
+                                                                                                                     rtbPWRHCh3.KeyPress, _
+                                                                                                                     rtbPWRHCh4.KeyPress, _
+                                                                                                                     rtbPWRHCh5.KeyPress, _
+                                                                                                                     rtbPWRHCh6.KeyPress, _
+                                                                                                                     rtbPWRHCh7.KeyPress, _
+                                                                                                                     rtbPWRHCh8.KeyPress
+        If TuningComm.EnterKeypress(sender, e) And e.KeyChar = vbCr Then
+            e.KeyChar = ""
+            Dim ChIndex As Integer = CInt(Microsoft.VisualBasic.Right(sender.Name, 1)) - 1
+            Dim Power As Integer = CInt(CDbl(sender.Text) * 100)
+            OldValue = sender.Text
+            Cursor = Cursors.WaitCursor
+            If InStr(sender.Name, "PWRL") > 0 Then
+                Comm.SendCmd("*18" & formattedString(Power, 4) & ChIndex & vbCr, 11, 2, 3)
+                currAlignmentData.PWRL(ChIndex, 0) = Power And &HFF
+                currAlignmentData.PWRL(ChIndex, 1) = Power \ 256
+                LoadLowPowerTable()
+            Else
+                Comm.SendCmd("*17" & formattedString(Power, 4) & ChIndex & vbCr, 11, 2, 3)
+                currAlignmentData.PWRH(ChIndex, 0) = Power And &HFF
+                currAlignmentData.PWRH(ChIndex, 1) = Power \ 256
+                LoadHiPowerTable()
+            End If
+            ChangesMade = ChangesMade Or (2 ^ 9)
+            Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub rtbPWRCh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbPWRLCh1.Leave, _
+                                                                                            rtbPWRLCh2.Leave, _
+                                                                                            rtbPWRLCh3.Leave, _
+                                                                                            rtbPWRLCh4.Leave, _
+                                                                                            rtbPWRLCh5.Leave, _
+                                                                                            rtbPWRLCh6.Leave, _
+                                                                                            rtbPWRLCh7.Leave, _
+                                                                                            rtbPWRLCh8.Leave, _
+                                                                                            rtbPWRHCh1.Leave, _
+                                                                                            rtbPWRHCh2.Leave, _
+                                                                                            rtbPWRHCh3.Leave, _
+                                                                                            rtbPWRHCh4.Leave, _
+                                                                                            rtbPWRHCh5.Leave, _
+                                                                                            rtbPWRHCh6.Leave, _
+                                                                                            rtbPWRHCh7.Leave, _
+                                                                                            rtbPWRHCh8.Leave
+        If sender.Text <> OldValue Then
+            sender.Text = OldValue
+        End If
+
+        sender.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
 #End Region
 
 End Class

@@ -66,6 +66,17 @@ Partial Public Class frmMain
         rbOldRestore.Checked = False
         tcMain.SelectedIndex = 0
     End Sub
+    ''' <summary>
+    ''' Full restore INCLUDES the power and squelch settings and Partial EXCLUDES them: InitTuneInfo
+    ''' writes those only when full_restore is set.
+    ''' </summary>
+    Private Sub rbFRestore_Click(sender As Object, e As EventArgs) Handles rbFRestore.Click, rbPRestore.Click
+        full_restore = (sender Is rbFRestore)
+        ProgBar1Num = 1
+        EEPROM_Restore()
+        sender.Checked = False
+        tcMain.SelectedIndex = 0
+    End Sub
     Public Function ReadEEFile_Debug() As Boolean
         Dim DatIn As StreamReader
         Dim strIn As String

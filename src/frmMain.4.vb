@@ -128,6 +128,8 @@ Partial Public Class frmMain
                     panSplash.Visible = False
                     tcMain.Visible = True
                     TableLayoutPanel2.BringToFront()
+                    ' Leaving the splash, the window takes the main window's size from the designer.
+                    ClientSize = New Size(765, 496)
                     Splash = False
                 Else
                     ' End stops the program at once. A failed file read does not return to the

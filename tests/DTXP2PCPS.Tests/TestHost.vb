@@ -43,6 +43,9 @@ Public Module TestHost
     End Property
 
     Private Sub StartApp()
+        ' xunit sets the test assembly's folder as the current directory; the program finds its
+        ' port in the work folder.
+        Environment.CurrentDirectory = Work
         Dim until As Date = Now.AddSeconds(60)
         While AppForm Is Nothing OrElse Not AppForm.IsHandleCreated
             AppForm = Application.OpenForms.OfType(Of DTXP2_PCPS.frmMain)().FirstOrDefault()
@@ -77,7 +80,7 @@ Public Module TestHost
         Do
             Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) Not TypeOf x Is DTXP2_PCPS.frmMain AndAlso x.Visible)
             If f IsNot Nothing Then
-                Dim text As String = Ui(Function() f.Text & "|" & AllText(f))
+                Dim text As String = Ui(Function() f.Text & "|" & AllText(f) & FieldText(f))
                 Ui(Sub()
                        Dim b As Button = If(button Is Nothing, Nothing, Buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = button))
                        If b IsNot Nothing Then
@@ -101,6 +104,15 @@ Public Module TestHost
         Return s
     End Function
 
+    ''' <summary>Text a dialog draws itself, such as Mono's message box text.</summary>
+    Private Function FieldText(f As Form) As String
+        Dim s As String = ""
+        For Each fi In f.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If fi.FieldType Is GetType(String) Then s &= fi.GetValue(f) & "|"
+        Next
+        Return s
+    End Function
+
     Private Function Buttons(c As Control) As IEnumerable(Of Button)
         Dim l As New List(Of Button)
         For Each x As Control In c.Controls
@@ -110,22 +122,52 @@ Public Module TestHost
         Return l
     End Function
 
-    ''' <summary>Starts the radio stand-in in the work folder (port COM3); vhf picks a VHF radio.</summary>
-    Public Sub StartRadio(Optional vhf As Boolean = False)
-        StopRadio()
-        Directory.CreateDirectory(Work)
+    Private ReadOnly Radios As New Dictionary(Of Integer, Process)
+
+    ''' <summary>Starts the radio stand-in in the work folder on COM(port); vhf picks a VHF radio.</summary>
+    Public Sub StartRadio(Optional vhf As Boolean = False, Optional port As Integer = 3)
+        StopRadio(port)
+        Dim dir As String = If(port = 3, Work, Path.Combine(Work, "COM" & port & ".d"))
+        Directory.CreateDirectory(dir)
         Dim exe As String = Path.Combine(Root, "stubs", "RadioStandIn", "bin", "Debug", "net48", "RadioStandIn.exe")
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ 3" & If(vhf, " --vhf", "")) With {
-            .WorkingDirectory = Work, .UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & port & If(vhf, " --vhf", "")) With {
+            .WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         psi.EnvironmentVariables.Remove("LD_PRELOAD")
-        Radio = Process.Start(psi)
-        Radio.StandardOutput.ReadLine()
+        Radios(port) = Process.Start(psi)
+        Radios(port).StandardOutput.ReadLine()
+        Radios(port).BeginErrorReadLine()
+        If port <> 3 Then
+            File.Delete(Path.Combine(Work, "COM" & port))
+            File.Move(Path.Combine(dir, "COM" & port), Path.Combine(Work, "COM" & port))
+        End If
     End Sub
 
-    Public Sub StopRadio()
-        If Radio IsNot Nothing AndAlso Not Radio.HasExited Then Radio.Kill() : Radio.WaitForExit()
-        Radio = Nothing
+    Public Sub StopRadio(Optional port As Integer = 0)
+        For Each p As Integer In Radios.Keys.ToList()
+            If port = 0 OrElse p = port Then
+                If Not Radios(p).HasExited Then Radios(p).Kill() : Radios(p).WaitForExit()
+                Radios.Remove(p)
+            End If
+        Next
     End Sub
+
+    ''' <summary>Starts the program itself in a process of its own, in the work folder.</summary>
+    Public Function RunProgram(args As String) As Process
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DTXP2PCPS.exe")
+        Return Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & args) With {.WorkingDirectory = Work, .UseShellExecute = False})
+    End Function
+
+    ''' <summary>Waits until the condition holds.</summary>
+    Public Sub WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 60)
+        Dim until As Date = Now.AddSeconds(seconds)
+        While Not cond()
+            If Now > until Then Throw New TimeoutException("condition not met")
+            Thread.Sleep(200)
+        End While
+    End Sub
+
+    ''' <summary>The program's settings folder (MyPath).</summary>
+    Public ReadOnly Settings As String = Path.Combine(Work, "config", "DTXP2_PCPS")
 
     ''' <summary>The stand-in's EEPROM image, as it writes it after every change.</summary>
     Public Function Eeprom() As Byte()

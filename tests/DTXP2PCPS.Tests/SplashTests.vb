@@ -1,0 +1,83 @@
+<Collection("App")>
+Public Class A_StartTests
+
+    ''' <summary>J1: the program starts to its splash screen.</summary>
+    <Fact>
+    Public Sub A1_Start_ShowsSplashWithWelcomeTitleAndCopyright()
+        Dim s() As String = Ui(Function() New String() {App.Text, App.lblWelcome.Text, App.lblcpyrt.Text,
+            CStr(App.panSplash.Visible), CStr(App.MenuStrip1.Visible), App.cmdProgRadio.Text, App.cmdProgCfg.Text})
+        Assert.Equal("DTXP2-PCPS ver: 1.0.0", s(0))
+        Assert.StartsWith("Welcome to the Ralredor DTXP2-PCPS", s(1))
+        Assert.Contains("Ralredor, Inc.", s(2))
+        Assert.Equal({"True", "False", "Program Config", "Programmer Configuration"}, s.Skip(3).ToArray())
+    End Sub
+
+    ''' <summary>Started with no radio on any port: no port is offered and Program Config is off.</summary>
+    <Fact>
+    Public Sub A2_NoPortAnswers_NoComportAvailable()
+        Assert.Equal("No Comport Available", Ui(Function() App.cbComPorts.Text))
+        Assert.Equal({False, False}, Ui(Function() {App.cmdProgRadio.Enabled, App.ReadRadioToolStripMenuItem.Enabled}))
+    End Sub
+
+End Class
+
+<Collection("App")>
+Public Class B_SplashJobTests
+
+    ''' <summary>J2: Programmer Configuration lists the stand-in's port; OK saves it.</summary>
+    <Fact>
+    Public Sub B1_ProgrammerConfiguration_SavesPortAndEnablesProgramConfig()
+        StartRadio()
+        UiAsync(Sub() App.cmdProgCfg.PerformClick())
+        WaitFor(Function() Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().Any(Function(f) f.Visible))
+        Dim dia As DTXP2_PCPS.diaProgCfg = Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().First()
+        Assert.Contains("COM 3", Ui(Function() dia.cbComPorts.Items.Cast(Of String)().ToArray()))
+        Ui(Sub() dia.OK_Button.PerformClick())
+        WaitFor(Function() Ui(Function() App.cmdProgRadio.Enabled))
+        Assert.Equal(3, BitConverter.ToInt32(File.ReadAllBytes(Path.Combine(Settings, "rcps.ini")), 0))
+    End Sub
+
+    ''' <summary>J3: Program Config reads the model and writes the lock-detect delay.</summary>
+    <Fact>
+    Public Sub B2_ProgramConfig_WritesLockDetectDelay()
+        Assert.NotEqual(&HF, Eeprom()(&H24))
+        UiAsync(Sub() App.cmdProgRadio.PerformClick())
+        Assert.Contains("Config Change Programmed!", Answer())
+        Assert.Equal(&HF, Eeprom()(&H24))
+        Assert.Equal({"Model: DTX-460-GBN6D", "1.20"}, Ui(Function() {App.lblModel.Text, App.lblFirmware.Text}))
+    End Sub
+
+End Class
+
+<Collection("App")>
+Public Class Z_StartArgumentTests
+
+    ''' <summary>
+    ''' J3b: started with a port argument, the program saves that port over the one in rcps.ini
+    ''' (here COM 4) and programs the radio on it.
+    ''' </summary>
+    <Fact>
+    Public Sub StartedWithPortArgument_ProgramsThatPort()
+        StartRadio()
+        StartRadio(port:=4)
+        UiAsync(Sub() App.cmdProgCfg.PerformClick())
+        WaitFor(Function() Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().Any(Function(f) f.Visible))
+        Dim dia As DTXP2_PCPS.diaProgCfg = Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().First()
+        Ui(Sub()
+               dia.cbComPorts.Text = "COM 4"
+               dia.OK_Button.PerformClick()
+           End Sub)
+        Dim ini As String = Path.Combine(Settings, "rcps.ini")
+        WaitFor(Function() BitConverter.ToInt32(File.ReadAllBytes(ini), 0) = 4)
+        Using program As Process = RunProgram("3")
+            Try
+                WaitFor(Function() Eeprom()(&H24) = &HF, 90)
+            Finally
+                program.Kill()
+            End Try
+        End Using
+        Assert.Equal(3, BitConverter.ToInt32(File.ReadAllBytes(ini), 0))
+        StopRadio(4)
+    End Sub
+
+End Class
