@@ -96,9 +96,10 @@ Partial Public Class frmMain
 
     Private Sub frmMain_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' While the splash is showing, Alt+Shift+L loads data from a file. After that,
-        ' Alt+Shift+F12 reprograms the firmware instead.
+        ' Alt+Shift+F12 reprograms the firmware instead. KeyCode leaves the modifier bits out,
+        ' which Mono's KeyValue keeps.
         If Not Splash Then
-            If (e.Alt And e.KeyValue = Keys.F12 And e.Shift) Then
+            If (e.Alt And e.KeyCode = Keys.F12 And e.Shift) Then
                 Dim response As Integer = MsgBox("Warning! All custom programming and tune data will be lost!" & vbCrLf & "Press OK to continue, Cancel to quit.", MsgBoxStyle.OkCancel, "Re-program user data?")
                 If response = MsgBoxResult.Ok Then
                     ' Refresh repaints the form at once, so the closed message box leaves no
@@ -110,7 +111,7 @@ Partial Public Class frmMain
 
             End If
         Else
-            If (e.Alt And e.KeyValue = Keys.L And e.Shift) Then
+            If (e.Alt And e.KeyCode = Keys.L And e.Shift) Then
                 ' Both flags are set before ReadEEFile is called, so it sees them during the read.
                 ReadFileOnly = True
                 Reading = True

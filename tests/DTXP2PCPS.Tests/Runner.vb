@@ -1,9 +1,9 @@
 Imports Xunit.Runners
 
 ''' <summary>
-''' Starts the program the way a user does, in an application domain whose entry assembly is
-''' DTXP2PCPS.exe (its title and company come from there), and runs this assembly's tests on a
-''' thread of that domain beside it. The process is started with no arguments, since
+''' Starts the radio stand-in, then the program the way a user does, in an application domain
+''' whose entry assembly is DTXP2PCPS.exe (its title and company come from there), and runs this
+''' assembly's tests on a thread of that domain beside it. The process is started with no arguments, since
 ''' frmMain_Load takes the first command-line argument as a COM port.
 ''' </summary>
 Public Module Runner
@@ -23,6 +23,7 @@ Public Module Runner
     End Function
 
     Private Sub StartTests()
+        StartRadio()
         Dim t As New Thread(AddressOf RunTests)
         t.Start()
     End Sub
@@ -39,11 +40,15 @@ Public Module Runner
                                  Console.WriteLine("FAIL " & i.TestDisplayName & ": " & i.ExceptionMessage & vbLf & i.ExceptionStackTrace)
                              End Sub
             r.OnExecutionComplete = Sub(i) Done.Set()
-            r.Start(parallel:=False)
-            Done.WaitOne()
-            While r.Status <> AssemblyRunnerStatus.Idle
-                Thread.Sleep(100)
-            End While
+            ' One class at a time, in the order of their names: they share the running program.
+            For Each t As Type In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), False))).OrderBy(Function(x) x.Name, StringComparer.Ordinal)
+                Done.Reset()
+                r.Start(typeName:=t.FullName, parallel:=False)
+                Done.WaitOne()
+                While r.Status <> AssemblyRunnerStatus.Idle
+                    Thread.Sleep(100)
+                End While
+            Next
         End Using
         StopRadio()
         Console.WriteLine("Total: " & (Passed + Failed + Skipped) & ", Errors: 0, Failed: " & Failed & ", Skipped: " & Skipped)

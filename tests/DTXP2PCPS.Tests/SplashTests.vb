@@ -12,11 +12,16 @@ Public Class A_StartTests
         Assert.Equal({"True", "False", "Program Config", "Programmer Configuration"}, s.Skip(3).ToArray())
     End Sub
 
-    ''' <summary>Started with no radio on any port: no port is offered and Program Config is off.</summary>
+    ''' <summary>With no radio on any port, Programmer Configuration offers no port and no OK.</summary>
     <Fact>
     Public Sub A2_NoPortAnswers_NoComportAvailable()
-        Assert.Equal("No Comport Available", Ui(Function() App.cbComPorts.Text))
-        Assert.Equal({False, False}, Ui(Function() {App.cmdProgRadio.Enabled, App.ReadRadioToolStripMenuItem.Enabled}))
+        StopRadio()
+        UiAsync(Sub() Click(App.cmdProgCfg))
+        Dim dia As DTXP2_PCPS.diaProgCfg = Dialog(Of DTXP2_PCPS.diaProgCfg)()
+        Assert.Equal({"No Comport Available", "False"}, Ui(Function() {dia.cbComPorts.Text, CStr(dia.OK_Button.Enabled)}))
+        Ui(Sub() Click(dia.Cancel_Button))
+        WaitFor(Function() Not Ui(Function() dia.Visible))
+        StartRadio()
     End Sub
 
 End Class
@@ -27,12 +32,11 @@ Public Class B_SplashJobTests
     ''' <summary>J2: Programmer Configuration lists the stand-in's port; OK saves it.</summary>
     <Fact>
     Public Sub B1_ProgrammerConfiguration_SavesPortAndEnablesProgramConfig()
-        StartRadio()
-        UiAsync(Sub() App.cmdProgCfg.PerformClick())
-        WaitFor(Function() Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().Any(Function(f) f.Visible))
-        Dim dia As DTXP2_PCPS.diaProgCfg = Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().First()
+        Assert.False(Ui(Function() App.cmdProgRadio.Enabled))
+        UiAsync(Sub() Click(App.cmdProgCfg))
+        Dim dia As DTXP2_PCPS.diaProgCfg = Dialog(Of DTXP2_PCPS.diaProgCfg)()
         Assert.Contains("COM 3", Ui(Function() dia.cbComPorts.Items.Cast(Of String)().ToArray()))
-        Ui(Sub() dia.OK_Button.PerformClick())
+        Ui(Sub() Click(dia.OK_Button))
         WaitFor(Function() Ui(Function() App.cmdProgRadio.Enabled))
         Assert.Equal(3, BitConverter.ToInt32(File.ReadAllBytes(Path.Combine(Settings, "rcps.ini")), 0))
     End Sub
@@ -41,7 +45,7 @@ Public Class B_SplashJobTests
     <Fact>
     Public Sub B2_ProgramConfig_WritesLockDetectDelay()
         Assert.NotEqual(&HF, Eeprom()(&H24))
-        UiAsync(Sub() App.cmdProgRadio.PerformClick())
+        UiAsync(Sub() Click(App.cmdProgRadio))
         Assert.Contains("Config Change Programmed!", Answer())
         Assert.Equal(&HF, Eeprom()(&H24))
         Assert.Equal({"Model: DTX-460-GBN6D", "1.20"}, Ui(Function() {App.lblModel.Text, App.lblFirmware.Text}))
@@ -60,12 +64,11 @@ Public Class Z_StartArgumentTests
     Public Sub StartedWithPortArgument_ProgramsThatPort()
         StartRadio()
         StartRadio(port:=4)
-        UiAsync(Sub() App.cmdProgCfg.PerformClick())
-        WaitFor(Function() Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().Any(Function(f) f.Visible))
-        Dim dia As DTXP2_PCPS.diaProgCfg = Application.OpenForms.OfType(Of DTXP2_PCPS.diaProgCfg)().First()
+        UiAsync(Sub() Click(App.cmdProgCfg))
+        Dim dia As DTXP2_PCPS.diaProgCfg = Dialog(Of DTXP2_PCPS.diaProgCfg)()
         Ui(Sub()
                dia.cbComPorts.Text = "COM 4"
-               dia.OK_Button.PerformClick()
+               Click(dia.OK_Button)
            End Sub)
         Dim ini As String = Path.Combine(Settings, "rcps.ini")
         WaitFor(Function() BitConverter.ToInt32(File.ReadAllBytes(ini), 0) = 4)

@@ -37,15 +37,15 @@ Public Module TestHost
     ''' <summary>The program's main window, found once it has opened.</summary>
     Public ReadOnly Property App As DTXP2_PCPS.frmMain
         Get
+            ' xunit sets the test assembly's folder as the current directory before each class;
+            ' the program finds its port in the work folder.
+            Environment.CurrentDirectory = Work
             If AppForm Is Nothing Then StartApp()
             Return AppForm
         End Get
     End Property
 
     Private Sub StartApp()
-        ' xunit sets the test assembly's folder as the current directory; the program finds its
-        ' port in the work folder.
-        Environment.CurrentDirectory = Work
         Dim until As Date = Now.AddSeconds(60)
         While AppForm Is Nothing OrElse Not AppForm.IsHandleCreated
             AppForm = Application.OpenForms.OfType(Of DTXP2_PCPS.frmMain)().FirstOrDefault()
@@ -84,7 +84,7 @@ Public Module TestHost
                 Ui(Sub()
                        Dim b As Button = If(button Is Nothing, Nothing, Buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = button))
                        If b IsNot Nothing Then
-                           b.PerformClick()
+                           Click(b)
                        Else
                            f.DialogResult = DialogResult.OK
                        End If
@@ -95,6 +95,30 @@ Public Module TestHost
             Thread.Sleep(100)
         Loop
     End Function
+
+    ''' <summary>
+    ''' Clicks a button or menu item as the mouse does, through its OnClick (Mono's PerformClick
+    ''' skips a button it deems not selectable, such as one in a dialog's table panel).
+    ''' </summary>
+    Public Sub Click(item As Object)
+        item.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(item, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Waits for the program's dialog of type T to show and returns it.</summary>
+    Public Function Dialog(Of T As Form)() As T
+        WaitFor(Function() Application.OpenForms.OfType(Of T)().Any(Function(f) f.Visible))
+        Return Application.OpenForms.OfType(Of T)().Last(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>Answers a file dialog with the given path (Open or Save).</summary>
+    Public Sub AnswerFile(file As String)
+        WaitFor(Function() Application.OpenForms.Cast(Of Form)().Any(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible))
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible)
+        Ui(Sub()
+               f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+               Click(f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save"))
+           End Sub)
+    End Sub
 
     Private Function AllText(c As Control) As String
         Dim s As String = ""
