@@ -104,6 +104,29 @@ Public Module TestHost
         item.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(item, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Raises a control's event the way Windows Forms does, through its On... method.</summary>
+    Public Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Enters a value in a box as a user does: the box gets the focus (its Enter event), the text
+    ''' is typed, then the Enter key is pressed. Runs on the UI thread without waiting, since the
+    ''' program may answer with a message box.
+    ''' </summary>
+    Public Function Submit(box As Control, value As String) As IAsyncResult
+        Return UiAsync(Sub()
+                           Raise(box, "OnEnter", EventArgs.Empty)
+                           box.Text = value
+                           Raise(box, "OnKeyPress", New KeyPressEventArgs(vbCr))
+                       End Sub)
+    End Function
+
+    ''' <summary>Waits for the UI thread to finish what was started with UiAsync.</summary>
+    Public Sub Wait(started As IAsyncResult)
+        App.EndInvoke(started)
+    End Sub
+
     ''' <summary>Waits for the program's dialog of type T to show and returns it.</summary>
     Public Function Dialog(Of T As Form)() As T
         WaitFor(Function() Application.OpenForms.OfType(Of T)().Any(Function(f) f.Visible))
