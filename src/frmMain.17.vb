@@ -476,7 +476,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Enter within the box's Tag range sets that channel's deviation in the radio as custom: *20
-    ''' with the value times 3, then bit 7 at the channel's flag address (offset 55).
+    ''' with the value times 3, then bit 7 at the channel's flag address (offset 55). Its bit in
+    ''' CustDev keeps it custom when the band edges are sent again.
     ''' </summary>
     Private Sub rtbDevCh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbDevCh1.KeyPress, _
                                                                                                                      rtbDevCh2.KeyPress, _
@@ -496,6 +497,7 @@ Partial Public Class frmMain
             End If
             currAlignmentData.DEVIATION(ChIndex, 0) = CInt(sender.Text)
             currAlignmentData.CustDEV(ChIndex) = &H80
+            CustDev = CustDev Or (2 ^ ChIndex)
             LoadDevTable()
             ChangesMade = ChangesMade Or 128
             Cursor = Cursors.Default
@@ -534,6 +536,7 @@ Partial Public Class frmMain
             End If
             currAlignmentData.MODBAL(ChIndex, 0) = CByte(sender.Text)
             currAlignmentData.CustMODBAL(ChIndex) = &H80
+            CustModBAL = CustModBAL Or (2 ^ ChIndex)
             LoadBalTable()
             ChangesMade = ChangesMade Or 256
             Cursor = Cursors.Default
