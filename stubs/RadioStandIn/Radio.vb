@@ -303,9 +303,9 @@ Public Class Radio
                 End Select
                 changed = False
                 Return ""
-            Case "48"                                    ' *480 opens the squelch (monitor), *481 closes it
+            Case "48"                                    ' *481 opens the squelch (monitor), *480 closes it
                 If num < 0 Then Return Nothing
-                monitor = (num = 0) : changed = False
+                monitor = (num = 1) : changed = False
                 Return ""
             Case "49", "71"                              ' RX / TX offset, signed
                 If arg.Length < 2 OrElse "+-".IndexOf(arg(0)) < 0 OrElse Not IsDec(arg.Substring(1)) Then Return Nothing
