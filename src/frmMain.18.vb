@@ -529,8 +529,9 @@ Partial Public Class frmMain
             sBoth = formattedString(WholeHz, 2)
             sq_level = "00"
         Else
-            sBoth = formattedString(Mid(WholeHz, InStr(WholeHz, ".") - 1, 1), 2)
-            sq_level = formattedString(Mid(WholeHz, InStr(WholeHz, ".") + 1, 2), 2)
+            sBoth = formattedString(Mid(WholeHz, 1, InStr(WholeHz, ".") - 1), 2)
+            sq_level = Mid(WholeHz, InStr(WholeHz, ".") + 1, 2)
+            If Len(sq_level) = 1 Then sq_level = sq_level & "0"
         End If
         Comm.SendCmd("*10" & sBoth & sq_level & vbCr, 10, 2, 3)
 
