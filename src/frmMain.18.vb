@@ -525,7 +525,7 @@ Partial Public Class frmMain
         ' Byte 40 gives 506.25, stored as 506, which is "5.06" and is sent as "0506".
         audgain = outBuf(278) * 12.65625
         WholeHz = CStr(audgain / 100)
-        If Len(WholeHz) = 1 Then
+        If InStr(WholeHz, ".") < 1 Then
             sBoth = formattedString(WholeHz, 2)
             sq_level = "00"
         Else
