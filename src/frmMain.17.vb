@@ -445,8 +445,8 @@ Partial Public Class frmMain
 #End Region
 
     ''' <summary>
-    ''' One handler pair serves all eight channel boxes. OldValue is shared, so only the box in
-    ''' focus is tracked.
+    ''' One handler pair serves all the per-channel boxes (deviation, balance, low and high power).
+    ''' OldValue is shared, so only the box in focus is tracked.
     ''' </summary>
     Private Sub rtbDevCh_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbDevCh1.Enter, _
                                                                                             rtbDevCh2.Enter, _
@@ -455,7 +455,31 @@ Partial Public Class frmMain
                                                                                             rtbDevCh5.Enter, _
                                                                                             rtbDevCh6.Enter, _
                                                                                             rtbDevCh7.Enter, _
-                                                                                            rtbDevCh8.Enter
+                                                                                            rtbDevCh8.Enter, _
+                                                                                            rtbMODBALCh1.Enter, _
+                                                                                            rtbMODBALCh2.Enter, _
+                                                                                            rtbMODBALCh3.Enter, _
+                                                                                            rtbMODBALCh4.Enter, _
+                                                                                            rtbMODBALCh5.Enter, _
+                                                                                            rtbMODBALCh6.Enter, _
+                                                                                            rtbMODBALCh7.Enter, _
+                                                                                            rtbMODBALCh8.Enter, _
+                                                                                            rtbPWRLCh1.Enter, _
+                                                                                            rtbPWRLCh2.Enter, _
+                                                                                            rtbPWRLCh3.Enter, _
+                                                                                            rtbPWRLCh4.Enter, _
+                                                                                            rtbPWRLCh5.Enter, _
+                                                                                            rtbPWRLCh6.Enter, _
+                                                                                            rtbPWRLCh7.Enter, _
+                                                                                            rtbPWRLCh8.Enter, _
+                                                                                            rtbPWRHCh1.Enter, _
+                                                                                            rtbPWRHCh2.Enter, _
+                                                                                            rtbPWRHCh3.Enter, _
+                                                                                            rtbPWRHCh4.Enter, _
+                                                                                            rtbPWRHCh5.Enter, _
+                                                                                            rtbPWRHCh6.Enter, _
+                                                                                            rtbPWRHCh7.Enter, _
+                                                                                            rtbPWRHCh8.Enter
         OldValue = sender.Text
     End Sub
 
@@ -466,7 +490,31 @@ Partial Public Class frmMain
                                                                                             rtbDevCh5.Leave, _
                                                                                             rtbDevCh6.Leave, _
                                                                                             rtbDevCh7.Leave, _
-                                                                                            rtbDevCh8.Leave
+                                                                                            rtbDevCh8.Leave, _
+                                                                                            rtbMODBALCh1.Leave, _
+                                                                                            rtbMODBALCh2.Leave, _
+                                                                                            rtbMODBALCh3.Leave, _
+                                                                                            rtbMODBALCh4.Leave, _
+                                                                                            rtbMODBALCh5.Leave, _
+                                                                                            rtbMODBALCh6.Leave, _
+                                                                                            rtbMODBALCh7.Leave, _
+                                                                                            rtbMODBALCh8.Leave, _
+                                                                                            rtbPWRLCh1.Leave, _
+                                                                                            rtbPWRLCh2.Leave, _
+                                                                                            rtbPWRLCh3.Leave, _
+                                                                                            rtbPWRLCh4.Leave, _
+                                                                                            rtbPWRLCh5.Leave, _
+                                                                                            rtbPWRLCh6.Leave, _
+                                                                                            rtbPWRLCh7.Leave, _
+                                                                                            rtbPWRLCh8.Leave, _
+                                                                                            rtbPWRHCh1.Leave, _
+                                                                                            rtbPWRHCh2.Leave, _
+                                                                                            rtbPWRHCh3.Leave, _
+                                                                                            rtbPWRHCh4.Leave, _
+                                                                                            rtbPWRHCh5.Leave, _
+                                                                                            rtbPWRHCh6.Leave, _
+                                                                                            rtbPWRHCh7.Leave, _
+                                                                                            rtbPWRHCh8.Leave
         If sender.Text <> OldValue Then
             sender.Text = OldValue
         End If
@@ -504,17 +552,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub rtbMODBALCh_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbMODBALCh1.Enter, _
-                                                                                               rtbMODBALCh2.Enter, _
-                                                                                               rtbMODBALCh3.Enter, _
-                                                                                               rtbMODBALCh4.Enter, _
-                                                                                               rtbMODBALCh5.Enter, _
-                                                                                               rtbMODBALCh6.Enter, _
-                                                                                               rtbMODBALCh7.Enter, _
-                                                                                               rtbMODBALCh8.Enter
-        OldValue = sender.Text
-    End Sub
-
     ''' <summary>
     ''' The same for balance: *19 with the value, then bit 7 at the channel's flag address (offset 53).
     ''' </summary>
@@ -541,40 +578,6 @@ Partial Public Class frmMain
             ChangesMade = ChangesMade Or 256
             Cursor = Cursors.Default
         End If
-    End Sub
-
-    Private Sub rtbMODBALCh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbMODBALCh1.Leave, _
-                                                                                               rtbMODBALCh2.Leave, _
-                                                                                               rtbMODBALCh3.Leave, _
-                                                                                               rtbMODBALCh4.Leave, _
-                                                                                               rtbMODBALCh5.Leave, _
-                                                                                               rtbMODBALCh6.Leave, _
-                                                                                               rtbMODBALCh7.Leave, _
-                                                                                               rtbMODBALCh8.Leave
-        If sender.Text <> OldValue Then
-            sender.Text = OldValue
-        End If
-
-        sender.SelectionAlignment = HorizontalAlignment.Center
-    End Sub
-
-    Private Sub rtbPWRCh_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbPWRLCh1.Enter, _
-                                                                                            rtbPWRLCh2.Enter, _
-                                                                                            rtbPWRLCh3.Enter, _
-                                                                                            rtbPWRLCh4.Enter, _
-                                                                                            rtbPWRLCh5.Enter, _
-                                                                                            rtbPWRLCh6.Enter, _
-                                                                                            rtbPWRLCh7.Enter, _
-                                                                                            rtbPWRLCh8.Enter, _
-                                                                                            rtbPWRHCh1.Enter, _
-                                                                                            rtbPWRHCh2.Enter, _
-                                                                                            rtbPWRHCh3.Enter, _
-                                                                                            rtbPWRHCh4.Enter, _
-                                                                                            rtbPWRHCh5.Enter, _
-                                                                                            rtbPWRHCh6.Enter, _
-                                                                                            rtbPWRHCh7.Enter, _
-                                                                                            rtbPWRHCh8.Enter
-        OldValue = sender.Text
     End Sub
 
     ''' <summary>
@@ -617,29 +620,6 @@ Partial Public Class frmMain
             ChangesMade = ChangesMade Or (2 ^ 9)
             Cursor = Cursors.Default
         End If
-    End Sub
-
-    Private Sub rtbPWRCh_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbPWRLCh1.Leave, _
-                                                                                            rtbPWRLCh2.Leave, _
-                                                                                            rtbPWRLCh3.Leave, _
-                                                                                            rtbPWRLCh4.Leave, _
-                                                                                            rtbPWRLCh5.Leave, _
-                                                                                            rtbPWRLCh6.Leave, _
-                                                                                            rtbPWRLCh7.Leave, _
-                                                                                            rtbPWRLCh8.Leave, _
-                                                                                            rtbPWRHCh1.Leave, _
-                                                                                            rtbPWRHCh2.Leave, _
-                                                                                            rtbPWRHCh3.Leave, _
-                                                                                            rtbPWRHCh4.Leave, _
-                                                                                            rtbPWRHCh5.Leave, _
-                                                                                            rtbPWRHCh6.Leave, _
-                                                                                            rtbPWRHCh7.Leave, _
-                                                                                            rtbPWRHCh8.Leave
-        If sender.Text <> OldValue Then
-            sender.Text = OldValue
-        End If
-
-        sender.SelectionAlignment = HorizontalAlignment.Center
     End Sub
 
 #End Region

@@ -101,7 +101,7 @@ Public Module TestHost
     ''' skips a button it deems not selectable, such as one in a dialog's table panel).
     ''' </summary>
     Public Sub Click(item As Object)
-        item.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(item, {EventArgs.Empty})
+        Raise(item, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Raises a control's event the way Windows Forms does, through its On... method.</summary>
