@@ -16,7 +16,8 @@ gcc -shared -fPIC -o stubs/libptyioctl.so stubs/ptyioctl.c -ldl
 lib="$PWD/stubs/libptyioctl.so"
 radio="$PWD/stubs/RadioStandIn/bin/Debug/net48/RadioStandIn.exe"
 cd src/bin/Debug/net48
-mono "$radio" 3 2>radio.log | { read -r line; echo "$line"; cat >/dev/null; } &
-trap 'pkill -f "RadioStandIn.exe 3" || true' EXIT
+mono "$radio" 3 2>radio.log &
+radio_pid=$!
+trap 'kill "$radio_pid" 2>/dev/null || true' EXIT
 while [ ! -e COM3 ]; do sleep 0.2; done
 MONO_IOMAP=all LD_PRELOAD="$lib" mono DTXP2PCPS.exe "$@"

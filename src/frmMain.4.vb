@@ -113,6 +113,7 @@ Partial Public Class frmMain
         Else
             If (e.Alt And e.KeyCode = Keys.L And e.Shift) Then
                 ' Both flags are set before ReadEEFile is called, so it sees them during the read.
+                ' Reading is cleared once the form is filled, so changes on the tabs reach the radio.
                 ReadFileOnly = True
                 Reading = True
                 If ReadEEFile() Then 'If we successfully complete the communication with the radio...
@@ -132,6 +133,7 @@ Partial Public Class frmMain
                     ' Leaving the splash, the window takes the main window's size from the designer.
                     ClientSize = New Size(765, 496)
                     Splash = False
+                    Reading = False
                 Else
                     ' End stops the program at once. A failed file read does not return to the
                     ' splash screen.

@@ -13,7 +13,6 @@ Public Class K_AlignmentTests
     ''' </summary>
     <Fact>
     Public Sub K1_LowerEdge_SetsDeviationAndBalance()
-        Ui(Sub() Click(App.cmdReadRadio))
         Ui(Sub() App.cmbSelectChan2.SelectedIndex = 9)
         Wait(Submit(App.rtbADEVL, "105"))
         Wait(Submit(App.rtbABALL, "110"))

@@ -44,12 +44,17 @@ Public Class C_FileTests
         Ui(Sub()
                App.rtbTXFreq_1.Text = "" : App.rtbDevCh1.Text = ""
            End Sub)
+        ' Opened again as the Alt+Shift+L branch opens a file: with Reading set while the form is
+        ' filled; then Reading is left as it was.
         UiAsync(Sub()
+                    Dim wasReading As Boolean = DTXP2_PCPS.Globals.Reading
+                    DTXP2_PCPS.Globals.Reading = True
                     If App.ReadEEFile() Then
                         Array.Copy(DTXP2_PCPS.Globals.outBuf, DTXP2_PCPS.Globals.inBuf, 6145)
                         DTXP2_PCPS.Comm.InBuftoRadioData(DTXP2_PCPS.Structures.RadioData, DTXP2_PCPS.Globals.inBuf)
                         App.LoadMainFormData()
                     End If
+                    DTXP2_PCPS.Globals.Reading = wasReading
                 End Sub)
         AnswerFile(Resaved)
         WaitFor(Function() Ui(Function() App.rtbDevCh1.Text) <> "")
@@ -69,6 +74,7 @@ Public Class C_FileTests
         Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
         Assert.Contains("DTX-460-GBN6D", text)
         Assert.Contains("453.125000", text)
+        Assert.Contains("Channel 8", text)
     End Sub
 
 End Class

@@ -2,14 +2,13 @@
 Public Class F_FrequencyTests
 
     ''' <summary>The TX and RX digits of channel c (0-7) in the stand-in's RAM.</summary>
-    Private Shared Function Channel(c As Integer) As String
+    Friend Shared Function Channel(c As Integer) As String
         Return System.Text.Encoding.ASCII.GetString(Ram(), 136 + 80 * c, 18)
     End Function
 
     ''' <summary>J12: a frequency typed in a box is put on the nearest step, sent with *09 and shown in the summary.</summary>
     <Fact>
     Public Sub F1_EnterFrequency_RoundsToStepWritesChannelAndSummary()
-        Ui(Sub() Click(App.cmdReadRadio))
         Wait(Submit(App.rtbTXFreq_2, "453.0062"))
         Assert.Equal("453006250457500000", Channel(1))
         Assert.Equal({"453.006250", "453.006250"}, Ui(Function() {App.rtbTXFreq_2.Text, App.lblTXFreq_2.Text}))
@@ -35,32 +34,14 @@ Public Class F_FrequencyTests
                App.rtbRXFreq_4.Focus()
                Click(App.tmsFreqPaste)
            End Sub)
-        Assert.Equal("457500000451000000", Channel(3))
+        Assert.Equal("457500000453125000", Channel(3))
         Ui(Sub()
                App.rtbTXFreq_5.Focus()
                Click(App.tmsFreqDelete)
            End Sub)
-        Assert.Equal({"", "451.000000", "True"}, Ui(Function() {App.rtbTXFreq_5.Text, App.lblRXFreq_4.Text, CStr(App.rtbTXFreq_5.Focused)}))
+        Assert.Equal({"", "453.125000", "True"}, Ui(Function() {App.rtbTXFreq_5.Text, App.lblRXFreq_4.Text, CStr(App.rtbTXFreq_5.Focused)}))
         Ui(Sub() App.rtbRXFreq_5.Focus())
         Assert.Equal("460.000000", Ui(Function() App.rtbTXFreq_5.Text))
-    End Sub
-
-    ''' <summary>J12: a VHF radio takes the 3.125/2.5 kHz steps (150.0031 goes to 150.003125, not to 150.000000).</summary>
-    <Fact>
-    Public Sub F4_Vhf_RoundsToVhfStep()
-        StartRadio(vhf:=True)
-        Ui(Sub()
-               DTXP2_PCPS.Comm.SetSerialPort()
-               Click(App.cmdReadRadio)
-           End Sub)
-        Wait(Submit(App.rtbTXFreq_1, "150.0031"))
-        Assert.Equal("150.003125", Ui(Function() App.rtbTXFreq_1.Text))
-        Assert.Equal("150003125155500000", Channel(0))
-        StartRadio()
-        Ui(Sub()
-               DTXP2_PCPS.Comm.SetSerialPort()
-               Click(App.cmdReadRadio)
-           End Sub)
     End Sub
 
 End Class

@@ -1,9 +1,9 @@
 <Collection("App")>
-Public Class D_ReadRadioTests
+Public Class N_ReadRadioTests
 
     ''' <summary>J10: the Read button resets the radio, reads its model and image, and refills every tab.</summary>
     <Fact>
-    Public Sub D1_ReadRadio_RefillsEveryTabFromTheRadio()
+    Public Sub N1_ReadRadio_RefillsEveryTabFromTheRadio()
         Assert.Equal("453.125000", Ui(Function() App.rtbTXFreq_1.Text))
         Ui(Sub() Click(App.cmdReadRadio))
         Assert.Equal({"451.000000", "468.750000", "60", "1.250", "2.50", "64", "-80.0", "100", "121", "6", "100", "136",
@@ -12,6 +12,24 @@ Public Class D_ReadRadioTests
                                     App.rtbRXGN.Text, App.rtbAudPAGN.Text, App.rtbHiSq.Text, App.rtbDevCh1.Text, App.rtbMODBALCh1.Text,
                                     App.rtbPWRHCh1.Text, App.rtbADEVL.Text, App.rtbABALH.Text, App.rtbCD_CAL_LOW.Text,
                                     App.lblModel2.Text, App.lblSN2.Text, App.lblTXFreq_1.Text, CStr(DTXP2_PCPS.Globals.ChangesMade)}))
+    End Sub
+
+    ''' <summary>J10, J12: a VHF radio, once read, takes the 3.125/2.5 kHz steps (150.0031 goes to 150.003125, not to 150.000000).</summary>
+    <Fact>
+    Public Sub N2_ReadVhfRadio_RoundsToVhfStep()
+        StartRadio(vhf:=True)
+        Ui(Sub()
+               DTXP2_PCPS.Comm.SetSerialPort()
+               Click(App.cmdReadRadio)
+           End Sub)
+        Wait(Submit(App.rtbTXFreq_1, "150.0031"))
+        Assert.Equal("150.003125", Ui(Function() App.rtbTXFreq_1.Text))
+        Assert.Equal("150003125155500000", F_FrequencyTests.Channel(0))
+        StartRadio()
+        Ui(Sub()
+               DTXP2_PCPS.Comm.SetSerialPort()
+               Click(App.cmdReadRadio)
+           End Sub)
     End Sub
 
 End Class

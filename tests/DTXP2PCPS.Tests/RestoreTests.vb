@@ -22,7 +22,6 @@ Public Class R_RestoreTests
     Public Sub R1_FullRestore_WritesFileIntoRadioWithPowerAndSquelch()
         StartRadio()
         Ui(Sub() DTXP2_PCPS.Comm.SetSerialPort())
-        Ui(Sub() Click(App.cmdReadRadio))
         Dim image() As Byte = Eeprom()
         System.Text.Encoding.ASCII.GetBytes("453125000").CopyTo(image, 136)
         image(22) = 90

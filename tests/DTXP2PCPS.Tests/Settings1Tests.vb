@@ -1,10 +1,12 @@
 <Collection("App")>
 Public Class G_Settings1Tests
 
-    ''' <summary>J13: option buttons rebuild the flag bytes and write them with *02 at 0000, 0001, 0002 and 04A0.</summary>
+    ''' <summary>
+    ''' J13, from Program Config and Alt+Shift+L with no Read Radio since: option buttons rebuild the
+    ''' flag bytes and write them with *02 at 0000, 0001, 0002 and 04A0.
+    ''' </summary>
     <Fact>
     Public Sub G1_OptionButtons_WriteFlagBytes()
-        Ui(Sub() Click(App.cmdReadRadio))
         Ui(Sub()
                Click(App.rbTXPre)
                Click(App.rbSQwPwrSvr_En)

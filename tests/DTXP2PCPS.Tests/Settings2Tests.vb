@@ -10,10 +10,7 @@ Public Class H_Settings2Tests
     ''' <summary>J14: power, PA gain and audio gains typed in the boxes go to every channel (*47/*17/*18/*43/*15/*10) and move the sliders.</summary>
     <Fact>
     Public Sub H1_PowerAndGainBoxes_WriteAllChannels()
-        Ui(Sub()
-               Click(App.cmdReadRadio)
-               App.tcMain.SelectedTab = App.tpRXAlignment
-           End Sub)
+        Ui(Sub() App.tcMain.SelectedTab = App.tpRXAlignment)
         Wait(Submit(App.rtbCOMNHIPWR, "5.5"))
         Wait(Submit(App.rtbCOMNLOPWR, "0.75"))
         Wait(Submit(App.rtbAudPAGN, "70"))
