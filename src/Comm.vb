@@ -390,7 +390,7 @@ L1:
             outBuf(ChanBase + 50) = currAlignmentData.RX_FR_REF(i, 0)
             outBuf(ChanBase + 51) = currAlignmentData.RX_FR_REF(i, 1)
             outBuf(ChanBase + 52) = currAlignmentData.MODBAL(i, 0)
-            outBuf(ChanBase + 53) = currAlignmentData.MODBAL(i, 1)
+            outBuf(ChanBase + 53) = currAlignmentData.CustMODBAL(i)
             outBuf(ChanBase + 54) = (currAlignmentData.DEVIATION(i, 0) * 3) Mod 256
             outBuf(ChanBase + 55) = (currAlignmentData.DEVIATION(i, 0) * 3) \ 256
             ' Any nonzero CustDEV is written only as bit 7 of byte 55, on top of the two deviation
@@ -932,13 +932,14 @@ L1:
         Read_FWVer = TrueOrFalse
     End Function
     ''' <summary>
-    ''' This reads three words at EEPROM addresses 4E, 50 and 52 into six model bytes. The replies
-    ''' are not checked, so the result is that of FindModel.
+    ''' This reads three words at EEPROM addresses 4E, 50 and 52 into six model bytes. A reply too
+    ''' short to hold a word gives False; otherwise the result is that of FindModel.
     ''' </summary>
     Public Function Read_Model() As Boolean
         Dim TrueOrFalse As Boolean = False
         'Listen for data response
         SendChar("*05004E" & Chr(13), 300)
+        If Len(Echo) < 7 Then GoTo L1
         ' The even element takes the two hex digits nearer the end of the reply, and the odd
         ' element takes the two before them.
         EEModelNum(0) = hex2num(Mid(Echo, Len(Echo) - 4, 2))
@@ -946,11 +947,13 @@ L1:
 
         ' Listen For Model Response
         SendChar("*050050" & Chr(13), 300)
+        If Len(Echo) < 7 Then GoTo L1
         EEModelNum(2) = hex2num(Mid(Echo, Len(Echo) - 4, 2))
         EEModelNum(3) = hex2num(Mid(Echo, Len(Echo) - 6, 2))
 
         ' Listen For Model Response
         SendChar("*050052" & Chr(13), 300)
+        If Len(Echo) < 7 Then GoTo L1
         EEModelNum(4) = hex2num(Mid(Echo, Len(Echo) - 4, 2))
         EEModelNum(5) = hex2num(Mid(Echo, Len(Echo) - 6, 2))
 
@@ -1500,6 +1503,7 @@ L1:
             GoTo L1
         End If
         SendChar("*05" & Address & Chr(13), 100)
+        If Len(Echo) < 5 Then GoTo L1
         Dim byte1 As Byte = hex2num(Mid(Echo, Len(Echo) - 4, 2))
         If SendCmd("*47" + Address + formattedHex(&H80 Or byte1, 2) & Chr(13), 10) = False Then
             GoTo L1
@@ -1517,6 +1521,7 @@ L1:
             GoTo L1
         End If
         SendChar("*05" & Address & Chr(13), 100)
+        If Len(Echo) < 5 Then GoTo L1
         Dim byte1 As Byte = hex2num(Mid(Echo, Len(Echo) - 4, 2))
         If SendCmd("*47" + Address + formattedHex(&H80 Or byte1, 2) & Chr(13), 10) = False Then
             GoTo L1
@@ -1527,7 +1532,7 @@ L1:
     ''' <summary>
     ''' This sends up to three times and keeps reading until BytesToRead has not grown for two
     ''' seconds. A try counts as good when at least Count bytes came and the text after the first
-    ''' Count characters is not "Not". The result depends only on the byte count of the last try.
+    ''' Count characters is not "Not". The result is True only when a try was good.
     ''' </summary>
     Public Function SendCmdDump(ByVal Out As String, ByVal Count As Integer, Optional ByVal WaitTime As Integer = 2) As Boolean
         Dim Timer3 As Double
@@ -1541,7 +1546,7 @@ L1:
         Thread.Sleep(200)
         LoopCounter = 0
         Do
-            Dim Tmr2 As Double, lastcount As Integer
+            Dim Tmr2 As Double = 0, lastcount As Integer = 0
             LoopCounter += 1
             frmMain.SerialPort1.Write(Out)
             Thread.Sleep(200)
@@ -1574,14 +1579,14 @@ L1:
             frmMain.SerialPort1.DiscardOutBuffer()
             Happy = False
         End If
-        SendCmdDump = Happy
+        SendCmdDump = Happy And Success
     End Function
 
     ' Supply expected number of bytes to return at end of transmission as Count
     ' The expected number of bytes as Count
     ' WaitTime in seconds
     ' LoopCount is the number of times the command is attempted before failing
-    ' Returns boolean when command returns expected number of bytes > 0
+    ' Returns True when a try returns the expected number of bytes without "Not" after them
     Public Function SendCmd(ByVal Out As String, _
                              Optional ByVal Count As Integer = 1, _
                              Optional ByVal WaitTime As Integer = 2, _
@@ -1596,9 +1601,9 @@ L1:
         frmMain.SerialPort1.DiscardInBuffer()
         frmMain.SerialPort1.DiscardOutBuffer()
         LoopCounter = 0
-        ' This polls without sleeping until Count bytes arrive or WaitTime seconds pass. The
-        ' return value depends only on whether the last try got Count bytes. A reply with "Not"
-        ' right after the first Count characters only causes another try.
+        ' This polls without sleeping until Count bytes arrive or WaitTime seconds pass. A reply
+        ' with "Not" right after the first Count characters causes another try, and fails the
+        ' command when every try gets it.
         Do
             LoopCounter += 1
             frmMain.SerialPort1.Write(Out)
@@ -1630,7 +1635,7 @@ L1:
             frmMain.SerialPort1.DiscardOutBuffer()
             Happy = False
         End If
-        SendCmd = Happy
+        SendCmd = Happy And Success
     End Function
     ''' <summary>
     ''' This works the same as SendCmd but leaves the cursor alone.
@@ -1677,7 +1682,7 @@ L1:
             frmMain.SerialPort1.DiscardOutBuffer()
             Happy = False
         End If
-        SendCmd2 = Happy
+        SendCmd2 = Happy And Success
     End Function
     ''' <summary>
     ''' This is a single send with no retry or length check: whatever has arrived after waittime
@@ -1696,9 +1701,9 @@ L1:
         Dim Inbuff(bytes_To_read) As Byte
         frmMain.SerialPort1.Read(Inbuff, 0, bytes_To_read)
         If BootInProcess Then
-            Echo = Chr(Asc(Inbuff(0)))
+            Echo = Chr(Inbuff(0))
             For i = 1 To bytes_To_read
-                Echo &= Chr(Asc(Inbuff(i)))
+                Echo &= Chr(Inbuff(i))
             Next
         Else
             Echo = Chr(Inbuff(0))

@@ -203,6 +203,7 @@ Partial Public Class frmMain
         Return ReturnValue
 ' Shows the error, resets the cursor, then falls through to L2.
 L1:
+        ReturnValue = False
         MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
         Cursor = Cursors.Default
 L2:

@@ -159,6 +159,9 @@ Partial Public Class frmMain
             SendChar("*14" & vbCr, 1000)
             cmdTX_RX.Text = "Receiving"
             SetBackgroundColor(cmdTX_RX)
+            hsPwrTblPot.Enabled = False
+            cmbPwrTblFreq.Enabled = True
+            cmbPwrTblPwrLvl.Enabled = True
             Me.Cursor = Cursors.Default
             Me.Refresh()
         End If
@@ -201,6 +204,9 @@ Partial Public Class frmMain
             SendChar("*14" & vbCr, 1000)
             cmdTX_RX.Text = "Receiving"
             SetBackgroundColor(cmdTX_RX)
+            hsPwrTblPot.Enabled = False
+            cmbPwrTblFreq.Enabled = True
+            cmbPwrTblPwrLvl.Enabled = True
             Me.Cursor = Cursors.Default
             Me.Refresh()
         End If
@@ -247,9 +253,9 @@ Partial Public Class frmMain
 #Region "COMPORT MANAGEMENT"
     Public Sub CloseComPort()
         ' USED TO CLOSE COMPORT AND FLUSH BUFFER
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
         If SerialPort1.IsOpen Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
             SerialPort1.Close()
             ' Waits 100 ms after closing so an immediate reopen does not find the port still being
             ' released.

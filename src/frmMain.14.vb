@@ -211,6 +211,7 @@ Partial Public Class frmMain
             e.Graphics.DrawString(lblPWRHCh7.Text, f, Brushes.Black, 385, y)
             e.Graphics.DrawString(lblPWRHCh8.Text, f, Brushes.Black, 500, y)
         End If
+        fHead.Dispose() : fBold.Dispose() : f.Dispose()
 
     End Sub
 

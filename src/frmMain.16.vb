@@ -410,9 +410,13 @@ Partial Public Class frmMain
             Else
                 Cursor = Cursors.WaitCursor
                 hsRXFreq.Value = rtbRXFreq.Text
-                OldValue = rtbRXFreq.Text
-                UpdateRXFreq()
-                ChangesMade = ChangesMade Or 1024
+                If UpdateRXFreq() Then
+                    OldValue = rtbRXFreq.Text
+                    ChangesMade = ChangesMade Or 1024
+                Else
+                    rtbRXFreq.Text = OldValue
+                    hsRXFreq.Value = OldValue
+                End If
                 Cursor = Cursors.Default
             End If
             lblRXFreq2.Text = rtbRXFreq.Text

@@ -35,10 +35,16 @@ Partial Public Class frmMain
             rtbRXFreq.SelectionAlignment = HorizontalAlignment.Center
             Me.Cursor = Cursors.WaitCursor
 
-            UpdateRXFreq()
             ' Bits in ChangesMade mark what is waiting to be saved: 1024 for the RX frequency, 128
-            ' for deviation, 256 for modulation balance.
-            ChangesMade = ChangesMade Or 1024
+            ' for deviation, 256 for modulation balance. Nothing sent while transmitting puts the
+            ' slider and box back.
+            If UpdateRXFreq() Then
+                ChangesMade = ChangesMade Or 1024
+            Else
+                rtbRXFreq.Text = e.OldValue
+                OldValue = rtbRXFreq.Text
+                e.NewValue = e.OldValue
+            End If
 
             Me.Cursor = Cursors.Default
             hsRXFreq.Value = CInt(rtbRXFreq.Text)
@@ -55,14 +61,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub UpdateRXFreq()
+    Private Function UpdateRXFreq() As Boolean
         SendChar("*96" & vbCr, 300)
         Dim R0Val As Byte = TuningComm.hex2num(Mid(Echo, 5, 2))
         ' Bit value 8 of the byte in characters 5–6 of the *96 reply means the radio is
         ' transmitting, and then no frequency is sent.
         If (R0Val And 8) = 8 Then
             MsgBox("RX frequency can not be set while transmitting.", MsgBoxStyle.Critical, "Radio is Transmitting")
-            Exit Sub
+            Return False
         End If
 
         ' The radio gets (value + 150) × 15, as an explicit sign and four digits. For example, 10
@@ -75,8 +81,8 @@ Partial Public Class frmMain
         Else
             SendCmd("*16+" & formattedString(Val(CDbl(use) * 15), 4) + vbCr, 11, 1, 3)
         End If
-
-    End Sub
+        Return True
+    End Function
 
 #End Region
 

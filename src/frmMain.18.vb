@@ -36,8 +36,8 @@ Partial Public Class frmMain
                 gbStatus.BringToFront()
                 gbStatus.Visible = True
                 Refresh()
-                ' Restore is set before any write and cleared only after the read-back. While it
-                ' is True, another restore is ignored.
+                ' Restore is set before any write and cleared after the read-back or a failed
+                ' reset. While it is True, another restore is ignored.
                 Restore = True
                 InitOldChnlInfo()
                 InitOldSettingInfo()
@@ -56,6 +56,7 @@ Partial Public Class frmMain
                     gbStatus.Visible = False
                     Me.Cursor = Cursors.Default
                     Reading = False
+                    Restore = False
                     Exit Sub
                 End If
                 ReadRadio()
@@ -256,6 +257,7 @@ Partial Public Class frmMain
                     gbStatus.Visible = False
                     Me.Cursor = Cursors.Default
                     Reading = False
+                    Restore = False
                     Exit Sub
                 End If
                 ReadRadio()

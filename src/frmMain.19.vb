@@ -24,8 +24,8 @@ Partial Public Class frmMain
         Next i
         ' Sent after the table so that the first table frequency becomes the current TX/RX
         ' frequency.
-        Comm.SendChar("*09" & CStr(FreqCh(0, 0)) & "t" & vbCr, 1000) 'set tx freq to first freq in power table (else ones from power table not selectable)
-        Comm.SendChar("*09" & CStr(FreqCh(0, 1)) & "r" & vbCr, 1000) 'set rx freq to first freq in power table
+        Comm.SendChar("*09" & CStr(PwrTblFreq(0)) & "t" & vbCr, 1000) 'set tx freq to first freq in power table (else ones from power table not selectable)
+        Comm.SendChar("*09" & CStr(PwrTblFreq(0)) & "r" & vbCr, 1000) 'set rx freq to first freq in power table
         Comm.SendChar("*998" & vbCr, 1000) ' end assigning usage for zero freq
 
     End Sub
@@ -190,7 +190,7 @@ Partial Public Class frmMain
         ' Echo is replaced, not appended, so callers that read Echo right after a command see only
         ' the latest block.
         Echo = Chr(MyBuffer(0))
-        For i = 1 To icount
+        For i = 1 To icount - 1
             Echo = Echo & Chr(MyBuffer(i))
         Next i
         rtbTerminal.AppendText(Echo + vbCrLf)
@@ -200,8 +200,8 @@ Partial Public Class frmMain
     Private Sub SerialPort1_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
     End Sub
     Private Sub SerialPort1_PinChanged(sender As Object, e As SerialPinChangedEventArgs) Handles SerialPort1.PinChanged
-        Do While e.EventType = SerialPinChange.Break
-        Loop
+        If e.EventType = SerialPinChange.Break Then
+        End If
     End Sub
     Private Sub SerialPort1_ErrorReceived(sender As Object, e As SerialErrorReceivedEventArgs) Handles SerialPort1.ErrorReceived
         Do While e.EventType = SerialPinChange.Break

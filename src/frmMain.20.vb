@@ -35,7 +35,7 @@ Partial Public Class frmMain
 
         ' Levels are kept in ascending order, stored as hundredths of the typed value, so "2.5"
         ' becomes 250. LastPower is the index of the highest used level.
-        If PwrTblPwrLvl(LastPower) < (sender.Text * 100) Then
+        If PwrTblPwrLvl(LastPower) < Val(sender.Text) * 100 Then
             'Power is larger than the last.
             GoTo ADDEDNEWPWR
         ElseIf PwrTblPwrLvlIndex < LastPower Then
@@ -45,23 +45,23 @@ Partial Public Class frmMain
         'Power inserted in the list 
         LastPower = LastPower + 1
         For i = 0 To 12
-            If PwrTblPwrLvl(i) = sender.Text * 100 Then
+            If PwrTblPwrLvl(i) = Val(sender.Text) * 100 Then
                 Exit Sub 'This is when someone is modifing a power level.
-            ElseIf PwrTblPwrLvl(i) > sender.Text * 100 Then
+            ElseIf PwrTblPwrLvl(i) > Val(sender.Text) * 100 Then
                 Dim i2 As Int16
                 Dim j As Int16
-                For i2 = 12 To i Step -1
+                For i2 = 12 To Math.Max(i, 1) Step -1
                     ' Shifting from the top down copies each entry before it is overwritten. The
-                    ' new slot i ends up with the pot values of level i - 1, the next lower power.
+                    ' new slot i ends up with the pot values of level i - 1, the next lower power;
+                    ' a new lowest level (i = 0) keeps the pot values of the old lowest.
                     PwrTblPwrLvl(i2) = PwrTblPwrLvl(i2 - 1)
                     For j = 4 To 0 Step -1
                         PwrTblPot(j, i2) = PwrTblPot(j, i2 - 1)
                     Next
                 Next i2
-                ' The Step -1 loop leaves i2 at i - 1, so i2 + 1 is the freed slot i. For example,
-                ' inserting 2.5 into 1, 2, 3 (100, 200, 300) puts 250 at index 2 and moves 300 to
-                ' index 3.
-                PwrTblPwrLvl(i2 + 1) = sender.Text * 100
+                ' Slot i is the freed one. For example, inserting 2.5 into 1, 2, 3 (100, 200, 300)
+                ' puts 250 at index 2 and moves 300 to index 3.
+                PwrTblPwrLvl(i) = Val(sender.Text) * 100
                 'List inserted correctly
                 Exit Sub
             End If
@@ -69,7 +69,7 @@ Partial Public Class frmMain
         Exit Sub
 ADDEDNEWPWR:
         LastPower = LastPower + 1
-        PwrTblPwrLvl(LastPower) = sender.Text * 100
+        PwrTblPwrLvl(LastPower) = Val(sender.Text) * 100
         Dim ii As Integer
         For ii = 4 To 0 Step -1
             ' A new top level starts with the previous top level's pot values for all five
@@ -91,7 +91,7 @@ DELPWR:
         Next
         Exit Sub
 AddPwr:
-        PwrTblPwrLvl(PwrTblPwrLvlIndex) = sender.Text * 100
+        PwrTblPwrLvl(PwrTblPwrLvlIndex) = Val(sender.Text) * 100
 
 
     End Sub

@@ -32,11 +32,11 @@ Partial Public Class frmMain
                 outstr = formattedString2(Val(sender.text), 9)
                 txtFREQLOWLIM.Text = outstr
                 nFc = CDbl(outstr)
-                C1 = Hex(nFc)
+                C1 = formattedHex(nFc, 7)
 
-                ' Hex gives 7 digits for 16777216 to 268435455 and 8 digits above that. With 7
-                ' digits the top byte is the single first digit, so the later pairs start at
-                ' offset 2 rather than 3.
+                ' Hex, padded with zeros to 7 digits, gives 7 digits up to 268435455 and 8 digits
+                ' above that. With 7 digits the top byte is the single first digit, so the later
+                ' pairs start at offset 2 rather than 3.
                 If Len(C1) = 7 Then
                     EEAddrH = 0
                     EEaddrl = 1
@@ -109,7 +109,7 @@ Partial Public Class frmMain
                 outstr = formattedString2(Val(sender.text), 9)
                 txtFREQHILIM.Text = outstr
                 nFc = CDbl(outstr)
-                C1 = Hex(nFc)
+                C1 = formattedHex(nFc, 7)
 
                 If Len(C1) = 7 Then
                     EEAddrH = 0
@@ -156,8 +156,9 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The first three characters are sent as their character codes, one byte each, to addresses
-    ''' 44, 45 and 46. Anything after the third character is not written.
+    ''' The first three characters, with zeros put in front of a shorter entry, are sent as their
+    ''' character codes, one byte each, to addresses 44, 45 and 46. Anything after the third
+    ''' character is not written.
     ''' </summary>
     Private Sub txtAFreqLow_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAFreqLow.KeyPress
         Dim kstr As String
@@ -175,7 +176,7 @@ Partial Public Class frmMain
 
                 e.KeyChar = ""
 
-                kstr = txtAFreqLow.Text
+                kstr = formattedString(txtAFreqLow.Text, 3)
 
                 If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(44, 4) & formattedHex(Asc(Mid(kstr, 1, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -222,7 +223,7 @@ Partial Public Class frmMain
 
                 e.KeyChar = ""
 
-                kstr = txtAFreqHigh.Text
+                kstr = formattedString(txtAFreqHigh.Text, 3)
 
                 If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(50, 4) & formattedHex(Asc(Mid(kstr, 1, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -498,11 +499,11 @@ Partial Public Class frmMain
                 ' The final chunk holds whatever remains after the last multiple of 50, which is
                 ' bytes 1351 to 1362, 12 bytes.
                 If j >= count Then
-                    ' A chunk is tried twice before execution hits Stop. The second SendCmd
-                    ' argument grows with the two hex characters per byte. These frames end in
-                    ' vbCrLf rather than the CR used by single writes.
+                    ' A chunk is tried twice before the write error ends the upload. The second
+                    ' SendCmd argument grows with the two hex characters per byte. These frames end
+                    ' in vbCrLf rather than the CR used by single writes.
                     If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then
-                        If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then Stop
+                        If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then BadWrite() : Exit Sub
                     End If
                     Label20.Text = j : Label20.Refresh()
                     Label21.Text = j : Label21.Refresh()
@@ -513,7 +514,7 @@ Partial Public Class frmMain
                     ' previous j + 1, for example bytes 1 to 50 at address 1.
                     If j Mod 50 = 0 Then
                         If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then
-                            If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then Stop
+                            If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then BadWrite() : Exit Sub
                         End If
                         Tempstring = ""
                         Label20.Text = j : Label20.Refresh()

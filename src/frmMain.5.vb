@@ -116,7 +116,7 @@ Partial Public Class frmMain
         If comavail = True Then
             If SetSerialPort() Then
                 If ProgramConfig() Then
-                    MsgBox("Config Change Programmed!", MsgBoxStyle.Critical, "Programmed!")
+                    MsgBox("Config Change Programmed!", MsgBoxStyle.OkOnly, "Programmed!")
                 Else
                     MsgBox("Config Change Error!", MsgBoxStyle.Critical, "Config Change Error!")
                 End If
@@ -155,17 +155,16 @@ Partial Public Class frmMain
 
         ProgressBar1.Value = 25
 
-        ' The SendCmd results are not checked. Once the model is recognized, the function reports
-        ' success.
-        SendCmd("*0200240F" & vbCr, 10, 2, 3)
+        ' Every command is sent; the function reports success only when all of them succeed.
+        Dim Programmed As Boolean = SendCmd("*0200240F" & vbCr, 10, 2, 3)
 
-        SendCmd("*050024" & vbCr, 10, 2, 3)
+        Programmed = SendCmd("*050024" & vbCr, 10, 2, 3) And Programmed
 
-        SendCmd("*04" & vbCr, 1, 2, 3)
-        SendCmd("*00" & vbCr, 1, 2, 3)
+        Programmed = SendCmd("*04" & vbCr, 1, 2, 3) And Programmed
+        Programmed = SendCmd("*00" & vbCr, 1, 2, 3) And Programmed
 
 
-        ProgramConfig = True
+        ProgramConfig = Programmed
 
         gbStatus.SendToBack()
         gbStatus.Visible = False
@@ -301,6 +300,7 @@ Partial Public Class frmMain
 
             TerminalModeToolStripMenuItem.Checked = False
             ReadRadioToolStripMenuItem.Enabled = True
+            CloneRadioToolStripMenuItem.Enabled = True
 
             UpgradeFirmwareToolStripMenuItem.Enabled = True
 
@@ -425,8 +425,8 @@ Partial Public Class frmMain
                         ' 1.11 or higher.
                         If FwUpgradeExtras() = False Then
                             MsgBox("The radio did not program.", MsgBoxStyle.Critical, "Error Upgrading!")
-                            Me.Cursor = Cursors.Default
-                            Return
+                            objReader.Close()
+                            Exit Do
                         End If
 
 
@@ -517,12 +517,11 @@ Partial Public Class frmMain
                                         ' characters at positions 18, 20 and 22.
                                         recOffset = recOffset + 2
                                     Next
-                                End If
 
-                                ' Words from 0x9400 up to but not including 0xAC00 go into the
-                                ' preload image instead. Words at 0xAC00 or above are not stored
-                                ' anywhere.
-                                If addrx >= &H9400 And addrx < &HAC00 Then
+                                    ' Words from 0x9400 up to but not including 0xAC00 go into the
+                                    ' preload image instead. Words at 0xAC00 or above are not stored
+                                    ' anywhere.
+                                ElseIf addrx >= &H9400 And addrx < &HAC00 Then
 
                                     ' Preload image
 
@@ -583,7 +582,7 @@ Partial Public Class frmMain
 
         End If
 
-        ' This cleanup is skipped by the early Returns above.
+        ' This cleanup is skipped by the early Return above.
         Me.Cursor = Cursors.Default
         EnableMenus()
         Preload = False

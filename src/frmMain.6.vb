@@ -98,13 +98,13 @@ Score:
         z2 = 0
         TestTime = DateAndTime.Timer
         ' Waits up to about 5 seconds for the full 1541-byte reply: 4 command bytes, 1536 data
-        ' bytes and the status byte. The check below still accepts 1539 or more.
+        ' bytes and the status byte. A shorter reply counts as a timeout.
         Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
             z2 = SerialPort1.BytesToRead
             RetryTime = DateAndTime.Timer
         Loop
 
-        If z2 >= 1539 Then
+        If z2 >= 1541 Then
             y = SerialPort1.BytesToRead
             ReDim echoBuf(y)
 
@@ -239,7 +239,7 @@ ForceRetryIncrement:
                 RetryTime = DateAndTime.Timer
             Loop
 
-            If z2 >= 1539 Then
+            If z2 >= 1541 Then
                 z2 = SerialPort1.BytesToRead()
                 ReDim echoBuf(z2)
 
@@ -374,7 +374,7 @@ ForceRetryIncrement1:
                     RetryTime = DateAndTime.Timer
                 Loop
 
-                If z2 >= 1539 Then
+                If z2 >= 1541 Then
                     z2 = SerialPort1.BytesToRead()
                     ReDim echoBuf(z2)
 
@@ -498,7 +498,7 @@ ForceRetryIncrement2:
                     RetryTime = DateAndTime.Timer
                 Loop
 
-                If z2 >= 1539 Then
+                If z2 >= 1541 Then
                     z2 = SerialPort1.BytesToRead()
                     ReDim echoBuf(z2)
 

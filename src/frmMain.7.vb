@@ -549,6 +549,9 @@ ErrorResponse:
 
         cmbPwrTblFreq.Items.Clear()
         cmbPwrTblPwrLvl.Items.Clear()
+        ' Counted afresh, so a table shorter than the last one loaded leaves no stale index.
+        LastFreq = 0
+        LastPower = 0
 
         'Fill Combos Add dgv
         For i = 0 To 4

@@ -32,6 +32,10 @@ Public Class K_AlignmentTests
         Ui(Sub() App.cmbPwrTblFreq.SelectedIndex = lastFreq)
         Wait(Submit(App.cmbPwrTblFreq, "469000000"))
         Assert.Equal(469000000, BitConverter.ToInt32(Ram(), 1110 + 4 * lastFreq))
+        ' The radio is tuned to the table's first frequency, so the table's entries stay selectable.
+        Dim sent() As String = Received.ToArray()
+        Dim tuned As Integer = Array.LastIndexOf(sent, "*998<0D>")
+        Assert.Equal({"*09450000000t<0D>", "*09450000000r<0D>"}, {sent(tuned - 2), sent(tuned - 1)})
         Dim newLevel As Integer = Ui(Function() App.cmbPwrTblPwrLvl.Items.Count) - 1
         Ui(Sub() App.cmbPwrTblPwrLvl.SelectedIndex = newLevel)
         Wait(Submit(App.cmbPwrTblPwrLvl, "7.5"))
@@ -39,6 +43,26 @@ Public Class K_AlignmentTests
         Ui(Sub() App.cmbPwrTblPwrLvl.SelectedIndex = newLevel)
         Wait(Submit(App.cmbPwrTblPwrLvl, "0"))
         Assert.Equal({0, newLevel + 1}, {Word(1018 + 2 * newLevel), Ui(Function() App.cmbPwrTblPwrLvl.Items.Count)})
+    End Sub
+
+    ''' <summary>
+    ''' J15: a level below the lowest goes in first, and one typed with a second point is taken up
+    ''' to it; a level of 0 deletes each again.
+    ''' </summary>
+    <Fact>
+    Public Sub K2b_PowerTable_InsertsLevelBelowLowest()
+        Dim add As Integer = Ui(Function() App.cmbPwrTblPwrLvl.Items.Count) - 1
+        Ui(Sub() App.cmbPwrTblPwrLvl.SelectedIndex = add)
+        Wait(Submit(App.cmbPwrTblPwrLvl, "0.25"))
+        Assert.Equal({25, 50}, {Word(1018), Word(1020)})
+        Ui(Sub() App.cmbPwrTblPwrLvl.SelectedIndex = add + 1)
+        Wait(Submit(App.cmbPwrTblPwrLvl, "1.5.0"))
+        Assert.Equal({100, 150, 200}, {Word(1022), Word(1024), Word(1026)})
+        For Each level As Integer In {3, 0}
+            Ui(Sub() App.cmbPwrTblPwrLvl.SelectedIndex = level)
+            Wait(Submit(App.cmbPwrTblPwrLvl, "0"))
+        Next
+        Assert.Equal({50, 100, 200, add + 1}, {Word(1018), Word(1020), Word(1022), Ui(Function() App.cmbPwrTblPwrLvl.Items.Count)})
     End Sub
 
     ''' <summary>J15: the carrier detect calibration low point goes to the radio (*45).</summary>
@@ -98,6 +122,25 @@ Public Class K_AlignmentTests
         Assert.Equal(321, Word(136 + 80 + 54) And &H3FF)
         Assert.Equal("107", Ui(Function() App.rtbDevCh2.Text))
         Ui(Sub() App.cmbSelectChan2.SelectedIndex = 8)
+    End Sub
+
+    ''' <summary>
+    ''' A per-channel balance (*19) is set in the radio as custom (bit 7 at offset 53), and File >
+    ''' Save File keeps that flag.
+    ''' </summary>
+    <Fact>
+    Public Sub K8_PerChannelBalance_IsSetAsCustomAndSaved()
+        Dim saved As String = Path.Combine(Work, "custom.cfg")
+        Wait(Submit(App.rtbMODBALCh3, "120"))
+        Assert.Equal({120, &H80}, {CInt(Ram()(136 + 160 + 52)), Ram()(136 + 160 + 53) And &H80})
+        UiAsync(Sub() Click(App.SaveFileToolStripMenuItem))
+        AnswerFile(saved)
+        Dim lines() As String = {}
+        WaitFor(Function()
+                    lines = If(File.Exists(saved), File.ReadAllLines(saved), {})
+                    Return lines.Length = 3 AndAlso lines(2).Length = 12290
+                End Function)
+        Assert.Equal(&H80, Convert.ToByte(lines(2).Substring((136 + 160 + 53) * 2, 2), 16) And &H80)
     End Sub
 
 End Class

@@ -9,12 +9,20 @@ Public Class P_ButtonTests
                   End Function)
     End Function
 
-    ''' <summary>J16: TX/RX keys the radio; Monitor first drops the transmitter, then opens and closes the squelch.</summary>
+    ''' <summary>
+    ''' J16: TX/RX keys the radio, which then refuses an RX frequency from the slider; Monitor first
+    ''' drops the transmitter, then opens and closes the squelch.
+    ''' </summary>
     <Fact>
     Public Sub P1_TxRxAndMonitor_SwitchTheRadio()
         Ui(Sub() Click(App.cmdReadRadio))
         Ui(Sub() Click(App.cmdTX_RX))
         Assert.Equal({"Transmitting", "8"}, {Ui(Function() App.cmdTX_RX.Text), CStr(Status() And 8)})
+        Dim rx As Integer = Ui(Function() App.hsRXFreq.Value)
+        Dim started As IAsyncResult = UiAsync(Sub() Raise(App.hsRXFreq, "OnScroll", New ScrollEventArgs(ScrollEventType.SmallIncrement, rx, rx + 1)))
+        Assert.Contains("RX frequency can not be set while transmitting.", Answer())
+        Wait(started)
+        Assert.Equal({CStr(rx), CStr(rx), "0"}, Ui(Function() {App.rtbRXFreq.Text, CStr(App.hsRXFreq.Value), CStr(DTXP2_PCPS.Globals.ChangesMade And 1024)}))
         Ui(Sub() Click(App.cmdMonitor))
         Assert.Equal({"Receiving", "Open Squelch", "32"}, {Ui(Function() App.cmdTX_RX.Text), Ui(Function() App.cmdMonitor.Text), CStr(Status() And 40)})
         Ui(Sub() Click(App.cmdMonitor))

@@ -171,6 +171,9 @@ Public Module TestHost
 
     Private ReadOnly Radios As New Dictionary(Of Integer, Process)
 
+    ''' <summary>The lines the stand-ins have received, as they log them ("*998<0D>").</summary>
+    Public ReadOnly Received As New List(Of String)
+
     ''' <summary>Starts the radio stand-in in the work folder on COM(port); vhf picks a VHF radio.</summary>
     Public Sub StartRadio(Optional vhf As Boolean = False, Optional port As Integer = 3)
         StopRadio(port)
@@ -182,6 +185,9 @@ Public Module TestHost
         psi.EnvironmentVariables.Remove("LD_PRELOAD")
         Radios(port) = Process.Start(psi)
         Radios(port).StandardOutput.ReadLine()
+        AddHandler Radios(port).ErrorDataReceived, Sub(s, e)
+                                                       If e.Data IsNot Nothing AndAlso e.Data.StartsWith("rx: ") Then SyncLock Received : Received.Add(e.Data.Substring(4)) : End SyncLock
+                                                   End Sub
         Radios(port).BeginErrorReadLine()
         If port <> 3 Then
             File.Delete(Path.Combine(Work, "COM" & port))
