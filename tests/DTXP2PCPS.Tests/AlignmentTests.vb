@@ -130,16 +130,9 @@ Public Class K_AlignmentTests
     ''' </summary>
     <Fact>
     Public Sub K8_PerChannelBalance_IsSetAsCustomAndSaved()
-        Dim saved As String = Path.Combine(Work, "custom.cfg")
         Wait(Submit(App.rtbMODBALCh3, "120"))
         Assert.Equal({120, &H80}, {CInt(Ram()(136 + 160 + 52)), Ram()(136 + 160 + 53) And &H80})
-        UiAsync(Sub() Click(App.SaveFileToolStripMenuItem))
-        AnswerFile(saved)
-        Dim lines() As String = {}
-        WaitFor(Function()
-                    lines = If(File.Exists(saved), File.ReadAllLines(saved), {})
-                    Return lines.Length = 3 AndAlso lines(2).Length = 12290
-                End Function)
+        Dim lines() As String = SaveFile(Path.Combine(Work, "custom.cfg"))
         Assert.Equal(&H80, Convert.ToByte(lines(2).Substring((136 + 160 + 53) * 2, 2), 16) And &H80)
     End Sub
 

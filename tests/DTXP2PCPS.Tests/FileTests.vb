@@ -36,10 +36,7 @@ Public Class C_FileTests
     <Fact>
     Public Sub C2_SaveFile_ReopensWithSameValues()
         Dim before() As String = TabValues()
-        UiAsync(Sub() Click(App.SaveFileToolStripMenuItem))
-        AnswerFile(Resaved)
-        WaitFor(Function() File.Exists(Resaved) AndAlso File.ReadAllLines(Resaved).Last().Length = 12290)
-        Dim lines() As String = File.ReadAllLines(Resaved)
+        Dim lines() As String = SaveFile(Resaved)
         Assert.Equal({"rrcp1", "DTX-460-G", "12290"}, {lines(0), lines(1), CStr(lines(2).Length)})
         Ui(Sub()
                App.rtbTXFreq_1.Text = "" : App.rtbDevCh1.Text = ""

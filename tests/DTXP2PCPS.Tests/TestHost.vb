@@ -143,6 +143,18 @@ Public Module TestHost
            End Sub)
     End Sub
 
+    ''' <summary>File > Save File to the given path; waits for the whole file and returns its lines.</summary>
+    Public Function SaveFile(saved As String) As String()
+        UiAsync(Sub() Click(App.SaveFileToolStripMenuItem))
+        AnswerFile(saved)
+        Dim lines() As String = {}
+        WaitFor(Function()
+                    lines = If(File.Exists(saved), File.ReadAllLines(saved), {})
+                    Return lines.Length = 3 AndAlso lines(2).Length = 12290
+                End Function)
+        Return lines
+    End Function
+
     Private Function AllText(c As Control) As String
         Dim s As String = ""
         For Each x As Control In c.Controls
