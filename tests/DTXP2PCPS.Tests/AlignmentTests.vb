@@ -8,7 +8,7 @@ Public Class K_AlignmentTests
     End Function
 
     ''' <summary>
-    ''' J15: at the lower band edge, the deviation edge (*27, *20) and the balance edge (*24, *19)
+    ''' At the lower band edge, the deviation edge (*27, *20) and the balance edge (*24, *19)
     ''' reach the radio, and the per-channel table follows the radio's new values.
     ''' </summary>
     <Fact>
@@ -22,7 +22,7 @@ Public Class K_AlignmentTests
         Ui(Sub() App.cmbSelectChan2.SelectedIndex = 8)
     End Sub
 
-    ''' <summary>J15: the power table takes a new frequency and level, and drops them again.</summary>
+    ''' <summary>The power table takes a new frequency and level, and drops them again.</summary>
     <Fact>
     Public Sub K2_PowerTable_AddsAndDeletesFrequencyAndLevel()
         Dim lastFreq As Integer = Ui(Function() App.cmbPwrTblFreq.Items.Count) - 2
@@ -46,7 +46,7 @@ Public Class K_AlignmentTests
     End Sub
 
     ''' <summary>
-    ''' J15: a level below the lowest goes in first, and one typed with a second point is taken up
+    ''' A level below the lowest goes in first, and one typed with a second point is taken up
     ''' to it; a level of 0 deletes each again.
     ''' </summary>
     <Fact>
@@ -65,7 +65,7 @@ Public Class K_AlignmentTests
         Assert.Equal({50, 100, 200, add + 1}, {Word(1018), Word(1020), Word(1022), Ui(Function() App.cmbPwrTblPwrLvl.Items.Count)})
     End Sub
 
-    ''' <summary>J15: the carrier detect calibration low point goes to the radio (*45).</summary>
+    ''' <summary>The carrier detect calibration low point goes to the radio (*45).</summary>
     <Fact>
     Public Sub K3_CarrierDetectCalibration_SetsLowPoint()
         Wait(Submit(App.rtbCD_CAL_LOW, "-110.5"))

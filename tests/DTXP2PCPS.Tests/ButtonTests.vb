@@ -10,7 +10,7 @@ Public Class P_ButtonTests
     End Function
 
     ''' <summary>
-    ''' J16: TX/RX keys the radio, which then refuses an RX frequency from the slider; Monitor first
+    ''' TX/RX keys the radio, which then refuses an RX frequency from the slider; Monitor first
     ''' drops the transmitter, then opens and closes the squelch.
     ''' </summary>
     <Fact>
@@ -30,7 +30,7 @@ Public Class P_ButtonTests
     End Sub
 
     ''' <summary>
-    ''' J16: an RX gain of 12.5 typed on Settings 2 goes to the radio's RAM; Update Radio commits it.
+    ''' An RX gain of 12.5 typed on Settings 2 goes to the radio's RAM; Update Radio commits it.
     ''' Read back, the screen then clones a fresh radio, which must get 12.5 too (not 2.5).
     ''' </summary>
     <Fact>

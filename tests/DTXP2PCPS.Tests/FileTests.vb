@@ -14,7 +14,7 @@ Public Class C_FileTests
     End Function
 
     ''' <summary>
-    ''' J4: Alt+Shift+L on the splash opens a saved file (made here from the radio's image, with
+    ''' Alt+Shift+L on the splash opens a saved file (made here from the radio's image, with
     ''' channel 1 moved to 453.125 MHz) and fills every tab; the window takes its main size.
     ''' </summary>
     <Fact>
@@ -32,7 +32,7 @@ Public Class C_FileTests
         Assert.Equal(New Drawing.Size(765, 496), Ui(Function() App.ClientSize))
     End Sub
 
-    ''' <summary>J5: File > Save File writes rrcp1, the model and the image; opening it again shows the same values.</summary>
+    ''' <summary>File > Save File writes rrcp1, the model and the image; opening it again shows the same values.</summary>
     <Fact>
     Public Sub C2_SaveFile_ReopensWithSameValues()
         Dim before() As String = TabValues()
@@ -58,7 +58,7 @@ Public Class C_FileTests
         Assert.Equal(before, TabValues())
     End Sub
 
-    ''' <summary>J6: File > Print shows the print dialog, then prints the summary page.</summary>
+    ''' <summary>File > Print shows the print dialog, then prints the summary page.</summary>
     <Fact>
     Public Sub C3_Print_PrintsSummaryPage()
         Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")

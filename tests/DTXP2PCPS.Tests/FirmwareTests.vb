@@ -2,7 +2,7 @@
 Public Class W_FirmwareTests
 
     ''' <summary>
-    ''' J9: Alt+Shift+F12 (Preload) programs a HEX file that holds one word in each page: every page,
+    ''' Alt+Shift+F12 (Preload) programs a HEX file that holds one word in each page: every page,
     ''' the preload pages &H9C00-&HA800 too, is written and verified, and the words the file leaves
     ''' out stay &HFF in the radio's flash.
     ''' </summary>

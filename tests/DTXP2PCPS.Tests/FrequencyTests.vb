@@ -6,7 +6,7 @@ Public Class F_FrequencyTests
         Return System.Text.Encoding.ASCII.GetString(Ram(), 136 + 80 * c, 18)
     End Function
 
-    ''' <summary>J12: a frequency typed in a box is put on the nearest step, sent with *09 and shown in the summary.</summary>
+    ''' <summary>A frequency typed in a box is put on the nearest step, sent with *09 and shown in the summary.</summary>
     <Fact>
     Public Sub F1_EnterFrequency_RoundsToStepWritesChannelAndSummary()
         Wait(Submit(App.rtbTXFreq_2, "453.0062"))
@@ -15,7 +15,7 @@ Public Class F_FrequencyTests
         Assert.Contains("TX:   453.006250 MHz", Ui(Function() CStr(App.cmbSelectChan.Items(1))))
     End Sub
 
-    ''' <summary>J12: out of band the program warns; Cancel keeps the old frequency in the box and the radio.</summary>
+    ''' <summary>Out of band the program warns; Cancel keeps the old frequency in the box and the radio.</summary>
     <Fact>
     Public Sub F2_OutOfBand_WarnsAndCancelKeepsOldFrequency()
         Dim r As IAsyncResult = Submit(App.rtbRXFreq_3, "480")
@@ -25,7 +25,7 @@ Public Class F_FrequencyTests
         Assert.Equal("455006250455006250", Channel(2))
     End Sub
 
-    ''' <summary>J12: right-click Copy on one box and Paste on another writes that frequency to the other channel; Delete clears the box.</summary>
+    ''' <summary>Right-click Copy on one box and Paste on another writes that frequency to the other channel; Delete clears the box.</summary>
     <Fact>
     Public Sub F3_CopyPasteDelete_PasteWritesChannel()
         Ui(Sub()

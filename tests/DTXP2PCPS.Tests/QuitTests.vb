@@ -2,7 +2,7 @@
 Public Class Y_QuitTests
 
     ''' <summary>
-    ''' J7: File > Quit with unsaved changes asks first (ProgB4Exit); OK commits them with *04, then
+    ''' File > Quit with unsaved changes asks first (ProgB4Exit); OK commits them with *04, then
     ''' frmNormExit's Cancel keeps the window.
     ''' </summary>
     <Fact>

@@ -2,7 +2,7 @@
 Public Class N_ReadRadioTests
 
     ''' <summary>
-    ''' J10: the Read button resets the radio, reads its model and image, and refills every tab; the
+    ''' The Read button resets the radio, reads its model and image, and refills every tab; the
     ''' radio holds only its first power level, and the level list ends on its placeholder.
     ''' </summary>
     <Fact>
@@ -22,7 +22,7 @@ Public Class N_ReadRadioTests
                                     App.lblModel2.Text, App.lblSN2.Text, App.lblTXFreq_1.Text, CStr(DTXP2_PCPS.Globals.ChangesMade)}))
     End Sub
 
-    ''' <summary>J10, J12: a VHF radio, once read, takes the 3.125/2.5 kHz steps (150.0031 goes to 150.003125, not to 150.000000).</summary>
+    ''' <summary>A VHF radio, once read, takes the 3.125/2.5 kHz steps (150.0031 goes to 150.003125, not to 150.000000).</summary>
     <Fact>
     Public Sub N2_ReadVhfRadio_RoundsToVhfStep()
         StartRadio(vhf:=True)

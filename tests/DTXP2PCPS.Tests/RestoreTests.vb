@@ -17,7 +17,7 @@ Public Class R_RestoreTests
         Return {System.Text.Encoding.ASCII.GetString(e, 136, 9), CStr(e(22)), CStr(BitConverter.ToUInt16(e, 204)), CStr(BitConverter.ToUInt16(e, 210))}
     End Function
 
-    ''' <summary>J17: Full restore writes the file into the radio, power and squelch included, and reads it back.</summary>
+    ''' <summary>Full restore writes the file into the radio, power and squelch included, and reads it back.</summary>
     <Fact>
     Public Sub R1_FullRestore_WritesFileIntoRadioWithPowerAndSquelch()
         StartRadio()
@@ -32,7 +32,7 @@ Public Class R_RestoreTests
         Assert.Equal("453.125000", Ui(Function() App.rtbTXFreq_1.Text))
     End Sub
 
-    ''' <summary>J17: Partial restore writes the file but leaves the radio's power and squelch alone.</summary>
+    ''' <summary>Partial restore writes the file but leaves the radio's power and squelch alone.</summary>
     <Fact>
     Public Sub R2_PartialRestore_LeavesPowerAndSquelch()
         Dim image() As Byte = Eeprom()
@@ -44,7 +44,7 @@ Public Class R_RestoreTests
     End Sub
 
     ''' <summary>
-    ''' J17: Old restore takes a 1024-byte file of an older radio (frequencies as BCD kHz, TX timeout,
+    ''' Old restore takes a 1024-byte file of an older radio (frequencies as BCD kHz, TX timeout,
     ''' TX and RX gain bytes): an RX gain byte of 128 is 16.20 and must reach the radio as 16.20.
     ''' </summary>
     <Fact>

@@ -2,7 +2,7 @@
 Public Class G_Settings1Tests
 
     ''' <summary>
-    ''' J13, from Program Config and Alt+Shift+L with no Read Radio since: option buttons rebuild the
+    ''' From Program Config and Alt+Shift+L with no Read Radio since: option buttons rebuild the
     ''' flag bytes and write them with *02 at 0000, 0001, 0002 and 04A0.
     ''' </summary>
     <Fact>
@@ -17,7 +17,7 @@ Public Class G_Settings1Tests
         Assert.Equal({"True", "True", "Pre"}, Ui(Function() {CStr(App.gbHPF.Enabled), CStr(App.rbHPF250.Checked), App.lblTXPreEmph.Text}))
     End Sub
 
-    ''' <summary>J13: the LED buttons send *41/*42; green power-on turns the red LED off and locks its buttons.</summary>
+    ''' <summary>The LED buttons send *41/*42; green power-on turns the red LED off and locks its buttons.</summary>
     <Fact>
     Public Sub G2_LedButtons_SetLeds()
         Ui(Sub() Click(App.rbRXSynthLock))
@@ -27,7 +27,7 @@ Public Class G_Settings1Tests
         Assert.Equal({True, False}, Ui(Function() {App.rbRdOff.Checked, App.gbRedLed.Enabled}))
     End Sub
 
-    ''' <summary>J13: the TX timeout box writes byte 0016; out of range it warns and keeps the old value; Off writes 0.</summary>
+    ''' <summary>The TX timeout box writes byte 0016; out of range it warns and keeps the old value; Off writes 0.</summary>
     <Fact>
     Public Sub G3_TxTimeout_WritesSecondsOrOff()
         Wait(Submit(App.rtbTXTimeOut, "90"))

@@ -7,7 +7,7 @@ Public Class H_Settings2Tests
         Return m(addr) + 256 * m(addr + 1)
     End Function
 
-    ''' <summary>J14: power, PA gain and audio gains typed in the boxes go to every channel (*47/*17/*18/*43/*15/*10) and move the sliders.</summary>
+    ''' <summary>Power, PA gain and audio gains typed in the boxes go to every channel (*47/*17/*18/*43/*15/*10) and move the sliders.</summary>
     <Fact>
     Public Sub H1_PowerAndGainBoxes_WriteAllChannels()
         Ui(Sub() App.tcMain.SelectedTab = App.tpRXAlignment)
@@ -22,7 +22,7 @@ Public Class H_Settings2Tests
         Assert.Equal({"5.5", "0.125", "3.25"}, Ui(Function() {App.rtbPWRHCh8.Text, App.lblTXGN2.Text, App.lblRXGN2.Text}))
     End Sub
 
-    ''' <summary>J14: the TX gain and PA gain sliders, given the focus as a click gives it, then moved, update box, summary label and radio.</summary>
+    ''' <summary>The TX gain and PA gain sliders, given the focus as a click gives it, then moved, update box, summary label and radio.</summary>
     <Fact>
     Public Sub H2_GainSliders_KeepBoxesAndLabelsInStep()
         Assert.Equal({True, True}, Ui(Function()
@@ -37,7 +37,7 @@ Public Class H_Settings2Tests
         Assert.Equal({&H4000, 1, 72}, {Word(136 + 56), Ram()(136 + 58), Ram()(136 + 64)})
     End Sub
 
-    ''' <summary>J14: squelch boxes send *11/*12; the TX and RX trims send *16 (TX keyed only for the write).</summary>
+    ''' <summary>Squelch boxes send *11/*12; the TX and RX trims send *16 (TX keyed only for the write).</summary>
     <Fact>
     Public Sub H3_SquelchAndTrims_WriteAllChannels()
         Wait(Submit(App.rtbHiSq, "-75.5"))
@@ -51,7 +51,7 @@ Public Class H_Settings2Tests
         Assert.Equal(0, Convert.ToInt32(Mid(DTXP2_PCPS.Globals.Echo, 5, 2), 16) And 8)
     End Sub
 
-    ''' <summary>J14: choosing a tuning channel puts the radio in temporary-channel mode on it (*21, *09); index 8 leaves it (*01).</summary>
+    ''' <summary>Choosing a tuning channel puts the radio in temporary-channel mode on it (*21, *09); index 8 leaves it (*01).</summary>
     <Fact>
     Public Sub H4_TuningChannel_EntersAndLeavesTemporaryMode()
         Dim status As Func(Of Integer) = Function() Ui(Function()

@@ -1,7 +1,7 @@
 <Collection("App")>
 Public Class A_StartTests
 
-    ''' <summary>J1: the program starts to its splash screen.</summary>
+    ''' <summary>The program starts to its splash screen.</summary>
     <Fact>
     Public Sub A1_Start_ShowsSplashWithWelcomeTitleAndCopyright()
         Dim s() As String = Ui(Function() New String() {App.Text, App.lblWelcome.Text, App.lblcpyrt.Text,
@@ -29,7 +29,7 @@ End Class
 <Collection("App")>
 Public Class B_SplashJobTests
 
-    ''' <summary>J2: Programmer Configuration lists the stand-in's port; OK saves it.</summary>
+    ''' <summary>Programmer Configuration lists the stand-in's port; OK saves it.</summary>
     <Fact>
     Public Sub B1_ProgrammerConfiguration_SavesPortAndEnablesProgramConfig()
         Assert.False(Ui(Function() App.cmdProgRadio.Enabled))
@@ -41,7 +41,7 @@ Public Class B_SplashJobTests
         Assert.Equal(3, BitConverter.ToInt32(File.ReadAllBytes(Path.Combine(Settings, "rcps.ini")), 0))
     End Sub
 
-    ''' <summary>J3: Program Config reads the model and writes the lock-detect delay.</summary>
+    ''' <summary>Program Config reads the model and writes the lock-detect delay.</summary>
     <Fact>
     Public Sub B2_ProgramConfig_WritesLockDetectDelay()
         Assert.NotEqual(&HF, Eeprom()(&H24))
@@ -57,7 +57,7 @@ End Class
 Public Class Z_StartArgumentTests
 
     ''' <summary>
-    ''' J3b: started with a port argument, the program saves that port over the one in rcps.ini
+    ''' Started with a port argument, the program saves that port over the one in rcps.ini
     ''' (here COM 4) and programs the radio on it.
     ''' </summary>
     <Fact>

@@ -1,7 +1,7 @@
 <Collection("App")>
 Public Class E_TerminalTests
 
-    ''' <summary>J11: Radio > Terminal Mode sends typed commands and shows the replies, then toggles back.</summary>
+    ''' <summary>Radio > Terminal Mode sends typed commands and shows the replies, then toggles back.</summary>
     <Fact>
     Public Sub E1_TerminalMode_SendsTypedCommandAndShowsReply()
         Ui(Sub() Click(App.TerminalModeToolStripMenuItem))
