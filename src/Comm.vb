@@ -1,7 +1,7 @@
 Imports System.Threading
 
 Module Comm
-    Public Function InBuftoRadioData(ByRef RadioData As DTXP2_PCPS.Structures.t_Radio, _
+    Public Function InBuftoRadioData(ByRef RadioData As Structures.t_Radio, _
                               ByRef inbuf() As Byte) As Boolean
         ' Any failing statement below is skipped and parsing carries on with the next one. A short
         ' or bad buffer therefore leaves some fields at their old values, and the function still
@@ -10,7 +10,7 @@ Module Comm
         Dim i, j As Integer
         Dim x As Integer
         Dim twobytes As Integer
-        Dim InBufPk6 As Byte
+        Dim SwEnableByte As Byte
         Dim NoErrors As Boolean = True
         EEFlag1_0 = inbuf(0)
         ' Each flag is one bit of EEPROM byte 0. The Booleans are not written back:
@@ -39,31 +39,31 @@ Module Comm
         TX_DC_Coup = IIf((EEFlag2_0 And &H4) <> 0, False, True)
         TempShutDnDis = IIf((EEFlag2_0 And &H8) <> 0, False, True)
         EEFlag2_1 = inbuf(3)
-        RedLedCntl = inbuf(4)
-        GreenLedCntl = inbuf(6)
+        RedLedCntl = inbuf(ROMRedLedCntl)
+        GreenLedCntl = inbuf(ROMGreenLedCntl)
 
         ' Write RxOFFSET to RadioData
         If inbuf(11) And &H80 Then
-            twobytes = inbuf(11) * 256 + inbuf(10)
+            twobytes = inbuf(11) * 256 + inbuf(ROMRX_Offset)
             ' The pair at 10 (low) and 11 (high) is a signed 16-bit two's-complement value. Bytes
             ' FE, FF give the raw value 65534, and this step turns it into (1 + 1) * -1 = -2.
             ' Without it the offset would read as 65534.
             twobytes = (((twobytes Xor &HFFFF) + 1) * -1)
         Else
-            twobytes = inbuf(11) * 256 + inbuf(10)
+            twobytes = inbuf(11) * 256 + inbuf(ROMRX_Offset)
         End If
         RX_Offset = twobytes
         ' Write TX_OFFSET to RadioData
         If inbuf(1177) And &H80 Then
             ' The TX offset uses the same signed little-endian format, with the low byte at 1176
             ' and the high byte at 1177.
-            twobytes = inbuf(1177) * 256 + inbuf(1176)
+            twobytes = inbuf(1177) * 256 + inbuf(ROMTX_Offset)
             twobytes = (((twobytes Xor &HFFFF) + 1) * -1)
         Else
-            twobytes = inbuf(1177) * 256 + inbuf(1176)
+            twobytes = inbuf(1177) * 256 + inbuf(ROMTX_Offset)
         End If
         TX_Offset = twobytes
-        TX_TimeOut = inbuf(22)
+        TX_TimeOut = inbuf(EETXTOUT)
 
         ' Write FreqLowLim to RadioData
         On Error GoTo L0
@@ -71,9 +71,9 @@ Module Comm
         ' text from the three band characters plus "000000", then resumes. Each limit is a
         ' little-endian 32-bit value: bytes 40 42 0F 00 give 64 + 66 * 256 + 15 * 65536 = 1000000.
         ' The 2 ^ n terms are Double, so the sum does not overflow Integer.
-        RadioData.ReadOnlys.FREQLOWLIM = (inbuf(27) * 2 ^ 24) + (inbuf(26) * 2 ^ 16) + (inbuf(25) * 2 ^ 8) + inbuf(24)
+        RadioData.ReadOnlys.FREQLOWLIM = (inbuf(27) * 2 ^ 24) + (inbuf(26) * 2 ^ 16) + (inbuf(25) * 2 ^ 8) + inbuf(EEFREQLOW)
         ' Write FreqHiLim to RadioData
-        RadioData.ReadOnlys.FREQHILIM = (inbuf(31) * 2 ^ 24) + (inbuf(30) * 2 ^ 16) + (inbuf(29) * 2 ^ 8) + inbuf(28)
+        RadioData.ReadOnlys.FREQHILIM = (inbuf(31) * 2 ^ 24) + (inbuf(30) * 2 ^ 16) + (inbuf(29) * 2 ^ 8) + inbuf(EEFREQHI)
         ' Write RadFrqL to RadioData
         RadioData.ReadOnlys.RADFRQL = _
               Chr(inbuf(44)) & Chr(inbuf(45)) & Chr(inbuf(46))
@@ -87,17 +87,17 @@ Module Comm
         ' Write AB_ALL, AB_ALH, AD_ALL, and AD_HLH
         On Error GoTo L1
         ' From here to the end of the parse, failed statements are skipped again.
-        currAlignmentData.ABALL = inbuf(54)
+        currAlignmentData.ABALL = inbuf(EE_ABAL)
         currAlignmentData.ABALH = inbuf(58)
         ' Deviation is a 10-bit field held as three times the value. The low two bits of byte 61
         ' are the high part and byte 60 is the low part. Bytes 2C, 01 give 300, which reads as
         ' 100. RadioDataToOutbuf multiplies by 3 again, so only stored values that are multiples
         ' of 3 come back unchanged.
-        currAlignmentData.ADEVL(0) = CInt(((inbuf(61) And &H3) * 256 + inbuf(60)) / 3)
+        currAlignmentData.ADEVL(0) = CInt(((inbuf(61) And &H3) * 256 + inbuf(EE_ADEV)) / 3)
         currAlignmentData.ADEVH(0) = CInt(((inbuf(65) And &H3) * 256 + inbuf(64)) / 3)
-        currAlignmentData.COMNLOPWR(0) = inbuf(1130)
+        currAlignmentData.COMNLOPWR(0) = inbuf(Ram_COMNLOPWR)
         currAlignmentData.COMNLOPWR(1) = inbuf(1131)
-        currAlignmentData.COMNHIPWR(0) = inbuf(1132)
+        currAlignmentData.COMNHIPWR(0) = inbuf(Ram_COMNHIPWR)
         currAlignmentData.COMNHIPWR(1) = inbuf(1133)
         RadioData.ReadOnlys.SERIALN = ""
         ' The serial number is bytes 84 to 87 as eight hex digits, in memory order.
@@ -107,7 +107,7 @@ Module Comm
         ' Eight channel records of 80 bytes start at 136, so channel i begins at 136 + 80 * i and
         ' channel 7 ends at 775. Offsets 18 to 47 of each record are not decoded here. They reach
         ' the radio again only through the copy of inBuf in RadioDataToOutbuf.
-        Dim BaseAddy As Integer = 136
+        Dim BaseAddy As Integer = EEChanStart
         Dim ChanBase As Integer
         For i = 0 To 7
             ChanBase = i * 80 + BaseAddy
@@ -119,45 +119,45 @@ Module Comm
             For j = 9 To 17
                 RadioData.ChanStruct(i, j) = inbuf(ChanBase + j)
             Next
-            currAlignmentData.TX_FR_REF(i, 0) = inbuf(ChanBase + 48)
+            currAlignmentData.TX_FR_REF(i, 0) = inbuf(ChanBase + EE_TXFreqTrimOffset)
             currAlignmentData.TX_FR_REF(i, 1) = inbuf(ChanBase + 49)
-            currAlignmentData.RX_FR_REF(i, 0) = inbuf(ChanBase + 50)
+            currAlignmentData.RX_FR_REF(i, 0) = inbuf(ChanBase + EE_RXFreqTrimOffset)
             currAlignmentData.RX_FR_REF(i, 1) = inbuf(ChanBase + 51)
-            currAlignmentData.MODBAL(i, 0) = inbuf(ChanBase + 52)
+            currAlignmentData.MODBAL(i, 0) = inbuf(ChanBase + EE_ModBalOffset)
             currAlignmentData.CustMODBAL(i) = inbuf(ChanBase + 53)
-            currAlignmentData.DEVIATION(i, 0) = CInt(((inbuf(ChanBase + 55) And &H3) * 256 + inbuf(ChanBase + 54)) / 3)
+            currAlignmentData.DEVIATION(i, 0) = CInt(((inbuf(ChanBase + 55) And &H3) * 256 + inbuf(ChanBase + EE_DeviationOffset)) / 3)
             ' CustDEV keeps the upper six bits of byte 55; the lower two bits belong to the
             ' deviation value above.
             currAlignmentData.CustDEV(i) = inbuf(ChanBase + 55) And &HFC
-            currAlignmentData.AuxInGNArray(i, 0) = inbuf(ChanBase + 56)
+            currAlignmentData.AuxInGNArray(i, 0) = inbuf(ChanBase + EE_AuxInGainOffset)
             currAlignmentData.AuxInGNArray(i, 1) = inbuf(ChanBase + 57)
             currAlignmentData.AuxInGNArray(i, 2) = inbuf(ChanBase + 58)
             currAlignmentData.AuxInGNArray(i, 3) = inbuf(ChanBase + 59)
-            currAlignmentData.AuxOutGNArray(i, 0) = inbuf(ChanBase + 60)
+            currAlignmentData.AuxOutGNArray(i, 0) = inbuf(ChanBase + EE_AuxOutGainOffset)
             currAlignmentData.AuxOutGNArray(i, 1) = inbuf(ChanBase + 61)
             currAlignmentData.AuxOutGNArray(i, 2) = inbuf(ChanBase + 62)
             currAlignmentData.AuxOutGNArray(i, 3) = inbuf(ChanBase + 63)
-            currAlignmentData.AudPAGNArray(i, 0) = inbuf(ChanBase + 64)
+            currAlignmentData.AudPAGNArray(i, 0) = inbuf(ChanBase + EE_AfPaGainOffset)
             currAlignmentData.AudPAGNArray(i, 1) = inbuf(ChanBase + 65)
-            currAlignmentData.PWRL(i, 0) = inbuf(ChanBase + 66)
+            currAlignmentData.PWRL(i, 0) = inbuf(ChanBase + EE_PowLowOffset)
             currAlignmentData.PWRL(i, 1) = inbuf(ChanBase + 67)
-            currAlignmentData.PWRH(i, 0) = inbuf(ChanBase + 68)
+            currAlignmentData.PWRH(i, 0) = inbuf(ChanBase + EE_PowHiOffset)
             currAlignmentData.PWRH(i, 1) = inbuf(ChanBase + 69)
-            currAlignmentData.PowILow(i, 0) = inbuf(ChanBase + 70)
+            currAlignmentData.PowILow(i, 0) = inbuf(ChanBase + EE_PowILowOffset)
             currAlignmentData.PowILow(i, 1) = inbuf(ChanBase + 71)
-            currAlignmentData.PowIHi(i, 0) = inbuf(ChanBase + 72)
+            currAlignmentData.PowIHi(i, 0) = inbuf(ChanBase + EE_PowIHiOffset)
             currAlignmentData.PowIHi(i, 1) = inbuf(ChanBase + 73)
             ' The off-set sits at offsets 76-77 and the on-set at 74-75. RadioDataToOutbuf uses
             ' the same offsets.
-            currAlignmentData.CarDetOffSet(i, 0) = inbuf(ChanBase + 76)
+            currAlignmentData.CarDetOffSet(i, 0) = inbuf(ChanBase + EE_CarDetOffOffset)
             currAlignmentData.CarDetOffSet(i, 1) = inbuf(ChanBase + 77)
-            currAlignmentData.CarDetOnSet(i, 0) = inbuf(ChanBase + 74)
+            currAlignmentData.CarDetOnSet(i, 0) = inbuf(ChanBase + EE_CarDetOnOffset)
             currAlignmentData.CarDetOnSet(i, 1) = inbuf(ChanBase + 75)
-            currAlignmentData.ChanBandWidth(i, 0) = inbuf(ChanBase + 78)
+            currAlignmentData.ChanBandWidth(i, 0) = inbuf(ChanBase + EE_ChanBandWidthOffset)
             currAlignmentData.ChanBandWidth(i, 1) = inbuf(ChanBase + 79)
         Next
         StoredPW = ""
-        For x = 296 To 306
+        For x = Ram_Password To 306
             inbuf(x) = Asc("0")
             If inbuf(x) <> &HFF Then
                 StoredPW += Chr(inbuf(x))
@@ -166,11 +166,11 @@ Module Comm
         ' Read and Write Power Table
         StoredPW = ""
         Array.Clear(PwrTblPwrLvl, 0, 13)
-        PwrTblPwrLvl(0) = (inbuf(1019) * 256 + inbuf(1018))
+        PwrTblPwrLvl(0) = (inbuf(1019) * 256 + inbuf(EE_PwrTblPwrLvl))
         For i = 1 To 12
             ' Power level entry i is a little-endian word at 1018 + 2 * i, so entry 12 uses bytes
             ' 1042 and 1043.
-            ChanBase = 1018 + i * 2
+            ChanBase = EE_PwrTblPwrLvl + i * 2
             twobytes = inbuf(ChanBase + 1) * 256 + inbuf(ChanBase)
             ' if there is a value stored in the power level array then use it
             ' otherwise use the value from the originally defined array
@@ -181,7 +181,7 @@ Module Comm
         Array.Clear(PwrTblPot, 0, 70)
         ' There are five rows of 13 pot bytes at 1044 + 13 * i, ending at 1108.
         For i = 0 To 4
-            ChanBase = 1044 + i * 13
+            ChanBase = EE_PwrTblPot + i * 13
             For j = 0 To 12
                 PwrTblPot(i, j) = inbuf(ChanBase + j)
             Next j
@@ -190,19 +190,19 @@ Module Comm
         ' There are five little-endian 32-bit frequencies at 1110 + 4 * i. They end at 1129, just
         ' before the common power bytes at 1130.
         For i = 0 To 4
-            ChanBase = 1110 + i * 4
+            ChanBase = EE_PwrTblFreq + i * 4
             PwrTblFreq(i) = inbuf(ChanBase + 3) * 2 ^ 24 _
                                       + inbuf(ChanBase + 2) * 2 ^ 16 _
                                       + inbuf(ChanBase + 1) * 2 ^ 8 _
                                       + inbuf(ChanBase + 0)
         Next i
         ' Read in the Hi and Low Calibration pot values
-        CD_CAL_LOW = inbuf(1167) * 256 + inbuf(1166)
-        CD_CAL_HI = inbuf(1171) * 256 + inbuf(1170)
+        CD_CAL_LOW = inbuf(1167) * 256 + inbuf(Ram_CD_CAL_LOW)
+        CD_CAL_HI = inbuf(1171) * 256 + inbuf(Ram_CD_CAL_HI)
         ' Read Software Enable bytes
-        InBufPk6 = inbuf(1184)
+        SwEnableByte = inbuf(EE_SQwPwrSvr_En)
         ' Only bit 0 of byte 1184 is read, but RadioDataToOutbuf writes the whole byte as 0 or 1.
-        SQwPwrSvr_En = IIf((InBufPk6 And &H1) <> 0, True, False)
+        SQwPwrSvr_En = IIf((SwEnableByte And &H1) <> 0, True, False)
 
         ' This is the normal exit; the labels below run only after an error.
         Return NoErrors
@@ -224,19 +224,17 @@ L0:
         Resume Next
 L1:
         Resume Next
-        Return NoErrors
     End Function
 
     'Assigns data from the inbuf to the main data structure
     'Then also assigns data from when item for whatever reason was not changed
     'Copies only the data needed for the radio type from inbuf to outbuf
-    Public Function InBuftoRadioDataOld(ByRef RadioData As DTXP2_PCPS.Structures.t_Radio, _
+    Public Function InBuftoRadioDataOld(ByRef RadioData As Structures.t_Radio, _
                                     ByRef inbuf() As Byte) As Boolean
         ' This decodes the older 1024-byte layout, with three-byte channel frequencies and flags
         ' in bytes 0, 1, 2 and 17. It has no error handler, so a bad byte raises an exception to
         ' the caller.
         Dim i, j As Integer
-        Dim NoErrors As Boolean = True
         EEFlag1_0 = inbuf(0)
         RNET_Enabled = IIf((EEFlag1_0 And &H1) <> 0, True, False)
         ' This is REALLY CSN_HiLo_Power but CSN_HiLo_Power sums to 2 so it is &H4
@@ -276,13 +274,13 @@ L1:
         currAlignmentData.ABALH = inbuf(56)
 
         RadioData.ReadOnlys.SERIALN = ""
-        For j = 39 To 43
+        For j = SNUM To 43
             RadioData.ReadOnlys.SERIALN += formattedHex(inbuf(j), 2)
         Next j
         ' Set pointer to default value
         Dim PagePtr As Integer
         ' Write to Channels 0 - 9 for seconds five bytes
-        PagePtr = 86
+        PagePtr = TxFreqArray
         Dim ChanBase As Integer
         ' There are nine channels of three bytes each: TX at 86 and RX at 158. The RX bytes are
         ' kept in ChanStruct offsets 9 to 11.
@@ -292,47 +290,47 @@ L1:
                 RadioData.ChanStruct(i, j) = inbuf(ChanBase + j)
             Next
         Next
-        PagePtr = 158
+        PagePtr = RxFreqArray
         For i = 0 To 8
             ChanBase = i * 3 + PagePtr
             For j = 9 To 11
                 RadioData.ChanStruct(i, j) = inbuf(ChanBase + j - 9)
             Next
         Next
-        TX_TimeOut = inbuf(326)
+        TX_TimeOut = inbuf(EETXTOUTArray)
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
-        PagePtr = 270
+        PagePtr = EE_TXGain
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
-        PagePtr = 278
-        For i = 0 To 7
-            ChanBase = i * 3 + PagePtr
-        Next
-
-        PagePtr = 286
-        For i = 0 To 7
-            ChanBase = i * 3 + PagePtr
-        Next
-        PagePtr = 294
-        For i = 0 To 7
-            ChanBase = i * 3 + PagePtr
-        Next
-        PagePtr = 302
+        PagePtr = EE_RXGain
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
 
-        PagePtr = 310
+        PagePtr = EE_AudioPAGain
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
-        PagePtr = 318
+        PagePtr = EE_HiPower
+        For i = 0 To 7
+            ChanBase = i * 3 + PagePtr
+        Next
+        PagePtr = EE_LowPower
+        For i = 0 To 7
+            ChanBase = i * 3 + PagePtr
+        Next
+
+        PagePtr = EE_LowSqSet
+        For i = 0 To 7
+            ChanBase = i * 3 + PagePtr
+        Next
+        PagePtr = EE_UpSqSet
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
@@ -343,7 +341,7 @@ L1:
 
     ' Loops through inbuffer and writes data to current channels
     ' Also writes other data from the datastructure to the output buffer
-    Public Function RadioDataToOutbuf(ByVal RadioData As DTXP2_PCPS.Structures.t_Radio, _
+    Public Function RadioDataToOutbuf(ByVal RadioData As Structures.t_Radio, _
                                       ByVal RadioType As Byte, _
                                       ByVal ModelName As String, _
                                       ByVal fwrev As Single, _
@@ -352,30 +350,30 @@ L1:
         ' 6145 entries. Any byte not assigned below, including 3, 10-11 and 1176-1177, goes back
         ' to the radio as it was read.
         Dim i, j As Integer
-        For i = 0 To 6144
+        For i = START_OF_DATA To END_OF_DATA
             outBuf(i) = inBuf(i)
         Next i
         outBuf(0) = EEFlag1_0
         outBuf(1) = EEFlag1_1
         outBuf(2) = EEFlag2_0
-        outBuf(4) = RedLedCntl
-        outBuf(6) = GreenLedCntl
-        outBuf(22) = TX_TimeOut
+        outBuf(ROMRedLedCntl) = RedLedCntl
+        outBuf(ROMGreenLedCntl) = GreenLedCntl
+        outBuf(EETXTOUT) = TX_TimeOut
 
-        outBuf(54) = currAlignmentData.ABALL
+        outBuf(EE_ABAL) = currAlignmentData.ABALL
         outBuf(58) = currAlignmentData.ABALH
 
         ' This is the inverse of the read in InBuftoRadioData: 100 becomes 300, written as 2C at
         ' 60 and 01 at 61. The whole of byte 61 is replaced, so its upper six bits become 0 for
         ' any value up to 341.
-        outBuf(60) = (currAlignmentData.ADEVL(0) * 3) Mod 256
+        outBuf(EE_ADEV) = (currAlignmentData.ADEVL(0) * 3) Mod 256
         outBuf(61) = (currAlignmentData.ADEVL(0) * 3) \ 256
         outBuf(64) = (currAlignmentData.ADEVH(0) * 3) Mod 256
         outBuf(65) = (currAlignmentData.ADEVH(0) * 3) \ 256
 
         ' For Channels
 
-        Dim BaseAddy As Integer = 136
+        Dim BaseAddy As Integer = EEChanStart
         Dim ChanBase As Integer
         For i = 0 To 7
             ChanBase = i * 80 + BaseAddy
@@ -385,13 +383,13 @@ L1:
             For j = 9 To 17
                 outBuf(ChanBase + j) = RadioData.ChanStruct(i, j)
             Next
-            outBuf(ChanBase + 48) = currAlignmentData.TX_FR_REF(i, 0)
+            outBuf(ChanBase + EE_TXFreqTrimOffset) = currAlignmentData.TX_FR_REF(i, 0)
             outBuf(ChanBase + 49) = currAlignmentData.TX_FR_REF(i, 1)
-            outBuf(ChanBase + 50) = currAlignmentData.RX_FR_REF(i, 0)
+            outBuf(ChanBase + EE_RXFreqTrimOffset) = currAlignmentData.RX_FR_REF(i, 0)
             outBuf(ChanBase + 51) = currAlignmentData.RX_FR_REF(i, 1)
-            outBuf(ChanBase + 52) = currAlignmentData.MODBAL(i, 0)
+            outBuf(ChanBase + EE_ModBalOffset) = currAlignmentData.MODBAL(i, 0)
             outBuf(ChanBase + 53) = currAlignmentData.CustMODBAL(i)
-            outBuf(ChanBase + 54) = (currAlignmentData.DEVIATION(i, 0) * 3) Mod 256
+            outBuf(ChanBase + EE_DeviationOffset) = (currAlignmentData.DEVIATION(i, 0) * 3) Mod 256
             outBuf(ChanBase + 55) = (currAlignmentData.DEVIATION(i, 0) * 3) \ 256
             ' Any nonzero CustDEV is written only as bit 7 of byte 55, on top of the two deviation
             ' bits.
@@ -399,40 +397,40 @@ L1:
                 outBuf(ChanBase + 55) = outBuf(ChanBase + 55) Or &H80
             End If
 
-            outBuf(ChanBase + 56) = currAlignmentData.AuxInGNArray(i, 0)
+            outBuf(ChanBase + EE_AuxInGainOffset) = currAlignmentData.AuxInGNArray(i, 0)
             outBuf(ChanBase + 57) = currAlignmentData.AuxInGNArray(i, 1)
             outBuf(ChanBase + 58) = currAlignmentData.AuxInGNArray(i, 2)
             outBuf(ChanBase + 59) = currAlignmentData.AuxInGNArray(i, 3)
-            outBuf(ChanBase + 60) = currAlignmentData.AuxOutGNArray(i, 0)
+            outBuf(ChanBase + EE_AuxOutGainOffset) = currAlignmentData.AuxOutGNArray(i, 0)
             outBuf(ChanBase + 61) = currAlignmentData.AuxOutGNArray(i, 1)
             outBuf(ChanBase + 62) = currAlignmentData.AuxOutGNArray(i, 2)
             outBuf(ChanBase + 63) = currAlignmentData.AuxOutGNArray(i, 3)
-            outBuf(ChanBase + 64) = currAlignmentData.AudPAGNArray(i, 0)
+            outBuf(ChanBase + EE_AfPaGainOffset) = currAlignmentData.AudPAGNArray(i, 0)
             outBuf(ChanBase + 65) = currAlignmentData.AudPAGNArray(i, 1)
-            outBuf(ChanBase + 66) = currAlignmentData.PWRL(i, 0)
+            outBuf(ChanBase + EE_PowLowOffset) = currAlignmentData.PWRL(i, 0)
             outBuf(ChanBase + 67) = currAlignmentData.PWRL(i, 1)
-            outBuf(ChanBase + 68) = currAlignmentData.PWRH(i, 0)
+            outBuf(ChanBase + EE_PowHiOffset) = currAlignmentData.PWRH(i, 0)
             outBuf(ChanBase + 69) = currAlignmentData.PWRH(i, 1)
-            outBuf(ChanBase + 70) = currAlignmentData.PowILow(i, 0)
+            outBuf(ChanBase + EE_PowILowOffset) = currAlignmentData.PowILow(i, 0)
             outBuf(ChanBase + 71) = currAlignmentData.PowILow(i, 1)
-            outBuf(ChanBase + 72) = currAlignmentData.PowIHi(i, 0)
+            outBuf(ChanBase + EE_PowIHiOffset) = currAlignmentData.PowIHi(i, 0)
             outBuf(ChanBase + 73) = currAlignmentData.PowIHi(i, 1)
-            outBuf(ChanBase + 76) = currAlignmentData.CarDetOffSet(i, 0)
+            outBuf(ChanBase + EE_CarDetOffOffset) = currAlignmentData.CarDetOffSet(i, 0)
             outBuf(ChanBase + 77) = currAlignmentData.CarDetOffSet(i, 1)
-            outBuf(ChanBase + 74) = currAlignmentData.CarDetOnSet(i, 0)
+            outBuf(ChanBase + EE_CarDetOnOffset) = currAlignmentData.CarDetOnSet(i, 0)
             outBuf(ChanBase + 75) = currAlignmentData.CarDetOnSet(i, 1)
-            outBuf(ChanBase + 78) = currAlignmentData.ChanBandWidth(i, 0)
+            outBuf(ChanBase + EE_ChanBandWidthOffset) = currAlignmentData.ChanBandWidth(i, 0)
             outBuf(ChanBase + 79) = currAlignmentData.ChanBandWidth(i, 1)
         Next
-        outBuf(1130) = currAlignmentData.COMNLOPWR(0)
+        outBuf(Ram_COMNLOPWR) = currAlignmentData.COMNLOPWR(0)
         outBuf(1131) = currAlignmentData.COMNLOPWR(1)
-        outBuf(1132) = currAlignmentData.COMNHIPWR(0)
+        outBuf(Ram_COMNHIPWR) = currAlignmentData.COMNHIPWR(0)
         outBuf(1133) = currAlignmentData.COMNHIPWR(1)
         ' Byte 1184 is replaced as a whole, so every bit other than bit 0 is cleared.
         If SQwPwrSvr_En Then
-            outBuf(1184) = 1
+            outBuf(EE_SQwPwrSvr_En) = 1
         Else
-            outBuf(1184) = 0
+            outBuf(EE_SQwPwrSvr_En) = 0
         End If
 
         Return True
@@ -441,7 +439,7 @@ L1:
     ''' This writes the older 1024-byte layout. It copies inBuf 0 to 1023 first, so unassigned bytes
     ''' keep their read values.
     ''' </summary>
-    Public Function RadioDataToOutbufOld(ByVal RadioData As DTXP2_PCPS.Structures.t_Radio, _
+    Public Function RadioDataToOutbufOld(ByVal RadioData As Structures.t_Radio, _
                                       ByVal RadioType As Byte, _
                                       ByVal ModelName As String, _
                                       ByVal fwrev As Single, _
@@ -461,21 +459,21 @@ L1:
         Dim PagePtr As Integer
         Dim ChanBase As Integer
         ' to Channels 0 - 9 for seconds five bytes
-        PagePtr = 86
+        PagePtr = TxFreqArray
         For i = 0 To 8
             ChanBase = i * 3 + PagePtr
             For j = 0 To 2
                 outBuf(ChanBase + j) = RadioData.ChanStruct(i, j)
             Next
         Next
-        PagePtr = 158
+        PagePtr = RxFreqArray
         For i = 0 To 8
             ChanBase = i * 3 + PagePtr
             For j = 9 To 11
                 outBuf(ChanBase + j - 9) = RadioData.ChanStruct(i, j)
             Next
         Next
-        outBuf(326) = TX_TimeOut
+        outBuf(EETXTOUTArray) = TX_TimeOut
 
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
@@ -483,39 +481,39 @@ L1:
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
         Next
-        PagePtr = 270
+        PagePtr = EE_TXGain
         ' The older tables hold one byte per channel at PagePtr + i, eight bytes apart. Only index
         ' 0 of each alignment array is used, except index 2 for AudPAGNArray.
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.AuxInGNArray(i, 0)
         Next
-        PagePtr = 278
+        PagePtr = EE_RXGain
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.AuxOutGNArray(i, 0)
         Next
-        PagePtr = 286
+        PagePtr = EE_AudioPAGain
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.AudPAGNArray(i, 2)
         Next
-        PagePtr = 294
+        PagePtr = EE_HiPower
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.PWRH(i, 0)
         Next
-        PagePtr = 302
+        PagePtr = EE_LowPower
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.PWRL(i, 0)
         Next
-        PagePtr = 310
+        PagePtr = EE_LowSqSet
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.CarDetOffSet(i, 0)
         Next
-        PagePtr = 318
+        PagePtr = EE_UpSqSet
         For i = 0 To 7
             ChanBase = i * 3 + PagePtr
             outBuf(i + PagePtr) = currAlignmentData.CarDetOnSet(i, 0)
@@ -542,7 +540,7 @@ L1:
             currAlignmentData.AuxInGNArray(0, 2) = Val(Mid(frmMain.lblTXGN2.Text, 1, InStr(frmMain.lblTXGN2.Text, ".") - 1))
             tempvar = Int(Val(frmMain.lblTXGN2.Text - currAlignmentData.AuxInGNArray(0, 2)) * &H8000I)
             currAlignmentData.AuxInGNArray(0, 1) = Int(tempvar / 256)
-            currAlignmentData.AuxInGNArray(0, 0) = Int(tempvar And &HFF)
+            currAlignmentData.AuxInGNArray(0, 0) = tempvar And &HFF
         Else
             currAlignmentData.AuxInGNArray(0, 2) = Val(frmMain.lblTXGN2.Text)
             currAlignmentData.AuxInGNArray(0, 1) = 0
@@ -560,7 +558,7 @@ L1:
             currAlignmentData.AuxOutGNArray(0, 2) = Val(Mid(frmMain.rtbRXGN.Text, 1, InStr(frmMain.rtbRXGN.Text, ".") - 1))
             tempvar = Int(Val(frmMain.rtbRXGN.Text - currAlignmentData.AuxOutGNArray(0, 2)) * &H8000I)
             currAlignmentData.AuxOutGNArray(0, 1) = Int(tempvar / 256)
-            currAlignmentData.AuxOutGNArray(0, 0) = Int(tempvar And &HFF)
+            currAlignmentData.AuxOutGNArray(0, 0) = tempvar And &HFF
         Else
             currAlignmentData.AuxOutGNArray(0, 2) = Val(frmMain.rtbRXGN.Text)
             currAlignmentData.AuxOutGNArray(0, 1) = 0
@@ -577,17 +575,17 @@ L1:
         If fwrev < 1 Then
             tempvar = CSng(frmMain.rtbHiSq.Text)
             currAlignmentData.CarDetOnSet(0, 1) = Int(tempvar / 256) And &HFF
-            currAlignmentData.CarDetOnSet(0, 0) = Int(tempvar And &HFF)
+            currAlignmentData.CarDetOnSet(0, 0) = tempvar And &HFF
             tempvar = CSng(frmMain.rtbLoSqSet.Text)
             currAlignmentData.CarDetOffSet(0, 1) = Int(tempvar / 256) And &HFF
-            currAlignmentData.CarDetOffSet(0, 0) = Int(tempvar And &HFF)
+            currAlignmentData.CarDetOffSet(0, 0) = tempvar And &HFF
         Else
             tempvar = CSng(frmMain.rtbHiSq.Text * 10)
             currAlignmentData.CarDetOnSet(0, 1) = Int(tempvar / 256) And &HFF
-            currAlignmentData.CarDetOnSet(0, 0) = Int(tempvar And &HFF)
+            currAlignmentData.CarDetOnSet(0, 0) = tempvar And &HFF
             tempvar = CSng(frmMain.rtbLoSqSet.Text * 10)
             currAlignmentData.CarDetOffSet(0, 1) = Int(tempvar / 256) And &HFF
-            currAlignmentData.CarDetOffSet(0, 0) = Int(tempvar And &HFF)
+            currAlignmentData.CarDetOffSet(0, 0) = tempvar And &HFF
         End If
         For i = 1 To 7
             currAlignmentData.CarDetOnSet(i, 2) = currAlignmentData.CarDetOnSet(0, 2)
@@ -608,14 +606,14 @@ L1:
         ' temp is an Integer, so the product is rounded on assignment. 155.5 MHz gives 305.5 * 15
         ' = 4582.5, stored as 4582 (bytes 11 E6).
         currAlignmentData.TX_FR_REF(0, 1) = Int(temp / 256) And &HFF
-        currAlignmentData.TX_FR_REF(0, 0) = Int(temp) And &HFF
+        currAlignmentData.TX_FR_REF(0, 0) = temp And &HFF
         For i = 1 To 7
             currAlignmentData.TX_FR_REF(i, 1) = currAlignmentData.TX_FR_REF(0, 1)
             currAlignmentData.TX_FR_REF(i, 0) = currAlignmentData.TX_FR_REF(0, 0)
         Next
         temp = (CDbl(frmMain.rtbRXFreq.Text) + 150) * 15
         currAlignmentData.RX_FR_REF(0, 1) = Int(temp / 256) And &HFF
-        currAlignmentData.RX_FR_REF(0, 0) = Int(temp) And &HFF
+        currAlignmentData.RX_FR_REF(0, 0) = temp And &HFF
         For i = 1 To 7
             currAlignmentData.RX_FR_REF(i, 1) = currAlignmentData.RX_FR_REF(0, 1)
             currAlignmentData.RX_FR_REF(i, 0) = currAlignmentData.RX_FR_REF(0, 0)
@@ -680,94 +678,94 @@ L1:
             ' example, 5 gives 500: high byte 1, low byte F4.
             temp = 100 * Val(frmMain.rtbPWRLCh1.Text)
             currAlignmentData.PWRL(0, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(0, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(0, 0) = temp And &HFF
         End If
         If FreqCh(1, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh2.Text)
             currAlignmentData.PWRL(1, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(1, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(1, 0) = temp And &HFF
         End If
         If FreqCh(2, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh3.Text)
             currAlignmentData.PWRL(2, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(2, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(2, 0) = temp And &HFF
         End If
         If FreqCh(3, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh4.Text)
             currAlignmentData.PWRL(3, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(3, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(3, 0) = temp And &HFF
         End If
         If FreqCh(4, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh5.Text)
             currAlignmentData.PWRL(4, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(4, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(4, 0) = temp And &HFF
         End If
         If FreqCh(5, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh6.Text)
             currAlignmentData.PWRL(5, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(5, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(5, 0) = temp And &HFF
         End If
         If FreqCh(6, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh7.Text)
             currAlignmentData.PWRL(6, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(6, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(6, 0) = temp And &HFF
         End If
         If FreqCh(7, 0) Then
             temp = 100 * Val(frmMain.rtbPWRLCh8.Text)
             currAlignmentData.PWRL(7, 1) = Int(temp / 256)
-            currAlignmentData.PWRL(7, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRL(7, 0) = temp And &HFF
         End If
 
         ' The common low and high power values use the same scaling and are taken whatever the
         ' channel settings are.
         temp = 100 * Val(frmMain.rtbCOMNLOPWR.Text)
         currAlignmentData.COMNLOPWR(1) = Int(temp / 256)
-        currAlignmentData.COMNLOPWR(0) = Int(temp) And &HFF
+        currAlignmentData.COMNLOPWR(0) = temp And &HFF
 
         If FreqCh(0, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh1.Text)
             currAlignmentData.PWRH(0, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(0, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(0, 0) = temp And &HFF
         End If
         If FreqCh(1, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh2.Text)
             currAlignmentData.PWRH(1, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(1, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(1, 0) = temp And &HFF
         End If
         If FreqCh(2, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh3.Text)
             currAlignmentData.PWRH(2, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(2, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(2, 0) = temp And &HFF
         End If
         If FreqCh(3, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh4.Text)
             currAlignmentData.PWRH(3, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(3, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(3, 0) = temp And &HFF
         End If
         If FreqCh(4, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh5.Text)
             currAlignmentData.PWRH(4, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(4, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(4, 0) = temp And &HFF
         End If
         If FreqCh(5, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh6.Text)
             currAlignmentData.PWRH(5, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(5, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(5, 0) = temp And &HFF
         End If
         If FreqCh(6, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh7.Text)
             currAlignmentData.PWRH(6, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(6, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(6, 0) = temp And &HFF
         End If
         If FreqCh(7, 0) Then
             temp = 100 * Val(frmMain.rtbPWRHCh8.Text)
             currAlignmentData.PWRH(7, 1) = Int(temp / 256)
-            currAlignmentData.PWRH(7, 0) = Int(temp) And &HFF
+            currAlignmentData.PWRH(7, 0) = temp And &HFF
         End If
 
         temp = 100 * Val(frmMain.rtbCOMNHIPWR.Text)
         currAlignmentData.COMNHIPWR(1) = Int(temp / 256)
-        currAlignmentData.COMNHIPWR(0) = Int(temp) And &HFF
+        currAlignmentData.COMNHIPWR(0) = temp And &HFF
     End Sub
 
     ' Request the start command
@@ -802,7 +800,7 @@ L1:
         ' earlier file.
         Dim objWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(MyPath & "\Echo.txt", False)
 
-        For i = 0 To 6144
+        For i = START_OF_DATA To END_OF_DATA
             objWriter.WriteLine(inBuf(i))
         Next
         objWriter.Close()
@@ -1408,13 +1406,11 @@ L1:
     ''' </summary>
     Public Sub SendCharOld(ByVal Out As String, _
                              ByVal waittime As Integer)
-        Dim TimeOutCount As Integer
+        Dim i As Integer
         Dim echobuff(Len(Out) * 2) As Byte
-        For TimeOutCount = 1 To Len(Out) - 1
-            frmMain.SerialPort1.Write(Mid(Out, TimeOutCount, 1))
-            Dim BytesRead As Integer = 0
-            BytesRead = frmMain.SerialPort1.BytesToRead
-            frmMain.SerialPort1.Read(echobuff, 0, BytesRead)
+        For i = 1 To Len(Out) - 1
+            frmMain.SerialPort1.Write(Mid(Out, i, 1))
+            frmMain.SerialPort1.Read(echobuff, 0, frmMain.SerialPort1.BytesToRead)
         Next
         frmMain.SerialPort1.Write(Mid(Out, Len(Out), 1))
         Thread.Sleep(waittime)
@@ -1423,52 +1419,52 @@ L1:
         ReDim echobuff(bytes)
         frmMain.SerialPort1.Read(echobuff, 0, bytes)
         Echo = Chr(echobuff(0))
-        For TimeOutCount = 1 To bytes
-            Echo &= Chr(echobuff(TimeOutCount))
+        For i = 1 To bytes
+            Echo &= Chr(echobuff(i))
         Next
     End Sub
     ' TxorRx specifies transmit/receive
-    Public Function FreqSetting(ByVal TxOrRx As Integer, ByVal a As String)
+    Public Function FreqSetting(ByVal TxOrRx As Integer, ByVal Freq As String)
         ' ChanIndex is 1-based. A value in MHz becomes nine ASCII digits of Hz, so it must lie
         ' from 100 up to below 1000 MHz: 145.5 gives "145500000". Zero or non-numeric text gives
         ' nine zeros.
         frmMain.Cursor = Cursors.WaitCursor
         Dim ChIndex As Integer = ChanIndex - 1
         FreqSetting = False
-        If Val(a) <> 0 Then
-            a = a * 1000000
+        If Val(Freq) <> 0 Then
+            Freq = Freq * 1000000
         Else
-            a = "000000000"
+            Freq = "000000000"
         End If
         ' The local channel data and FreqCh are updated before the command is sent, so they hold
         ' the new value even if the radio does not answer. Bit &H400 of ChangesMade is set only on
         ' success.
         If TxOrRx Then
-            RadioData.ChanStruct(ChIndex, 0) = Asc(Left(a, 1))
-            RadioData.ChanStruct(ChIndex, 1) = Asc(Mid(a, 2, 1))
-            RadioData.ChanStruct(ChIndex, 2) = Asc(Mid(a, 3, 1))
-            RadioData.ChanStruct(ChIndex, 3) = Asc(Mid(a, 4, 1))
-            RadioData.ChanStruct(ChIndex, 4) = Asc(Mid(a, 5, 1))
-            RadioData.ChanStruct(ChIndex, 5) = Asc(Mid(a, 6, 1))
-            RadioData.ChanStruct(ChIndex, 6) = Asc(Mid(a, 7, 1))
-            RadioData.ChanStruct(ChIndex, 7) = Asc(Mid(a, 8, 1))
-            RadioData.ChanStruct(ChIndex, 8) = Asc(Right(a, 1))
-            FreqCh(ChIndex, 0) = a
-            If SendCmd("*09" & a & "t" & CStr(ChIndex) & Chr(13), 17, 1) = False Then
+            RadioData.ChanStruct(ChIndex, 0) = Asc(Left(Freq, 1))
+            RadioData.ChanStruct(ChIndex, 1) = Asc(Mid(Freq, 2, 1))
+            RadioData.ChanStruct(ChIndex, 2) = Asc(Mid(Freq, 3, 1))
+            RadioData.ChanStruct(ChIndex, 3) = Asc(Mid(Freq, 4, 1))
+            RadioData.ChanStruct(ChIndex, 4) = Asc(Mid(Freq, 5, 1))
+            RadioData.ChanStruct(ChIndex, 5) = Asc(Mid(Freq, 6, 1))
+            RadioData.ChanStruct(ChIndex, 6) = Asc(Mid(Freq, 7, 1))
+            RadioData.ChanStruct(ChIndex, 7) = Asc(Mid(Freq, 8, 1))
+            RadioData.ChanStruct(ChIndex, 8) = Asc(Right(Freq, 1))
+            FreqCh(ChIndex, 0) = Freq
+            If SendCmd("*09" & Freq & "t" & CStr(ChIndex) & Chr(13), 17, 1) = False Then
                 GoTo L1
             End If
         Else
-            RadioData.ChanStruct(ChIndex, 9) = Asc(Left(a, 1))
-            RadioData.ChanStruct(ChIndex, 10) = Asc(Mid(a, 2, 1))
-            RadioData.ChanStruct(ChIndex, 11) = Asc(Mid(a, 3, 1))
-            RadioData.ChanStruct(ChIndex, 12) = Asc(Mid(a, 4, 1))
-            RadioData.ChanStruct(ChIndex, 13) = Asc(Mid(a, 5, 1))
-            RadioData.ChanStruct(ChIndex, 14) = Asc(Mid(a, 6, 1))
-            RadioData.ChanStruct(ChIndex, 15) = Asc(Mid(a, 7, 1))
-            RadioData.ChanStruct(ChIndex, 16) = Asc(Mid(a, 8, 1))
-            RadioData.ChanStruct(ChIndex, 17) = Asc(Right(a, 1))
-            FreqCh(ChIndex, 1) = a
-            If SendCmd("*09" & a & "r" & CStr(ChIndex) & Chr(13), 17, 1) = False Then
+            RadioData.ChanStruct(ChIndex, 9) = Asc(Left(Freq, 1))
+            RadioData.ChanStruct(ChIndex, 10) = Asc(Mid(Freq, 2, 1))
+            RadioData.ChanStruct(ChIndex, 11) = Asc(Mid(Freq, 3, 1))
+            RadioData.ChanStruct(ChIndex, 12) = Asc(Mid(Freq, 4, 1))
+            RadioData.ChanStruct(ChIndex, 13) = Asc(Mid(Freq, 5, 1))
+            RadioData.ChanStruct(ChIndex, 14) = Asc(Mid(Freq, 6, 1))
+            RadioData.ChanStruct(ChIndex, 15) = Asc(Mid(Freq, 7, 1))
+            RadioData.ChanStruct(ChIndex, 16) = Asc(Mid(Freq, 8, 1))
+            RadioData.ChanStruct(ChIndex, 17) = Asc(Right(Freq, 1))
+            FreqCh(ChIndex, 1) = Freq
+            If SendCmd("*09" & Freq & "r" & CStr(ChIndex) & Chr(13), 17, 1) = False Then
                 GoTo L1
             End If
         End If
@@ -1535,7 +1531,7 @@ L1:
     ''' Count characters is not "Not". The result is True only when a try was good.
     ''' </summary>
     Public Function SendCmdDump(ByVal Out As String, ByVal Count As Integer, Optional ByVal WaitTime As Integer = 2) As Boolean
-        Dim Timer3 As Double
+        Dim NowTime As Double
         Dim LoopCounter As Integer
         Dim i As Integer
         Dim InCount As Integer
@@ -1546,19 +1542,19 @@ L1:
         Thread.Sleep(200)
         LoopCounter = 0
         Do
-            Dim Tmr2 As Double = 0, lastcount As Integer = 0
+            Dim LastByteTime As Double = 0, lastcount As Integer = 0
             LoopCounter += 1
             frmMain.SerialPort1.Write(Out)
             Thread.Sleep(200)
             Do
                 InCount = frmMain.SerialPort1.BytesToRead
                 If InCount > lastcount Then
-                    Tmr2 = DateAndTime.Timer
+                    LastByteTime = DateAndTime.Timer
                     lastcount = InCount
                 Else
-                    Timer3 = DateAndTime.Timer
+                    NowTime = DateAndTime.Timer
                 End If
-            Loop Until Timer3 > Tmr2 + 2
+            Loop Until NowTime > LastByteTime + 2
             Dim Inbuff(InCount) As Byte
             frmMain.SerialPort1.Read(Inbuff, 0, InCount)
             Echo = Chr(Inbuff(0))
@@ -1591,8 +1587,8 @@ L1:
                              Optional ByVal Count As Integer = 1, _
                              Optional ByVal WaitTime As Integer = 2, _
                              Optional ByVal LoopCount As Integer = 3) As Boolean
-        Dim Timer1 As Double
-        Dim Timer3 As Double
+        Dim StartTime As Double
+        Dim NowTime As Double
         Dim LoopCounter As Integer
         Dim i As Integer
         Dim InCount As Integer
@@ -1607,11 +1603,11 @@ L1:
         Do
             LoopCounter += 1
             frmMain.SerialPort1.Write(Out)
-            Timer1 = DateAndTime.Timer
+            StartTime = DateAndTime.Timer
             Do
                 InCount = frmMain.SerialPort1.BytesToRead
-                Timer3 = DateAndTime.Timer
-            Loop Until InCount >= Count Or Timer3 > Timer1 + WaitTime
+                NowTime = DateAndTime.Timer
+            Loop Until InCount >= Count Or NowTime > StartTime + WaitTime
             ' The array has InCount + 1 elements, so Echo always ends with one Chr(0) beyond the
             ' bytes read, and is just Chr(0) when nothing came. The other senders build Echo the
             ' same way.
@@ -1640,13 +1636,13 @@ L1:
     ''' <summary>
     ''' This works the same as SendCmd but leaves the cursor alone.
     ''' </summary>
-    Public Function SendCmd2(ByVal Out As String, _
+    Public Function SendCmdKeepCursor(ByVal Out As String, _
                              Optional ByVal Count As Integer = 1, _
                              Optional ByVal WaitTime As Integer = 2, _
                              Optional ByVal LoopCount As Integer = 3) As Boolean
 
-        Dim Timer1 As Double
-        Dim Timer3 As Double
+        Dim StartTime As Double
+        Dim NowTime As Double
         Dim LoopCounter As Integer
         Dim i As Integer
         Dim InCount As Integer
@@ -1657,11 +1653,11 @@ L1:
         Do
             LoopCounter += 1
             frmMain.SerialPort1.Write(Out)
-            Timer1 = DateAndTime.Timer
+            StartTime = DateAndTime.Timer
             Do
                 InCount = frmMain.SerialPort1.BytesToRead
-                Timer3 = DateAndTime.Timer
-            Loop Until InCount >= Count Or Timer3 > Timer1 + WaitTime
+                NowTime = DateAndTime.Timer
+            Loop Until InCount >= Count Or NowTime > StartTime + WaitTime
             Dim Inbuff(InCount) As Byte
             frmMain.SerialPort1.Read(Inbuff, 0, InCount)
             Echo = Chr(Inbuff(0))
@@ -1682,7 +1678,7 @@ L1:
             frmMain.SerialPort1.DiscardOutBuffer()
             Happy = False
         End If
-        SendCmd2 = Happy And Success
+        SendCmdKeepCursor = Happy And Success
     End Function
     ''' <summary>
     ''' This is a single send with no retry or length check: whatever has arrived after waittime
