@@ -575,7 +575,7 @@ Partial Public Class frmMain
         Me.lblRedLed.Text = Me.rbRdOff.Text
 
         '--------------TX Timer------------------------------------------
-        If CStr(Globals.TX_TimeOut) = 0.0 Then
+        If Globals.TX_TimeOut = 0 Then
             ' A timeout of 0 means the TX timer is off, so the box is cleared and disabled.
             Me.rtbTXTimeOut.Text = ""
             Me.rbTXTimerOff.Checked = True

@@ -7,28 +7,28 @@ Partial Public Class frmMain
         Dim ReturnValue As Boolean
         Dim FreqString As String
         Dim BinValue As Double
-        Dim Div5000 As Long
-        Dim Div6250 As Long
+        Dim Div62 As Long
+        Dim Div50 As Long
         Dim STEP62 As Long
         Dim STEP50 As Long
 
         ReturnValue = True
         FreqString = ""
         Dim z As Integer
-        Dim test As String
+        Dim sChar As String
         ' Dashes become zeros so an unprogrammed "---.------" parses as 0.
         For z = 1 To Len(sender.Text)
-            test = Mid$(sender.Text, z, 1)
-            If test = "-" Then
+            sChar = Mid$(sender.Text, z, 1)
+            If sChar = "-" Then
                 FreqString = FreqString & "0"
             Else
-                FreqString = FreqString & test
+                FreqString = FreqString & sChar
             End If
         Next
         If FreqString = "" Then FreqString = "0"
         ' 1 matches MsgBox's OK result, so in-band input goes ahead without a prompt. Cancel leads
         ' to the old value being restored.
-        Dim MsgResult As String = 1     'Assume OK
+        Dim MsgResult As String = vbOK     'Assume OK
         ' Zero means an empty channel and skips the band check.
         If (Val(FreqString) < RadioData.ReadOnlys.FREQLOWLIM / 1000000 Or Val(FreqString) > RadioData.ReadOnlys.FREQHILIM / 1000000) And Val(FreqString) <> 0 Then
             Warnformtxt = "Warning! The frequency is out of band. Using out of band frequencies may reduce" & vbCr & _
@@ -37,16 +37,16 @@ Partial Public Class frmMain
             MsgResult = MsgBox(Warnformtxt, MsgBoxStyle.OkCancel, "Warning!")
 
         End If
-        If MsgResult = 1 And Val(FreqString) > 0 Then    'User pressed OK or input value is within passband
+        If MsgResult = vbOK And Val(FreqString) > 0 Then    'User pressed OK or input value is within passband
             If VHFmodel = True Then      'VHF band frequency setting
                 ' Worked example for 150.003125 MHz: 150003125 + 75 = 150003200 Hz, which leaves
                 ' 75 modulo 3125 and 700 modulo 2500. The smaller remainder picks the 3.125 kHz
                 ' grid. The +75 offset means an exact multiple of either step leaves 75, not 0.
                 BinValue = (Val(FreqString) * 1000000) + 75
-                Div5000 = BinValue \ 3125
-                Div6250 = BinValue \ 2500
-                STEP62 = BinValue - Div5000 * 3125
-                STEP50 = BinValue - Div6250 * 2500
+                Div62 = BinValue \ 3125
+                Div50 = BinValue \ 2500
+                STEP62 = BinValue - Div62 * 3125
+                STEP50 = BinValue - Div50 * 2500
                 If STEP62 < STEP50 Then
                     sender.Text = Format(Math.Round(0.003125 * Math.Round(CDbl(FreqString) / 0.003125, 0), 6), "###.000000")
                 Else
@@ -58,10 +58,10 @@ Partial Public Class frmMain
                 ' UHF works in 10 Hz units, so 625 is a 6.25 kHz step and 500 is 5 kHz. For
                 ' 450.00625 MHz the remainders are 75 and 200, so the 6.25 kHz grid wins.
                 BinValue = (Val(FreqString) * 100000) + 75
-                Div5000 = BinValue \ 625
-                Div6250 = BinValue \ 500
-                STEP62 = BinValue - Div5000 * 625
-                STEP50 = BinValue - Div6250 * 500
+                Div62 = BinValue \ 625
+                Div50 = BinValue \ 500
+                STEP62 = BinValue - Div62 * 625
+                STEP50 = BinValue - Div50 * 500
 
                 If STEP62 < STEP50 Then
                     sender.Text = Format(Math.Round(0.00625 * Math.Round(CDbl(FreqString) / 0.00625, 0), 5), "###.000000")
@@ -79,7 +79,7 @@ Partial Public Class frmMain
                 OldValue = sender.Text
 
                 ' Tuning data is only touched when TxOrRx is -1.
-                If TxOrRx = -1 Then
+                If TxOrRx = TX Then
 
                     ' Need to update the deviation customization indicators.
                     ' Check if this is a deviation customized channel and if so notify
@@ -106,12 +106,12 @@ Partial Public Class frmMain
                                 ' Each channel record is 80 bytes starting at &H88. Deviation sits
                                 ' at offset 54 and is written at offset 55, scaled by 3 to match
                                 ' the divide by 3 on read.
-                                If Not SendCmd20(formattedHexInt(CInt((ChanIndex - 1) * 80 + &H88 + 54 + _
-                                       1), 4), formattedString(CDbl(currAlignmentData.DEVIATION(ChanIndex - 1, 0)) * 3, 4), ChanIndex - 1) Then
+                                If Not SendCmd20(formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_DeviationOffset + _
+                                       1, 4), formattedString(CDbl(currAlignmentData.DEVIATION(ChanIndex - 1, 0)) * 3, 4), ChanIndex - 1) Then
                                     GoTo L1
                                 End If
                             Else
-                                If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + &H88 + 54, 4) & _
+                                If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_DeviationOffset, 4) & _
                                                 vbCr, 16, 1, 3) Then GoTo L1
                                 ' The low 10 bits of the echoed word hold deviation times 3.
                                 ' Masking the high byte with &HFC keeps its flag bits, including
@@ -119,14 +119,14 @@ Partial Public Class frmMain
                                 currAlignmentData.DEVIATION(ChanIndex - 1, 0) = CInt((hex2num(Mid(Echo, 11, 4)) And &H3FF) / 3)
                                 currAlignmentData.CustDEV(ChanIndex - 1) = CByte(hex2num(Mid(Echo, 11, 2)) And &HFC)
                             End If
-                            If (currAlignmentData.CustMODBAL(ChanIndex - 1) And &HFF) <> 0 Then
-                                If Not SendCmd19(formattedHexInt(CInt((ChanIndex - 1) * 80 + &H88 + 52 + _
-                                       1), 4), formattedString(CStr(currAlignmentData.MODBAL(ChanIndex - 1, 0)), 4), ChanIndex - 1) Then GoTo L1
+                            If currAlignmentData.CustMODBAL(ChanIndex - 1) <> 0 Then
+                                If Not SendCmd19(formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_ModBalOffset + _
+                                       1, 4), formattedString(CStr(currAlignmentData.MODBAL(ChanIndex - 1, 0)), 4), ChanIndex - 1) Then GoTo L1
                                 ' Keeps the channel marked as custom after its balance is written
                                 ' back.
                                 currAlignmentData.CustMODBAL(ChanIndex - 1) = &H80
                             Else
-                                If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + &H88 + 52, 4) & _
+                                If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_ModBalOffset, 4) & _
                                                vbCr, 16, 1, 3) Then GoTo L1
                                 ' Balance echoes as a flag byte followed by a value byte. Offset
                                 ' 52 is read, and offset 53 is written.
@@ -135,21 +135,21 @@ Partial Public Class frmMain
                             End If
                         Else
                             ' Need to reload all of the data
-                            If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + &H88 + 52, 4) & _
+                            If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_ModBalOffset, 4) & _
                                            vbCr, 16, 1, 3) Then GoTo L1
                             currAlignmentData.MODBAL(ChanIndex - 1, 0) = CByte(hex2num(Mid(Echo, 13, 2)))
                             currAlignmentData.CustMODBAL(ChanIndex - 1) = CByte(hex2num(Mid(Echo, 11, 2)))
-                            If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + &H88 + 54, 4) & _
+                            If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_DeviationOffset, 4) & _
                                          vbCr, 16, 1, 3) Then GoTo L1
                             currAlignmentData.DEVIATION(ChanIndex - 1, 0) = CInt((hex2num(Mid(Echo, 11, 4)) And &H3FF) / 3)
                             currAlignmentData.CustDEV(ChanIndex - 1) = CByte(hex2num(Mid(Echo, 11, 2)) And &HFC)
                         End If
                     Else
-                        If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + &H88 + 52, 4) & _
+                        If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_ModBalOffset, 4) & _
                                        vbCr, 16, 1, 3) Then GoTo L1
                         currAlignmentData.MODBAL(ChanIndex - 1, 0) = CByte(hex2num(Mid(Echo, 13, 2)))
                         currAlignmentData.CustMODBAL(ChanIndex - 1) = CByte(hex2num(Mid(Echo, 11, 2)))
-                        If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + &H88 + 54, 4) & _
+                        If Not SendCmd("*05" & formattedHexInt((ChanIndex - 1) * 80 + EEChanStart + EE_DeviationOffset, 4) & _
                                        vbCr, 16, 1, 3) Then GoTo L1
                         currAlignmentData.DEVIATION(ChanIndex - 1, 0) = CInt((hex2num(Mid(Echo, 11, 4)) And &H3FF) / 3)
                         currAlignmentData.CustDEV(ChanIndex - 1) = CByte(hex2num(Mid(Echo, 11, 2)) And &HFC)

@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 	
-	Dim b As Integer
+	Dim caretPos As Integer
 	
 	
     'Get Frequency from the edit box and convert
@@ -17,7 +17,7 @@ Partial Public Class frmMain
         Dim R2 As Long
         Dim R1 As Long
 
-        Dim tmpstr As String
+        Dim sChar As String
 
 
         ' Stays False only when a radio write fails. Every other path returns True.
@@ -37,12 +37,12 @@ Partial Public Class frmMain
                 ' Dashes come from the empty-channel placeholder. As zeros they make the value 0,
                 ' which clears the channel below.
                 For ii = 1 To Len(sender.Text)
-                    tmpstr = Mid(sender.Text, ii, 1)
-                    If tmpstr = "-" Then
+                    sChar = Mid(sender.Text, ii, 1)
+                    If sChar = "-" Then
                         'Change all dashes in the string to zeros
                         FreqA = FreqA & "0"
                     Else
-                        FreqA = FreqA & tmpstr
+                        FreqA = FreqA & sChar
                     End If
 
 
@@ -131,12 +131,12 @@ Partial Public Class frmMain
                     'write frequency data to the radio
                     If Not FreqSetting(TxOrRx, sender.Text) Then 'returns FALSE if error writing data
                         ' On a failed write the box reverts, and the function returns False
-                        ' through ErrHandler1.
+                        ' through ErrHandler.
                         sender.Text = OldValue
-                        GoTo ErrHandler1
+                        GoTo ErrHandler
                     Else
                         OldValue = sender.Text
-                        If TxOrRx = -1 Then
+                        If TxOrRx = TX Then
                             ' Bit 7 of the per-channel flags marks custom balance or deviation.
                             ' This check runs only when TxOrRx is -1.
                             If ((currAlignmentData.CustMODBAL(ChanIndex - 1) And &H80) = &H80) Or ((currAlignmentData.CustDEV(ChanIndex - 1) And &H80) = &H80) Then
@@ -156,12 +156,12 @@ Partial Public Class frmMain
                                         ' 54. Channel 1 deviation sits at 190 (hex 00BE). Stored
                                         ' deviation is a third of the raw value, so it is
                                         ' multiplied by 3 before writing.
-                                        If Not SendCmd20(formattedHexInt(((ChanIndex - 1) * 80) + 136 + 54 + 1, 4), formattedString(currAlignmentData.DEVIATION(ChanIndex - 1, 0) * 3, 4), ChanIndex - 1) Then
-                                            GoTo ErrHandler1
+                                        If Not SendCmd20(formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_DeviationOffset + 1, 4), formattedString(currAlignmentData.DEVIATION(ChanIndex - 1, 0) * 3, 4), ChanIndex - 1) Then
+                                            GoTo ErrHandler
                                         End If
                                     Else
-                                        If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + 136 + 54, 4) & vbCr, 16, 1, 3) = False Then
-                                            GoTo ErrHandler1
+                                        If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_DeviationOffset, 4) & vbCr, 16, 1, 3) = False Then
+                                            GoTo ErrHandler
                                         Else
                                             ' In the reply word at characters 11-14, the low 10
                                             ' bits hold raw deviation, divided by 3 to match the
@@ -174,15 +174,15 @@ Partial Public Class frmMain
                                     End If
                                     ' Any nonzero flag byte keeps the local balance here. After a
                                     ' good write the flag is set to exactly &H80.
-                                    If (currAlignmentData.CustMODBAL(ChanIndex - 1) And -1) <> 0 Then
-                                        If Not SendCmd19(formattedHexInt(((ChanIndex - 1) * 80) + 136 + 52 + 1, 4), formattedString(currAlignmentData.MODBAL(ChanIndex - 1, 0), 4), ChanIndex - 1) Then
-                                            GoTo ErrHandler1
+                                    If currAlignmentData.CustMODBAL(ChanIndex - 1) <> 0 Then
+                                        If Not SendCmd19(formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_ModBalOffset + 1, 4), formattedString(currAlignmentData.MODBAL(ChanIndex - 1, 0), 4), ChanIndex - 1) Then
+                                            GoTo ErrHandler
                                         Else
                                             currAlignmentData.CustMODBAL(ChanIndex - 1) = &H80
                                         End If
                                     Else
-                                        If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + 136 + 52, 4) & vbCr, 16, 1, 3) = False Then
-                                            GoTo ErrHandler1
+                                        If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_ModBalOffset, 4) & vbCr, 16, 1, 3) = False Then
+                                            GoTo ErrHandler
                                         Else
                                             ' For balance, the reply's high byte (characters
                                             ' 11-12) is the custom flag and the low byte
@@ -193,14 +193,14 @@ Partial Public Class frmMain
                                     End If
                                 Else
                                     'If "No" is selected
-                                    If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + 136 + 52, 4) & vbCr, 16, 1, 3) = False Then
-                                        GoTo ErrHandler1
+                                    If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_ModBalOffset, 4) & vbCr, 16, 1, 3) = False Then
+                                        GoTo ErrHandler
                                     Else
                                         currAlignmentData.MODBAL(ChanIndex - 1, 0) = hex2num(Mid(Echo, 13, 2))
                                         currAlignmentData.CustMODBAL(ChanIndex - 1) = hex2num(Mid(Echo, 11, 2))
                                     End If
-                                    If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + 136 + 54, 4) & vbCr, 16, 1, 3) = False Then
-                                        GoTo ErrHandler1
+                                    If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_DeviationOffset, 4) & vbCr, 16, 1, 3) = False Then
+                                        GoTo ErrHandler
                                     Else
                                         currAlignmentData.DEVIATION(ChanIndex - 1, 0) = CInt((hex2num(Mid(Echo, 11, 4)) And 1023) / 3)
                                         currAlignmentData.CustDEV(ChanIndex - 1) = hex2num(Mid(Echo, 11, 2)) And 252
@@ -209,14 +209,14 @@ Partial Public Class frmMain
                             Else
                                 ' Without custom data, both values are re-read from the radio and
                                 ' replace the local copies.
-                                If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + 136 + 52, 4) & vbCr, 16, 1, 3) = False Then
-                                    GoTo ErrHandler1
+                                If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_ModBalOffset, 4) & vbCr, 16, 1, 3) = False Then
+                                    GoTo ErrHandler
                                 Else
                                     currAlignmentData.MODBAL(ChanIndex - 1, 0) = hex2num(Mid(Echo, 13, 2))
                                     currAlignmentData.CustMODBAL(ChanIndex - 1) = hex2num(Mid(Echo, 11, 2))
                                 End If
-                                If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + 136 + 54, 4) & vbCr, 16, 1, 3) = False Then
-                                    GoTo ErrHandler1
+                                If SendCmd("*05" & formattedHexInt(((ChanIndex - 1) * 80) + EEChanStart + EE_DeviationOffset, 4) & vbCr, 16, 1, 3) = False Then
+                                    GoTo ErrHandler
                                 Else
                                     currAlignmentData.DEVIATION(ChanIndex - 1, 0) = CInt((hex2num(Mid(Echo, 11, 4)) And 1023) / 3)
                                     currAlignmentData.CustDEV(ChanIndex - 1) = hex2num(Mid(Echo, 11, 2)) And 252
@@ -241,7 +241,7 @@ Partial Public Class frmMain
                         'write data to the radio
                         If Not FreqSetting(TxOrRx, sender.Text) Then 'returns FALSE if error writing data
                             sender.Text = OldValue
-                            GoTo ErrHandler1
+                            GoTo ErrHandler
                         Else
                             ' After clearing, the placeholder is shown and saved as OldValue, so a
                             ' later failed write restores the placeholder.
@@ -273,15 +273,15 @@ Partial Public Class frmMain
             Case Else 'All other character keys
                 If InStr("0123456789.", e.KeyChar) > 0 Then
                     'Valid characters (0-9 and .) will just be entered into the edit box
-                    b = sender.TextLength
+                    caretPos = sender.TextLength
                     ' KeyPress fires before the character is inserted, so TextLength 3 means the
                     ' typed digit would be the fourth character. The period is added first and the
                     ' caret is moved after it.
-                    If b = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
+                    If caretPos = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
                         'automatically add period when three digits are entered
                         sender.Text = Mid(sender.Text, 1, 3) & "."
-                        b = 4
-                        sender.SelectionStart = b
+                        caretPos = 4
+                        sender.SelectionStart = caretPos
                     End If
                 Else
                     e.KeyChar = ChrW(0)
@@ -292,7 +292,7 @@ Partial Public Class frmMain
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Exit Function
 
-ErrHandler1:
+ErrHandler:
 
         MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
         Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -306,16 +306,16 @@ ErrHandler1:
         Dim strTX, strRX As String
         ' FreqCh holds Hz, with column 0 for TX and column 1 for RX, and zero means unprogrammed.
         ' Example: 146520000 shows as 146.520000.
-        If FreqCh(ChanIndex - 1, 0) = 0 Then
+        If FreqCh(ChanIndex - 1, DataArrayHandler.TX_Rx.TX) = 0 Then
             strTX = "---.------"
         Else
-            strTX = Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000")
+            strTX = Format(FreqCh(ChanIndex - 1, DataArrayHandler.TX_Rx.TX) / 1000000, "000.000000")
         End If
 
-        If FreqCh(ChanIndex - 1, 1) = 0 Then
+        If FreqCh(ChanIndex - 1, DataArrayHandler.TX_Rx.RX) = 0 Then
             strRX = "---.------"
         Else
-            strRX = Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000")
+            strRX = Format(FreqCh(ChanIndex - 1, DataArrayHandler.TX_Rx.RX) / 1000000, "000.000000")
         End If
 		
 		'update selectable channel list
@@ -397,7 +397,7 @@ ErrHandler1:
 				' refused.
 				Case Else 'All Other Channels Selected
 					' Check for Channel with Data
-                    If FreqCh(CInt(sender.SelectedIndex), 0) = 0 And FreqCh(CInt(sender.SelectedIndex), 1) = 0 Then
+                    If FreqCh(CInt(sender.SelectedIndex), DataArrayHandler.TX_Rx.TX) = 0 And FreqCh(CInt(sender.SelectedIndex), DataArrayHandler.TX_Rx.RX) = 0 Then
                         MsgBox("The selected channel does not have frequency data.", MsgBoxStyle.OkOnly, "No Channel Data")
                         ' This re-enters the handler as a Case 8 selection before LastChannel is
                         ' set below.
@@ -410,12 +410,12 @@ ErrHandler1:
                             SendChar("*21" & vbCr, 1000)
                         End If
                         'Send stored TX freq
-                        tempfreq = FreqCh(CInt(sender.SelectedIndex), 0)
+                        tempfreq = FreqCh(CInt(sender.SelectedIndex), DataArrayHandler.TX_Rx.TX)
                         SendChar("*09" & tempfreq & "t" & vbCr, 100)
 
 
                         'Send stored RX freq
-                        tempfreq = FreqCh(CInt(sender.SelectedIndex), 1)
+                        tempfreq = FreqCh(CInt(sender.SelectedIndex), DataArrayHandler.TX_Rx.RX)
                         SendChar("*09" & tempfreq & "r" & vbCr, 100)
 
                         TempRamChan = 3
@@ -448,22 +448,22 @@ ErrHandler1:
 		CustModBAL = 0
 		CustDev = 0
 		
-		If (currAlignmentData.CustMODBAL(0) And -1) Then CustModBAL = CustModBAL Or &H1
-		If (currAlignmentData.CustDEV(0) And -1) Then CustDev = CustDev Or &H1
-		If (currAlignmentData.CustMODBAL(1) And -1) Then CustModBAL = CustModBAL Or &H2
-		If (currAlignmentData.CustDEV(1) And -1) Then CustDev = CustDev Or &H2
-		If (currAlignmentData.CustMODBAL(2) And -1) Then CustModBAL = CustModBAL Or &H4
-		If (currAlignmentData.CustDEV(2) And -1) Then CustDev = CustDev Or &H4
-		If (currAlignmentData.CustMODBAL(3) And -1) Then CustModBAL = CustModBAL Or &H8
-		If (currAlignmentData.CustDEV(3) And -1) Then CustDev = CustDev Or &H8
-		If (currAlignmentData.CustMODBAL(4) And -1) Then CustModBAL = CustModBAL Or &H10
-		If (currAlignmentData.CustDEV(4) And -1) Then CustDev = CustDev Or &H10
-		If (currAlignmentData.CustMODBAL(5) And -1) Then CustModBAL = CustModBAL Or &H20
-		If (currAlignmentData.CustDEV(5) And -1) Then CustDev = CustDev Or &H20
-		If (currAlignmentData.CustMODBAL(6) And -1) Then CustModBAL = CustModBAL Or &H40
-		If (currAlignmentData.CustDEV(6) And -1) Then CustDev = CustDev Or &H40
-		If (currAlignmentData.CustMODBAL(7) And -1) Then CustModBAL = CustModBAL Or &H80
-		If (currAlignmentData.CustDEV(7) And -1) Then CustDev = CustDev Or &H80
+		If currAlignmentData.CustMODBAL(0) <> 0 Then CustModBAL = CustModBAL Or &H1
+		If currAlignmentData.CustDEV(0) <> 0 Then CustDev = CustDev Or &H1
+		If currAlignmentData.CustMODBAL(1) <> 0 Then CustModBAL = CustModBAL Or &H2
+		If currAlignmentData.CustDEV(1) <> 0 Then CustDev = CustDev Or &H2
+		If currAlignmentData.CustMODBAL(2) <> 0 Then CustModBAL = CustModBAL Or &H4
+		If currAlignmentData.CustDEV(2) <> 0 Then CustDev = CustDev Or &H4
+		If currAlignmentData.CustMODBAL(3) <> 0 Then CustModBAL = CustModBAL Or &H8
+		If currAlignmentData.CustDEV(3) <> 0 Then CustDev = CustDev Or &H8
+		If currAlignmentData.CustMODBAL(4) <> 0 Then CustModBAL = CustModBAL Or &H10
+		If currAlignmentData.CustDEV(4) <> 0 Then CustDev = CustDev Or &H10
+		If currAlignmentData.CustMODBAL(5) <> 0 Then CustModBAL = CustModBAL Or &H20
+		If currAlignmentData.CustDEV(5) <> 0 Then CustDev = CustDev Or &H20
+		If currAlignmentData.CustMODBAL(6) <> 0 Then CustModBAL = CustModBAL Or &H40
+		If currAlignmentData.CustDEV(6) <> 0 Then CustDev = CustDev Or &H40
+		If currAlignmentData.CustMODBAL(7) <> 0 Then CustModBAL = CustModBAL Or &H80
+		If currAlignmentData.CustDEV(7) <> 0 Then CustDev = CustDev Or &H80
 
         Check4CustBalDev = True
 		' Snapshots are taken before the dialog, and only a mask that differs afterwards triggers
@@ -471,8 +471,7 @@ ErrHandler1:
 		AbalhTemp = CustModBAL
 		ADevhTemp = CustDev
 		If CustDev > 0 Or CustModBAL > 0 Then
-            Dim DiaResult As DialogResult = My.Forms.diaIsCustAutoAlign.ShowDialog()
-            If DiaResult = System.Windows.Forms.DialogResult.Cancel Then
+            If My.Forms.diaIsCustAutoAlign.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
                 Check4CustBalDev = False
                 Exit Function
             End If

@@ -4,9 +4,6 @@ Imports System.IO.Ports
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "RADIO USAGE"
-
-#End Region
 
 #Region "SPI-20 TEST / EDGE ALIGN"
     ''' <summary>
@@ -221,9 +218,7 @@ Partial Public Class frmMain
             If (ChangesMade <> 0) Then
                 ' A nonzero ChangesMade means unsaved changes. They are committed only on OK, and
                 ' any other answer goes on to the exit dialog.
-                Dim DialogResultQuadState As DialogResult = ProgB4Exit.ShowDialog()
-
-                If DialogResultQuadState = Windows.Forms.DialogResult.OK Then
+                If ProgB4Exit.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     'CALLS Confirm SUBROUTINE
                     CommitROM()                             'Main (form closing)
                 End If
@@ -282,9 +277,9 @@ Partial Public Class frmMain
 
 #Region "SAVES USAGE DATA"
     Private Sub SaveUsgData()
-        Dim Counter As Integer
+        Dim FileNum As Integer
         ' The file number from FreeFile stays in use until FileClose releases it.
-        Counter = FreeFile()
+        FileNum = FreeFile()
 
         ' OPEN AND SAVE AS A REPORT NAMED USAGE DATA
         Dim sfd As New SaveFileDialog
@@ -304,42 +299,42 @@ Partial Public Class frmMain
             If (File.Exists(FileToSaveTo)) Then
                 ' OPEN TO APPEND AND ADD A LINE BEFORE STARTING
                 ' TO ADD AT END OF PREVIOUS USAGE SEE LINE IN SUB "COLLECT CURRENT USAGE DATA"
-                FileOpen(Counter, FileToSaveTo, OpenMode.Append)
+                FileOpen(FileNum, FileToSaveTo, OpenMode.Append)
                 ' A blank line separates this report from the one already in the file.
-                PrintLine(Counter, "")
+                PrintLine(FileNum, "")
             Else        ' NO NEED TO ADD A LINE SO WHEN NEW FILE SAVING OPEN
                 ' Append mode also creates the file when it does not exist.
-                FileOpen(Counter, FileToSaveTo, OpenMode.Append)
+                FileOpen(FileNum, FileToSaveTo, OpenMode.Append)
             End If
             ' ADD THE TIME AND DATE
-            PrintLine(Counter, Today & "," & TimeOfDay)
+            PrintLine(FileNum, Today & "," & TimeOfDay)
             ' ADD THE MODEL AND S/N
-            PrintLine(Counter, "MODEL: " & lblModel2.Text)
+            PrintLine(FileNum, "MODEL: " & lblModel2.Text)
             ' The rows that follow are label and value pairs, giving two CSV columns.
-            PrintLine(Counter, "SERIAL NUMBER: " & lblSN2.Text)
+            PrintLine(FileNum, "SERIAL NUMBER: " & lblSN2.Text)
             ' ADD THE USAGE DATA - RADIO ON TIME
-            PrintLine(Counter, lblRadioOnTime2.Text & "," & lblRadioOnTime.Text)
+            PrintLine(FileNum, lblRadioOnTime2.Text & "," & lblRadioOnTime.Text)
             ' TOTAL TX TIME - THE TOTAL AMMOUNT OF TIME THAT THE RADIO SPENT IN TX MODE
-            PrintLine(Counter, lblTotal_TX_Time2.Text & "," & lblTotal_TX_Time.Text)
+            PrintLine(FileNum, lblTotal_TX_Time2.Text & "," & lblTotal_TX_Time.Text)
             ' NUMBER OF TX KEY UPS - THE NUMBER OF TIMES THE RADIO WENT INTO TX MODW
-            PrintLine(Counter, lblNumofPTTs2.Text & "," & lblNumofPTTs.Text)
+            PrintLine(FileNum, lblNumofPTTs2.Text & "," & lblNumofPTTs.Text)
             ' MAX TEMPERATURE - THE HIGHEST TEMPERATURE THE RADIO HAS EXPERIENCED
-            PrintLine(Counter, lblMaxTemp2.Text & "," & lblMaxTemp.Text)
+            PrintLine(FileNum, lblMaxTemp2.Text & "," & lblMaxTemp.Text)
             ' MIN TEMPERATURE - THE LOWEST TEMPERATURE THAT HAS BEEN EXPERIENCED
-            PrintLine(Counter, lblMinTemp2.Text & "," & lblMinTemp.Text)
+            PrintLine(FileNum, lblMinTemp2.Text & "," & lblMinTemp.Text)
             ' TIME OVER 75C - THE AMOUNT OF TIME AND THE NUMBER OF TIMES THE RADIO WAS OVER 75C
-            PrintLine(Counter, lblTimeOver752.Text & "," & lblTimeOver75.Text)
+            PrintLine(FileNum, lblTimeOver752.Text & "," & lblTimeOver75.Text)
             ' TIME OVER FB+0C - THE AMOUNT OF TIME AND THE NUMBER OF TIMES THE RADIO WAS OVER FBTemp
             ' WHERE FBTEMP IS THE TEMPERATURE AT WHICH THE LAST ALIGNMENT OR MANUAL FB WAS PERFORMED
-            PrintLine(Counter, lblTimeOverFBTemp2.Text & "," & lblTimeOverFBTemp.Text)
+            PrintLine(FileNum, lblTimeOverFBTemp2.Text & "," & lblTimeOverFBTemp.Text)
             ' TIME OVER TEMP ACTION TABLE - THE AMOUNT OF TIME AND NUMBER OF TIMES THAT THE RADIO WAS
             ' ABOVE THE MINIMUM PA FOLDBACK TEMP IN THE MAIN CONFIG TABLE
-            PrintLine(Counter, lblTOT_Act2.Text & "," & lblTOT_Act.Text)
+            PrintLine(FileNum, lblTOT_Act2.Text & "," & lblTOT_Act.Text)
             ' RXSYN - THE AMOUNT OF TIME AND NUMBER OF TIMES THAT THE RX SYNTH WAS OUT OF LOCK
-            PrintLine(Counter, lblRXSynthOOL2.Text & "," & lblRXSynthOOL.Text)
+            PrintLine(FileNum, lblRXSynthOOL2.Text & "," & lblRXSynthOOL.Text)
             ' TXSYN - THE AMOUNT OF TIME AND NUMBER OF TIMES THAT THE TX SYNTH WAS OUT OF LOCK
-            PrintLine(Counter, lblTXSynthOOL2.Text & "," & lblTXSynthOOL.Text)
-            FileClose(Counter)
+            PrintLine(FileNum, lblTXSynthOOL2.Text & "," & lblTXSynthOOL.Text)
+            FileClose(FileNum)
         End If
     End Sub
 #End Region
@@ -360,8 +355,7 @@ Partial Public Class frmMain
         ' The document is assigned before showing the dialog so the dialog edits the document's
         ' printer settings.
         PrintDialog1.Document = docToPrint
-        Dim result As DialogResult = PrintDialog1.ShowDialog()
-        If (result = DialogResult.OK) Then
+        If (PrintDialog1.ShowDialog() = DialogResult.OK) Then
             ' Printing happens only when the dialog returns OK.
             docToPrint.Print()
         End If

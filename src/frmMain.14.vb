@@ -242,7 +242,7 @@ Partial Public Class frmMain
 
     Private Sub rtbTXFreq_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbTXFreq_1.KeyPress
         ' TX boxes pass -1 and RX boxes pass 0. Keep that pairing when adding channels.
-        EnterFreq(e, -1, sender)
+        EnterFreq(e, TX, sender)
         rtbTXFreq_1.SelectionAlignment = HorizontalAlignment.Center
         ' KeyPress fires before the typed character reaches the box, so this copy may miss the
         ' last key unless EnterFreq has already changed the text. The Leave handler copies the
@@ -268,7 +268,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub rtbRXFreq_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbRXFreq_1.KeyPress
-        EnterFreq(e, 0, sender)
+        EnterFreq(e, RX, sender)
         rtbRXFreq_1.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_1.Text = rtbRXFreq_1.Text
 
@@ -289,7 +289,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub rtbTXFreq_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbTXFreq_2.KeyPress
-        EnterFreq(e, -1, sender)
+        EnterFreq(e, TX, sender)
         rtbTXFreq_2.SelectionAlignment = HorizontalAlignment.Center
         lblTXFreq_2.Text = rtbTXFreq_2.Text
 
@@ -309,7 +309,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub rtbRXFreq_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbRXFreq_2.KeyPress
-        EnterFreq(e, 0, sender)
+        EnterFreq(e, RX, sender)
         rtbRXFreq_2.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_2.Text = rtbRXFreq_2.Text
 
@@ -331,7 +331,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub rtbTXFreq_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbTXFreq_3.KeyPress
-        EnterFreq(e, -1, sender)
+        EnterFreq(e, TX, sender)
         rtbTXFreq_3.SelectionAlignment = HorizontalAlignment.Center
         lblTXFreq_3.Text = rtbTXFreq_3.Text
 
@@ -352,7 +352,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub rtbRXFreq_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbRXFreq_3.KeyPress
-        EnterFreq(e, 0, sender)
+        EnterFreq(e, RX, sender)
         rtbRXFreq_3.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_3.Text = rtbRXFreq_3.Text
 

@@ -18,7 +18,7 @@ Partial Public Class frmMain
     Private Sub rtbTXFreq_4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbTXFreq_4.KeyPress
         ' TX boxes pass -1 and RX boxes pass 0 to EnterFreq. Keep that pairing when adding
         ' channels.
-        Call EnterFreq(e, -1, sender)
+        Call EnterFreq(e, TX, sender)
         rtbTXFreq_4.SelectionAlignment = HorizontalAlignment.Center
         ' KeyPress is raised before the typed character reaches the box, so this copy can lag one
         ' key behind. The Leave handler copies the text again so the label ends with the final
@@ -34,7 +34,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbRXFreq_4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbRXFreq_4.KeyPress
-        Call EnterFreq(e, 0, sender)
+        Call EnterFreq(e, RX, sender)
         rtbRXFreq_4.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_4.Text = rtbRXFreq_4.Text
     End Sub
@@ -47,7 +47,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbTXFreq_5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbTXFreq_5.KeyPress
-        Call EnterFreq(e, -1, sender)
+        Call EnterFreq(e, TX, sender)
         rtbTXFreq_5.SelectionAlignment = HorizontalAlignment.Center
         lblTXFreq_5.Text = rtbTXFreq_5.Text
     End Sub
@@ -60,7 +60,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbRXFreq_5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbRXFreq_5.KeyPress
-        Call EnterFreq(e, 0, sender)
+        Call EnterFreq(e, RX, sender)
         rtbRXFreq_5.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_5.Text = rtbRXFreq_5.Text
     End Sub
@@ -73,7 +73,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbTXFreq_6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbTXFreq_6.KeyPress
-        Call EnterFreq(e, -1, sender)
+        Call EnterFreq(e, TX, sender)
         rtbTXFreq_6.SelectionAlignment = HorizontalAlignment.Center
         lblTXFreq_6.Text = rtbTXFreq_6.Text
     End Sub
@@ -86,7 +86,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbRXFreq_6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbRXFreq_6.KeyPress
-        Call EnterFreq(e, 0, sender)
+        Call EnterFreq(e, RX, sender)
         rtbRXFreq_6.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_6.Text = rtbRXFreq_6.Text
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbTXFreq_7_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbTXFreq_7.KeyPress
-        Call EnterFreq(e, -1, sender)
+        Call EnterFreq(e, TX, sender)
         rtbTXFreq_7.SelectionAlignment = HorizontalAlignment.Center
         lblTXFreq_7.Text = rtbTXFreq_7.Text
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbRXFreq_7_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbRXFreq_7.KeyPress
-        Call EnterFreq(e, 0, sender)
+        Call EnterFreq(e, RX, sender)
         rtbRXFreq_7.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_7.Text = rtbRXFreq_7.Text
     End Sub
@@ -125,7 +125,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbTXFreq_8_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbTXFreq_8.KeyPress
-        Call EnterFreq(e, -1, sender)
+        Call EnterFreq(e, TX, sender)
         rtbTXFreq_8.SelectionAlignment = HorizontalAlignment.Center
         lblTXFreq_8.Text = rtbTXFreq_8.Text
     End Sub
@@ -138,7 +138,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbRXFreq_8_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbRXFreq_8.KeyPress
-        Call EnterFreq(e, 0, sender)
+        Call EnterFreq(e, RX, sender)
         rtbRXFreq_8.SelectionAlignment = HorizontalAlignment.Center
         lblRXFreq_8.Text = rtbRXFreq_8.Text
     End Sub

@@ -9,95 +9,94 @@ Partial Public Class frmMain
     Public Sub LoadBalTable()
         On Error GoTo ErrorHandler
 
-        If FreqCh(0, 0) <> 0 Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh1.Text = currAlignmentData.MODBAL(0, 0)
             rtbMODBALCh1.Text = currAlignmentData.MODBAL(0, 0)
-            ' SelectionAlignment 2 is HorizontalAlignment.Center. It is set after Text so the
-            ' centring applies to the text just loaded.
-            rtbMODBALCh1.SelectionAlignment = 2
+            ' SelectionAlignment is set after Text so the centring applies to the text just loaded.
+            rtbMODBALCh1.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh1.Enabled = True
         Else
             ' The Integer 0 is converted to the text "0".
             lblMODBALCh1.Text = 0
             rtbMODBALCh1.Text = 0
-            rtbMODBALCh1.SelectionAlignment = 2
+            rtbMODBALCh1.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh1.Enabled = False
         End If
-        If FreqCh(1, 0) <> 0 Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh2.Text = currAlignmentData.MODBAL(1, 0)
             rtbMODBALCh2.Text = currAlignmentData.MODBAL(1, 0)
-            rtbMODBALCh2.SelectionAlignment = 2
+            rtbMODBALCh2.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh2.Enabled = True
         Else
             lblMODBALCh2.Text = 0
             rtbMODBALCh2.Text = 0
-            rtbMODBALCh2.SelectionAlignment = 2
+            rtbMODBALCh2.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh2.Enabled = False
         End If
-        If FreqCh(2, 0) <> 0 Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh3.Text = currAlignmentData.MODBAL(2, 0)
             rtbMODBALCh3.Text = currAlignmentData.MODBAL(2, 0)
-            rtbMODBALCh3.SelectionAlignment = 2
+            rtbMODBALCh3.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh3.Enabled = True
         Else
             lblMODBALCh3.Text = 0
             rtbMODBALCh3.Text = 0
-            rtbMODBALCh3.SelectionAlignment = 2
+            rtbMODBALCh3.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh3.Enabled = False
         End If
-        If FreqCh(3, 0) <> 0 Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh4.Text = currAlignmentData.MODBAL(3, 0)
             rtbMODBALCh4.Text = currAlignmentData.MODBAL(3, 0)
-            rtbMODBALCh4.SelectionAlignment = 2
+            rtbMODBALCh4.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh4.Enabled = True
         Else
             lblMODBALCh4.Text = 0
             rtbMODBALCh4.Text = 0
-            rtbMODBALCh4.SelectionAlignment = 2
+            rtbMODBALCh4.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh4.Enabled = False
         End If
-        If FreqCh(4, 0) <> 0 Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh5.Text = currAlignmentData.MODBAL(4, 0)
             rtbMODBALCh5.Text = currAlignmentData.MODBAL(4, 0)
-            rtbMODBALCh5.SelectionAlignment = 2
+            rtbMODBALCh5.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh5.Enabled = True
         Else
             lblMODBALCh5.Text = 0
             rtbMODBALCh5.Text = 0
-            rtbMODBALCh5.SelectionAlignment = 2
+            rtbMODBALCh5.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh5.Enabled = False
         End If
-        If FreqCh(5, 0) <> 0 Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh6.Text = currAlignmentData.MODBAL(5, 0)
             rtbMODBALCh6.Text = currAlignmentData.MODBAL(5, 0)
-            rtbMODBALCh6.SelectionAlignment = 2
+            rtbMODBALCh6.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh6.Enabled = True
         Else
             lblMODBALCh6.Text = 0
             rtbMODBALCh6.Text = 0
-            rtbMODBALCh6.SelectionAlignment = 2
+            rtbMODBALCh6.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh6.Enabled = False
         End If
-        If FreqCh(6, 0) <> 0 Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh7.Text = currAlignmentData.MODBAL(6, 0)
             rtbMODBALCh7.Text = currAlignmentData.MODBAL(6, 0)
-            rtbMODBALCh7.SelectionAlignment = 2
+            rtbMODBALCh7.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh7.Enabled = True
         Else
             lblMODBALCh7.Text = 0
             rtbMODBALCh7.Text = 0
-            rtbMODBALCh7.SelectionAlignment = 2
+            rtbMODBALCh7.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh7.Enabled = False
         End If
-        If FreqCh(7, 0) <> 0 Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) <> 0 Then
             lblMODBALCh8.Text = currAlignmentData.MODBAL(7, 0)
             rtbMODBALCh8.Text = currAlignmentData.MODBAL(7, 0)
-            rtbMODBALCh8.SelectionAlignment = 2
+            rtbMODBALCh8.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh8.Enabled = True
         Else
             lblMODBALCh8.Text = 0
             rtbMODBALCh8.Text = 0
-            rtbMODBALCh8.SelectionAlignment = 2
+            rtbMODBALCh8.SelectionAlignment = HorizontalAlignment.Center
             rtbMODBALCh8.Enabled = False
         End If
 
@@ -143,100 +142,100 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim strParseData As String
 
-        If FreqCh(0, 0) <> 0 Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(0, 0)
             Me.lblDevCh1.Text = strParseData
             rtbDevCh1.Text = strParseData
-            rtbDevCh1.SelectionAlignment = 2
+            rtbDevCh1.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh1.Enabled = True
         Else
             Me.lblDevCh1.Text = 0
             rtbDevCh1.Text = 0
-            rtbDevCh1.SelectionAlignment = 2
+            rtbDevCh1.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh1.Enabled = False
         End If
-        If FreqCh(1, 0) <> 0 Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(1, 0)
             Me.lblDevCh2.Text = strParseData
             rtbDevCh2.Text = strParseData
-            rtbDevCh2.SelectionAlignment = 2
+            rtbDevCh2.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh2.Enabled = True
         Else
             Me.lblDevCh2.Text = 0
             rtbDevCh2.Text = 0
-            rtbDevCh2.SelectionAlignment = 2
+            rtbDevCh2.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh2.Enabled = False
         End If
-        If FreqCh(2, 0) <> 0 Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(2, 0)
             Me.lblDevCh3.Text = strParseData
             rtbDevCh3.Text = strParseData
-            rtbDevCh3.SelectionAlignment = 2
+            rtbDevCh3.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh3.Enabled = True
         Else
             Me.lblDevCh3.Text = 0
             rtbDevCh3.Text = 0
-            rtbDevCh3.SelectionAlignment = 2
+            rtbDevCh3.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh3.Enabled = False
         End If
-        If FreqCh(3, 0) <> 0 Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(3, 0)
             Me.lblDevCh4.Text = strParseData
             rtbDevCh4.Text = strParseData
-            rtbDevCh4.SelectionAlignment = 2
+            rtbDevCh4.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh4.Enabled = True
         Else
             Me.lblDevCh4.Text = 0
             rtbDevCh4.Text = 0
-            rtbDevCh4.SelectionAlignment = 2
+            rtbDevCh4.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh4.Enabled = False
         End If
-        If FreqCh(4, 0) <> 0 Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(4, 0)
             Me.lblDevCh5.Text = strParseData
             rtbDevCh5.Text = strParseData
-            rtbDevCh5.SelectionAlignment = 2
+            rtbDevCh5.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh5.Enabled = True
         Else
             Me.lblDevCh5.Text = 0
             rtbDevCh5.Text = 0
-            rtbDevCh5.SelectionAlignment = 2
+            rtbDevCh5.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh5.Enabled = False
         End If
-        If FreqCh(5, 0) <> 0 Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(5, 0)
             Me.lblDevCh6.Text = strParseData
             rtbDevCh6.Text = strParseData
-            rtbDevCh6.SelectionAlignment = 2
+            rtbDevCh6.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh6.Enabled = True
         Else
             Me.lblDevCh6.Text = 0
             rtbDevCh6.Text = 0
-            rtbDevCh6.SelectionAlignment = 2
+            rtbDevCh6.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh6.Enabled = False
         End If
-        If FreqCh(6, 0) <> 0 Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(6, 0)
             Me.lblDevCh7.Text = strParseData
             rtbDevCh7.Text = strParseData
-            rtbDevCh7.SelectionAlignment = 2
+            rtbDevCh7.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh7.Enabled = True
         Else
             Me.lblDevCh7.Text = 0
             rtbDevCh7.Text = 0
-            rtbDevCh7.SelectionAlignment = 2
+            rtbDevCh7.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh7.Enabled = False
         End If
-        If FreqCh(7, 0) <> 0 Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = currAlignmentData.DEVIATION(7, 0)
             Me.lblDevCh8.Text = strParseData
             rtbDevCh8.Text = strParseData
-            rtbDevCh8.SelectionAlignment = 2
+            rtbDevCh8.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh8.Enabled = True
         Else
             Me.lblDevCh8.Text = 0
             rtbDevCh8.Text = 0
-            rtbDevCh8.SelectionAlignment = 2
+            rtbDevCh8.SelectionAlignment = HorizontalAlignment.Center
             rtbDevCh8.Enabled = False
         End If
         Exit Sub
@@ -348,7 +347,7 @@ ErrorHandler:
 
         ' Unlike the balance and deviation tables, this table never changes Enabled. Low-power
         ' boxes keep whatever enabled state they already had, even on unused channels.
-        If FreqCh(0, 0) <> 0 Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) <> 0 Then
             ' PWRL(i, 1) is placed before PWRL(i, 0), so index 1 is the high-order part of the
             ' combined value.
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(0, 1), 2) & formattedHex(currAlignmentData.PWRL(0, 0), 2))
@@ -357,81 +356,81 @@ ErrorHandler:
             ' raises an error here and goes to the handler.
             Me.lblPWRLCh1.Text = strParseData / 100
             rtbPWRLCh1.Text = strParseData / 100
-            rtbPWRLCh1.SelectionAlignment = 2
+            rtbPWRLCh1.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh1.Text = 0
             rtbPWRLCh1.Text = 0
-            rtbPWRLCh1.SelectionAlignment = 2
+            rtbPWRLCh1.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(1, 0) <> 0 Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(1, 1), 2) & formattedHex(currAlignmentData.PWRL(1, 0), 2))
             Me.lblPWRLCh2.Text = strParseData / 100
             rtbPWRLCh2.Text = strParseData / 100
-            rtbPWRLCh2.SelectionAlignment = 2
+            rtbPWRLCh2.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh2.Text = 0
             rtbPWRLCh2.Text = 0
-            rtbPWRLCh2.SelectionAlignment = 2
+            rtbPWRLCh2.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(2, 0) <> 0 Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(2, 1), 2) & formattedHex(currAlignmentData.PWRL(2, 0), 2))
             Me.lblPWRLCh3.Text = strParseData / 100
             rtbPWRLCh3.Text = strParseData / 100
-            rtbPWRLCh3.SelectionAlignment = 2
+            rtbPWRLCh3.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh3.Text = 0
             rtbPWRLCh3.Text = 0
-            rtbPWRLCh3.SelectionAlignment = 2
+            rtbPWRLCh3.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(3, 0) <> 0 Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(3, 1), 2) & formattedHex(currAlignmentData.PWRL(3, 0), 2))
             Me.lblPWRLCh4.Text = strParseData / 100
             rtbPWRLCh4.Text = strParseData / 100
-            rtbPWRLCh4.SelectionAlignment = 2
+            rtbPWRLCh4.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh4.Text = 0
             rtbPWRLCh4.Text = 0
-            rtbPWRLCh4.SelectionAlignment = 2
+            rtbPWRLCh4.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(4, 0) <> 0 Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(4, 1), 2) & formattedHex(currAlignmentData.PWRL(4, 0), 2))
             Me.lblPWRLCh5.Text = strParseData / 100
             rtbPWRLCh5.Text = strParseData / 100
-            rtbPWRLCh5.SelectionAlignment = 2
+            rtbPWRLCh5.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh5.Text = 0
             rtbPWRLCh5.Text = 0
-            rtbPWRLCh5.SelectionAlignment = 2
+            rtbPWRLCh5.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(5, 0) <> 0 Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(5, 1), 2) & formattedHex(currAlignmentData.PWRL(5, 0), 2))
             Me.lblPWRLCh6.Text = strParseData / 100
             rtbPWRLCh6.Text = strParseData / 100
-            rtbPWRLCh6.SelectionAlignment = 2
+            rtbPWRLCh6.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh6.Text = 0
             rtbPWRLCh6.Text = 0
-            rtbPWRLCh6.SelectionAlignment = 2
+            rtbPWRLCh6.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(6, 0) <> 0 Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(6, 1), 2) & formattedHex(currAlignmentData.PWRL(6, 0), 2))
             Me.lblPWRLCh7.Text = strParseData / 100
             rtbPWRLCh7.Text = strParseData / 100
-            rtbPWRLCh7.SelectionAlignment = 2
+            rtbPWRLCh7.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh7.Text = 0
             rtbPWRLCh7.Text = 0
-            rtbPWRLCh7.SelectionAlignment = 2
+            rtbPWRLCh7.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(7, 0) <> 0 Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) <> 0 Then
             strParseData = hex2num(formattedHex(currAlignmentData.PWRL(7, 1), 2) & formattedHex(currAlignmentData.PWRL(7, 0), 2))
             Me.lblPWRLCh8.Text = strParseData / 100
             rtbPWRLCh8.Text = strParseData / 100
-            rtbPWRLCh8.SelectionAlignment = 2
+            rtbPWRLCh8.SelectionAlignment = HorizontalAlignment.Center
         Else
             Me.lblPWRLCh8.Text = 0
             rtbPWRLCh8.Text = 0
-            rtbPWRLCh8.SelectionAlignment = 2
+            rtbPWRLCh8.SelectionAlignment = HorizontalAlignment.Center
         End If
         Exit Sub
 ' As with the other tables, a failure leaves the channels before the error updated and the rest

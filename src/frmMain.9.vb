@@ -5,8 +5,6 @@ Imports System.IO.Ports
 Imports System.Convert
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
-#Region "Windows Code"
-#End Region
 
     '''''''''''''''''''''''''''''''''
     '''' Windows Form Functions ''''
@@ -15,50 +13,50 @@ Partial Public Class frmMain
 
     Sub LoadHiPowerTable()
         On Error GoTo ErrHandler
-        Dim sHex As String
+        Dim strParseData As String
 
 
         ' FreqCh(i, 0) must already hold the current TX value, as set by Load_Frequency_Data. A
         ' zero TX frequency shows 0 instead of reading PWRH.
-        If FreqCh(0, 0) Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) Then
             ' Element 1 comes before element 0 in the string given to hex2num, so swapping the
             ' indices changes the value. Each element is formatted to two digits so the byte
             ' boundary stays fixed.
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(0, 1), 2) & formattedHex(currAlignmentData.PWRH(0, 0), 2))
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(0, 1), 2) & formattedHex(currAlignmentData.PWRH(0, 0), 2))
             ' Shown in hundredths. A decoded 1234 appears as 12.34, because Option Strict Off lets
             ' the string divide as a number.
-            lblPWRHCh1.Text = sHex / 100
-            rtbPWRHCh1.Text = sHex / 100
+            lblPWRHCh1.Text = strParseData / 100
+            rtbPWRHCh1.Text = strParseData / 100
             rtbPWRHCh1.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh1.Text = 0
             rtbPWRHCh1.Text = 0
             rtbPWRHCh1.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(1, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(1, 1), 2) & formattedHex(currAlignmentData.PWRH(1, 0), 2))
-            lblPWRHCh2.Text = sHex / 100
-            rtbPWRHCh2.Text = sHex / 100
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(1, 1), 2) & formattedHex(currAlignmentData.PWRH(1, 0), 2))
+            lblPWRHCh2.Text = strParseData / 100
+            rtbPWRHCh2.Text = strParseData / 100
             rtbPWRHCh2.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh2.Text = 0
             rtbPWRHCh2.Text = 0
             rtbPWRHCh2.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(2, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(2, 1), 2) & formattedHex(currAlignmentData.PWRH(2, 0), 2))
-            lblPWRHCh3.Text = sHex / 100
-            rtbPWRHCh3.Text = sHex / 100
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(2, 1), 2) & formattedHex(currAlignmentData.PWRH(2, 0), 2))
+            lblPWRHCh3.Text = strParseData / 100
+            rtbPWRHCh3.Text = strParseData / 100
             rtbPWRHCh3.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh3.Text = 0
             rtbPWRHCh3.Text = 0
             rtbPWRHCh3.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(3, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(3, 1), 2) & formattedHex(currAlignmentData.PWRH(3, 0), 2))
-            lblPWRHCh4.Text = sHex / 100
-            rtbPWRHCh4.Text = sHex / 100
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(3, 1), 2) & formattedHex(currAlignmentData.PWRH(3, 0), 2))
+            lblPWRHCh4.Text = strParseData / 100
+            rtbPWRHCh4.Text = strParseData / 100
             rtbPWRHCh4.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh4.Text = 0
@@ -66,40 +64,40 @@ Partial Public Class frmMain
             rtbPWRHCh4.SelectionAlignment = HorizontalAlignment.Center
         End If
 
-        If FreqCh(4, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(4, 1), 2) & formattedHex(currAlignmentData.PWRH(4, 0), 2))
-            lblPWRHCh5.Text = sHex / 100
-            rtbPWRHCh5.Text = sHex / 100
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(4, 1), 2) & formattedHex(currAlignmentData.PWRH(4, 0), 2))
+            lblPWRHCh5.Text = strParseData / 100
+            rtbPWRHCh5.Text = strParseData / 100
             rtbPWRHCh5.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh5.Text = 0
             rtbPWRHCh5.Text = 0
             rtbPWRHCh5.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(5, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(5, 1), 2) & formattedHex(currAlignmentData.PWRH(5, 0), 2))
-            lblPWRHCh6.Text = sHex / 100
-            rtbPWRHCh6.Text = sHex / 100
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(5, 1), 2) & formattedHex(currAlignmentData.PWRH(5, 0), 2))
+            lblPWRHCh6.Text = strParseData / 100
+            rtbPWRHCh6.Text = strParseData / 100
             rtbPWRHCh6.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh6.Text = 0
             rtbPWRHCh6.Text = 0
             rtbPWRHCh6.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(6, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(6, 1), 2) & formattedHex(currAlignmentData.PWRH(6, 0), 2))
-            lblPWRHCh7.Text = sHex / 100
-            rtbPWRHCh7.Text = sHex / 100
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(6, 1), 2) & formattedHex(currAlignmentData.PWRH(6, 0), 2))
+            lblPWRHCh7.Text = strParseData / 100
+            rtbPWRHCh7.Text = strParseData / 100
             rtbPWRHCh7.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh7.Text = 0
             rtbPWRHCh7.Text = 0
             rtbPWRHCh7.SelectionAlignment = HorizontalAlignment.Center
         End If
-        If FreqCh(7, 0) Then
-            sHex = hex2num(formattedHex(currAlignmentData.PWRH(7, 1), 2) & formattedHex(currAlignmentData.PWRH(7, 0), 2))
-            lblPWRHCh8.Text = sHex / 100
-            rtbPWRHCh8.Text = sHex / 100
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) Then
+            strParseData = hex2num(formattedHex(currAlignmentData.PWRH(7, 1), 2) & formattedHex(currAlignmentData.PWRH(7, 0), 2))
+            lblPWRHCh8.Text = strParseData / 100
+            rtbPWRHCh8.Text = strParseData / 100
             rtbPWRHCh8.SelectionAlignment = HorizontalAlignment.Center
         Else
             lblPWRHCh8.Text = 0
@@ -124,15 +122,15 @@ ErrHandler:
 
         Dim strTemp As String
         Dim llVal As Long
-        Dim llMax As Long
-        Dim maxChanNum As Long
-        Dim maxChanRem As Long
-        Dim phaseSpacingVal As Long
+        Dim steps500 As Long
+        Dim steps625 As Long
+        Dim rem625 As Long
+        Dim rem500 As Long
         Dim alignFreq As Double
         Dim s As String
         Dim loopindex As Integer
-        Dim strTXFreq_1 As String
-        Dim strRXFreq_1 As String
+        Dim strTXFreq As String
+        Dim strRXFreq As String
         Dim vformat As String
 
 
@@ -153,8 +151,8 @@ ErrHandler:
             ' A side counts as unprogrammed only when its first three digits are ASCII "0". It
             ' then shows dashes and FreqCh gets 0, which LoadHiPowerTable reads as "no channel".
             If (RadioData.ChanStruct(loopindex, 0) = Asc("0")) And (RadioData.ChanStruct(loopindex, 1) = Asc("0")) And (RadioData.ChanStruct(loopindex, 2) = Asc("0")) Then
-                strTXFreq_1 = ("---.------")
-                FreqCh(loopindex, 0) = 0
+                strTXFreq = ("---.------")
+                FreqCh(loopindex, DataArrayHandler.TX_Rx.TX) = 0
             Else
                 ' Nine ASCII digits per side: TX in bytes 0-8, RX in bytes 9-17.
                 s = Chr(RadioData.ChanStruct(loopindex, 0)) & Chr(RadioData.ChanStruct(loopindex, 1)) & _
@@ -164,88 +162,88 @@ ErrHandler:
                             Chr(RadioData.ChanStruct(loopindex, 8))
                 ' Any non-digit byte makes CLng fail and jumps to ErrHandler, so the remaining
                 ' channels and list entries are not filled.
-                FreqCh(loopindex, 0) = CLng(s)
+                FreqCh(loopindex, DataArrayHandler.TX_Rx.TX) = CLng(s)
                 ' The first three digits are the MHz part. "146520000" is shown as 146.520000, and
                 ' FreqCh keeps 146520000.
-                strTXFreq_1 = VB.Format(Val(VB.Mid(s, 1, 3) & "." & VB.Mid(s, 4)), vformat)
+                strTXFreq = VB.Format(Val(VB.Mid(s, 1, 3) & "." & VB.Mid(s, 4)), vformat)
             End If
 
             If (RadioData.ChanStruct(loopindex, 9) = Asc("0")) And (RadioData.ChanStruct(loopindex, 10) = Asc("0")) And (RadioData.ChanStruct(loopindex, 11) = Asc("0")) Then
-                strRXFreq_1 = ("---.------")
-                FreqCh(loopindex, 1) = 0
+                strRXFreq = ("---.------")
+                FreqCh(loopindex, DataArrayHandler.TX_Rx.RX) = 0
             Else
                 s = Chr(RadioData.ChanStruct(loopindex, 9)) & Chr(RadioData.ChanStruct(loopindex, 10)) & _
                     Chr(RadioData.ChanStruct(loopindex, 11)) & Chr(RadioData.ChanStruct(loopindex, 12)) & _
                     Chr(RadioData.ChanStruct(loopindex, 13)) & Chr(RadioData.ChanStruct(loopindex, 14)) & _
                     Chr(RadioData.ChanStruct(loopindex, 15)) & Chr(RadioData.ChanStruct(loopindex, 16)) & _
                             Chr(RadioData.ChanStruct(loopindex, 17))
-                FreqCh(loopindex, 1) = CLng(s)
+                FreqCh(loopindex, DataArrayHandler.TX_Rx.RX) = CLng(s)
                 ' Same layout as TX. FreqCh(i, 1) holds the RX value as a whole number.
-                strRXFreq_1 = VB.Format(Val(VB.Mid(s, 1, 3) & "." & VB.Mid(s, 4)), vformat)
+                strRXFreq = VB.Format(Val(VB.Mid(s, 1, 3) & "." & VB.Mid(s, 4)), vformat)
             End If
 
             Select Case loopindex
                 Case 0
-                    rtbTXFreq_1.Text = strTXFreq_1
-                    rtbRXFreq_1.Text = strRXFreq_1
+                    rtbTXFreq_1.Text = strTXFreq
+                    rtbRXFreq_1.Text = strRXFreq
                     rtbTXFreq_1.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_1.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_1.Text = strTXFreq_1
-                    lblRXFreq_1.Text = strRXFreq_1
+                    lblTXFreq_1.Text = strTXFreq
+                    lblRXFreq_1.Text = strRXFreq
                 Case 1
-                    rtbTXFreq_2.Text = strTXFreq_1
-                    rtbRXFreq_2.Text = strRXFreq_1
+                    rtbTXFreq_2.Text = strTXFreq
+                    rtbRXFreq_2.Text = strRXFreq
                     rtbTXFreq_2.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_2.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_2.Text = strTXFreq_1
-                    lblRXFreq_2.Text = strRXFreq_1
+                    lblTXFreq_2.Text = strTXFreq
+                    lblRXFreq_2.Text = strRXFreq
                 Case 2
-                    rtbTXFreq_3.Text = strTXFreq_1
-                    rtbRXFreq_3.Text = strRXFreq_1
+                    rtbTXFreq_3.Text = strTXFreq
+                    rtbRXFreq_3.Text = strRXFreq
                     rtbTXFreq_3.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_3.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_3.Text = strTXFreq_1
-                    lblRXFreq_3.Text = strRXFreq_1
+                    lblTXFreq_3.Text = strTXFreq
+                    lblRXFreq_3.Text = strRXFreq
                 Case 3
-                    rtbTXFreq_4.Text = strTXFreq_1
-                    rtbRXFreq_4.Text = strRXFreq_1
+                    rtbTXFreq_4.Text = strTXFreq
+                    rtbRXFreq_4.Text = strRXFreq
                     rtbTXFreq_4.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_4.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_4.Text = strTXFreq_1
-                    lblRXFreq_4.Text = strRXFreq_1
+                    lblTXFreq_4.Text = strTXFreq
+                    lblRXFreq_4.Text = strRXFreq
                 Case 4
-                    rtbTXFreq_5.Text = strTXFreq_1
-                    rtbRXFreq_5.Text = strRXFreq_1
+                    rtbTXFreq_5.Text = strTXFreq
+                    rtbRXFreq_5.Text = strRXFreq
                     rtbTXFreq_5.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_5.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_5.Text = strTXFreq_1
-                    lblRXFreq_5.Text = strRXFreq_1
+                    lblTXFreq_5.Text = strTXFreq
+                    lblRXFreq_5.Text = strRXFreq
                 Case 5
-                    rtbTXFreq_6.Text = strTXFreq_1
-                    rtbRXFreq_6.Text = strRXFreq_1
+                    rtbTXFreq_6.Text = strTXFreq
+                    rtbRXFreq_6.Text = strRXFreq
                     rtbTXFreq_6.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_6.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_6.Text = strTXFreq_1
-                    lblRXFreq_6.Text = strRXFreq_1
+                    lblTXFreq_6.Text = strTXFreq
+                    lblRXFreq_6.Text = strRXFreq
                 Case 6
-                    rtbTXFreq_7.Text = strTXFreq_1
-                    rtbRXFreq_7.Text = strRXFreq_1
+                    rtbTXFreq_7.Text = strTXFreq
+                    rtbRXFreq_7.Text = strRXFreq
                     rtbTXFreq_7.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_7.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_7.Text = strTXFreq_1
-                    lblRXFreq_7.Text = strRXFreq_1
+                    lblTXFreq_7.Text = strTXFreq
+                    lblRXFreq_7.Text = strRXFreq
                 Case 7
-                    rtbTXFreq_8.Text = strTXFreq_1
-                    rtbRXFreq_8.Text = strRXFreq_1
+                    rtbTXFreq_8.Text = strTXFreq
+                    rtbRXFreq_8.Text = strRXFreq
                     rtbTXFreq_8.SelectionAlignment = HorizontalAlignment.Center
                     rtbRXFreq_8.SelectionAlignment = HorizontalAlignment.Center
-                    lblTXFreq_8.Text = strTXFreq_1
-                    lblRXFreq_8.Text = strRXFreq_1
+                    lblTXFreq_8.Text = strTXFreq
+                    lblRXFreq_8.Text = strRXFreq
             End Select
 
             ' Add select chan data to list
-            cmbSelectChan.Items.Add(("Channel " & (loopindex + 1) & "    TX:   " & strTXFreq_1 & " MHz,    RX:  " & strRXFreq_1 & " MHz"))
-            cmbSelectChan2.Items.Add(("Channel " & (loopindex + 1) & "    TX:   " & strTXFreq_1 & " MHz,    RX:  " & strRXFreq_1 & " MHz"))
+            cmbSelectChan.Items.Add(("Channel " & (loopindex + 1) & "    TX:   " & strTXFreq & " MHz,    RX:  " & strRXFreq & " MHz"))
+            cmbSelectChan2.Items.Add(("Channel " & (loopindex + 1) & "    TX:   " & strTXFreq & " MHz,    RX:  " & strRXFreq & " MHz"))
 
         Next loopindex
 
@@ -261,14 +259,13 @@ ErrHandler:
         ' value sits above that grid. For 450.00625: llVal = 45000700, remainder 75 against 6.25
         ' kHz and 200 against 5 kHz, so the 6.25 kHz grid is used.
         llVal = Val(strTemp) * 1000 * 100 + 75
-        maxChanNum = llVal \ 625
-        ' figure max channel number
-        llMax = llVal \ 500
-        maxChanRem = llVal - maxChanNum * 625
-        phaseSpacingVal = llVal - llMax * 500
+        steps625 = llVal \ 625
+        steps500 = llVal \ 500
+        rem625 = llVal - steps625 * 625
+        rem500 = llVal - steps500 * 500
         ' The grid with the smaller remainder wins. A frequency on both grids, such as 450.000,
         ' leaves 75 on each, and the tie goes to the 5 kHz branch.
-        If (maxChanRem < phaseSpacingVal) Then
+        If (rem625 < rem500) Then
             alignFreq = System.Math.Round(Val(strTemp) * 1000 / 6.25, 0)
             ' round to nearest step
             alignFreq = alignFreq * 6.25 / 1000
@@ -290,12 +287,11 @@ ErrHandler:
         ' Same step choice as the lower edge, applied to RADFRQH. Keep both blocks identical so
         ' both edges are rounded by one rule.
         llVal = Val(strTemp) * 1000 * 100 + 75
-        maxChanNum = llVal \ 625
-        ' figure max channel number
-        llMax = llVal \ 500
-        maxChanRem = llVal - maxChanNum * 625
-        phaseSpacingVal = llVal - llMax * 500
-        If (maxChanRem < phaseSpacingVal) Then
+        steps625 = llVal \ 625
+        steps500 = llVal \ 500
+        rem625 = llVal - steps625 * 625
+        rem500 = llVal - steps500 * 500
+        If (rem625 < rem500) Then
             alignFreq = System.Math.Round(Val(strTemp) * 1000 / 6.25, 0)
             ' round to nearest step
             alignFreq = alignFreq * 6.25 / 1000
