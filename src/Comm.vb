@@ -624,93 +624,93 @@ L1:
         Next
         ' Deviation, mod balance and per-channel power are taken only for channels whose FreqCh(i,
         ' 0) is set. The other channels keep their earlier values.
-        If FreqCh(0, 0) Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(0, 0) = Val(frmMain.rtbDevCh1.Text)
         End If
-        If FreqCh(1, 0) Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(1, 0) = Val(frmMain.rtbDevCh2.Text)
         End If
-        If FreqCh(2, 0) Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(2, 0) = Val(frmMain.rtbDevCh3.Text)
         End If
-        If FreqCh(3, 0) Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(3, 0) = Val(frmMain.rtbDevCh4.Text)
         End If
-        If FreqCh(4, 0) Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(4, 0) = Val(frmMain.rtbDevCh5.Text)
         End If
-        If FreqCh(5, 0) Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(5, 0) = Val(frmMain.rtbDevCh6.Text)
         End If
-        If FreqCh(6, 0) Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(6, 0) = Val(frmMain.rtbDevCh7.Text)
         End If
-        If FreqCh(7, 0) Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.DEVIATION(7, 0) = Val(frmMain.rtbDevCh8.Text)
         End If
-        If FreqCh(0, 0) Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(0, 0) = Val(frmMain.rtbMODBALCh1.Text)
         End If
-        If FreqCh(1, 0) Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(1, 0) = Val(frmMain.rtbMODBALCh2.Text)
         End If
-        If FreqCh(2, 0) Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(2, 0) = Val(frmMain.rtbMODBALCh3.Text)
         End If
-        If FreqCh(3, 0) Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(3, 0) = Val(frmMain.rtbMODBALCh4.Text)
         End If
-        If FreqCh(4, 0) Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(4, 0) = Val(frmMain.rtbMODBALCh5.Text)
         End If
-        If FreqCh(5, 0) Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(5, 0) = Val(frmMain.rtbMODBALCh6.Text)
         End If
-        If FreqCh(6, 0) Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(6, 0) = Val(frmMain.rtbMODBALCh7.Text)
         End If
-        If FreqCh(7, 0) Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) Then
             currAlignmentData.MODBAL(7, 0) = Val(frmMain.rtbMODBALCh8.Text)
         End If
 
-        If FreqCh(0, 0) Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) Then
             ' Power is entered with up to two decimals and stored as a 16-bit word times 100. For
             ' example, 5 gives 500: high byte 1, low byte F4.
             temp = 100 * Val(frmMain.rtbPWRLCh1.Text)
             currAlignmentData.PWRL(0, 1) = Int(temp / 256)
             currAlignmentData.PWRL(0, 0) = temp And &HFF
         End If
-        If FreqCh(1, 0) Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh2.Text)
             currAlignmentData.PWRL(1, 1) = Int(temp / 256)
             currAlignmentData.PWRL(1, 0) = temp And &HFF
         End If
-        If FreqCh(2, 0) Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh3.Text)
             currAlignmentData.PWRL(2, 1) = Int(temp / 256)
             currAlignmentData.PWRL(2, 0) = temp And &HFF
         End If
-        If FreqCh(3, 0) Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh4.Text)
             currAlignmentData.PWRL(3, 1) = Int(temp / 256)
             currAlignmentData.PWRL(3, 0) = temp And &HFF
         End If
-        If FreqCh(4, 0) Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh5.Text)
             currAlignmentData.PWRL(4, 1) = Int(temp / 256)
             currAlignmentData.PWRL(4, 0) = temp And &HFF
         End If
-        If FreqCh(5, 0) Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh6.Text)
             currAlignmentData.PWRL(5, 1) = Int(temp / 256)
             currAlignmentData.PWRL(5, 0) = temp And &HFF
         End If
-        If FreqCh(6, 0) Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh7.Text)
             currAlignmentData.PWRL(6, 1) = Int(temp / 256)
             currAlignmentData.PWRL(6, 0) = temp And &HFF
         End If
-        If FreqCh(7, 0) Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRLCh8.Text)
             currAlignmentData.PWRL(7, 1) = Int(temp / 256)
             currAlignmentData.PWRL(7, 0) = temp And &HFF
@@ -722,42 +722,42 @@ L1:
         currAlignmentData.COMNLOPWR(1) = Int(temp / 256)
         currAlignmentData.COMNLOPWR(0) = temp And &HFF
 
-        If FreqCh(0, 0) Then
+        If FreqCh(0, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh1.Text)
             currAlignmentData.PWRH(0, 1) = Int(temp / 256)
             currAlignmentData.PWRH(0, 0) = temp And &HFF
         End If
-        If FreqCh(1, 0) Then
+        If FreqCh(1, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh2.Text)
             currAlignmentData.PWRH(1, 1) = Int(temp / 256)
             currAlignmentData.PWRH(1, 0) = temp And &HFF
         End If
-        If FreqCh(2, 0) Then
+        If FreqCh(2, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh3.Text)
             currAlignmentData.PWRH(2, 1) = Int(temp / 256)
             currAlignmentData.PWRH(2, 0) = temp And &HFF
         End If
-        If FreqCh(3, 0) Then
+        If FreqCh(3, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh4.Text)
             currAlignmentData.PWRH(3, 1) = Int(temp / 256)
             currAlignmentData.PWRH(3, 0) = temp And &HFF
         End If
-        If FreqCh(4, 0) Then
+        If FreqCh(4, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh5.Text)
             currAlignmentData.PWRH(4, 1) = Int(temp / 256)
             currAlignmentData.PWRH(4, 0) = temp And &HFF
         End If
-        If FreqCh(5, 0) Then
+        If FreqCh(5, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh6.Text)
             currAlignmentData.PWRH(5, 1) = Int(temp / 256)
             currAlignmentData.PWRH(5, 0) = temp And &HFF
         End If
-        If FreqCh(6, 0) Then
+        If FreqCh(6, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh7.Text)
             currAlignmentData.PWRH(6, 1) = Int(temp / 256)
             currAlignmentData.PWRH(6, 0) = temp And &HFF
         End If
-        If FreqCh(7, 0) Then
+        If FreqCh(7, DataArrayHandler.TX_Rx.TX) Then
             temp = 100 * Val(frmMain.rtbPWRHCh8.Text)
             currAlignmentData.PWRH(7, 1) = Int(temp / 256)
             currAlignmentData.PWRH(7, 0) = temp And &HFF
@@ -1449,7 +1449,7 @@ L1:
             RadioData.ChanStruct(ChIndex, 6) = Asc(Mid(Freq, 7, 1))
             RadioData.ChanStruct(ChIndex, 7) = Asc(Mid(Freq, 8, 1))
             RadioData.ChanStruct(ChIndex, 8) = Asc(Right(Freq, 1))
-            FreqCh(ChIndex, 0) = Freq
+            FreqCh(ChIndex, DataArrayHandler.TX_Rx.TX) = Freq
             If SendCmd("*09" & Freq & "t" & CStr(ChIndex) & Chr(13), 17, 1) = False Then
                 GoTo L1
             End If
@@ -1463,7 +1463,7 @@ L1:
             RadioData.ChanStruct(ChIndex, 15) = Asc(Mid(Freq, 7, 1))
             RadioData.ChanStruct(ChIndex, 16) = Asc(Mid(Freq, 8, 1))
             RadioData.ChanStruct(ChIndex, 17) = Asc(Right(Freq, 1))
-            FreqCh(ChIndex, 1) = Freq
+            FreqCh(ChIndex, DataArrayHandler.TX_Rx.RX) = Freq
             If SendCmd("*09" & Freq & "r" & CStr(ChIndex) & Chr(13), 17, 1) = False Then
                 GoTo L1
             End If

@@ -24,10 +24,10 @@ Partial Public Class frmMain
                 lblTXTimer.Text = rtbTXTimeOut.Text & " sec"
                 Me.Cursor = Cursors.WaitCursor
                 ' Writes byte 22: the address as four hex digits and the timeout as two.
-                SendChar(("*02" & formattedHex(22, 4) & formattedHex(rtbTXTimeOut.Text, 2)) & vbCr, 300)
+                SendChar(("*02" & formattedHex(EETXTOUT, 4) & formattedHex(rtbTXTimeOut.Text, 2)) & vbCr, 300)
                 Me.Cursor = Cursors.Default
                 ' Keeps the local image of byte 22 in step with what was just sent.
-                inBuf(22) = TX_TimeOut
+                inBuf(EETXTOUT) = TX_TimeOut
                 ' Bit 2 (value 4) marks the timeout as unsaved; bits 9, 6 and 3 below do the same
                 ' for power, audio gain and the TX and RX gains, which share bit 3.
                 ChangesMade = ChangesMade Or (2 ^ 2)
@@ -67,9 +67,9 @@ Partial Public Class frmMain
                 ' Updating OldValue keeps Leave from reverting the accepted value.
                 OldValue = TX_TimeOut
                 Me.Cursor = Cursors.WaitCursor
-                SendChar(("*02" & formattedHex(22, 4) & formattedHex(rtbTXTimeOut.Text, 2)) & vbCr, 300)
+                SendChar(("*02" & formattedHex(EETXTOUT, 4) & formattedHex(rtbTXTimeOut.Text, 2)) & vbCr, 300)
                 Me.Cursor = Cursors.Default
-                inBuf(22) = TX_TimeOut
+                inBuf(EETXTOUT) = TX_TimeOut
                 ChangesMade = ChangesMade Or (2 ^ 2)
             End If
         ElseIf InStr("0123456789.", e.KeyChar) <= 0 Then
@@ -144,7 +144,7 @@ Partial Public Class frmMain
         msb = Mid(CC, Len(CC) - 3, 2)
         CC = lsb & msb
 
-        Cmd = "*47" & formattedHexInt(1130, 4) & CC & vbCr
+        Cmd = "*47" & formattedHexInt(Ram_COMNLOPWR, 4) & CC & vbCr
         SendCmd(Cmd, 12, 1, 3)                                  'read response from Rb
         i = 0
         Do
@@ -222,12 +222,12 @@ Partial Public Class frmMain
         lsb = Mid(CC, Len(CC) - 1, 2)
         msb = Mid(CC, Len(CC) - 3, 2)
         CC = lsb & msb
-        Cmd = "*47" & formattedHexInt(1132, 4) & CC & vbCr
+        Cmd = "*47" & formattedHexInt(Ram_COMNHIPWR, 4) & CC & vbCr
         SendCmd(Cmd, 12, 1, 3)                                          'read response from Rb
         i = 0
         Do
             ' Addresses here run 204, 284, … 764, two past the low power blocks.
-            Address = i * 80 + 136 + 68
+            Address = i * 80 + EEChanStart + EE_PowHiOffset
             Cmd = "*47" & formattedHexInt(Address, 4) & CC & vbCr
             SendCmd(Cmd, 12, 1, 3)                                          'read response from Rb
 
@@ -338,14 +338,14 @@ Partial Public Class frmMain
 
     Private Sub hsTXGN_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsTXGN.Enter
         OldValue = rtbTXGN.Text
-        MyLength = CInt(rtbTXGN.MaxLength)
+        MyLength = rtbTXGN.MaxLength
     End Sub
 
     Private Sub hsTXGN_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsTXGN.Scroll
         If Not rtbTXGN.Focused Then rtbTXGN.Focus()
         If e.NewValue <> e.OldValue Then
             OldValue = e.NewValue / 1000
-            rtbTXGN.Text = Format(CDbl(e.NewValue / 1000), "#0.000")
+            rtbTXGN.Text = Format(e.NewValue / 1000, "#0.000")
             rtbTXGN.SelectionAlignment = HorizontalAlignment.Center
             lblTXGN2.Text = rtbTXGN.Text
             Me.Cursor = Cursors.WaitCursor
@@ -368,22 +368,22 @@ Partial Public Class frmMain
                 SendChar("*96" & vbCr, 300)                      'read response from Rb
                 ' The low three bits of the second reply byte pick one of the eight carrier
                 ' blocks, 0 to 7.
-                Dim CC2 As Byte = hex2num(Mid(Echo, 5, 2)) And 7
-                Dim alpha As Integer = CInt(Val(Mid(rtbTXGN.Text, 1, InStr(rtbTXGN.Text, ".") - 1)))
+                Dim CarrierIdx As Byte = hex2num(Mid(Echo, 5, 2)) And 7
+                Dim IntPart As Integer = CInt(Val(Mid(rtbTXGN.Text, 1, InStr(rtbTXGN.Text, ".") - 1)))
                 ' The fraction is scaled to 1/32768 units and truncated; for 0.125 this gives
                 ' 4096, so msb becomes "10", CC "00" and lsb (integer part 0) "00".
-                Dim alpha2 As Single = Int(Val((rtbTXGN.Text) - alpha) * 32768)
-                lsb = formattedHex(alpha, 2)
-                msb = formattedHex(Int(alpha2 / 256), 2)
-                CC = formattedHex(Int(alpha2 And 255), 2)
+                Dim FracScaled As Single = Int(Val((rtbTXGN.Text) - IntPart) * 32768)
+                lsb = formattedHex(IntPart, 2)
+                msb = formattedHex(Int(FracScaled / 256), 2)
+                CC = formattedHex(Int(FracScaled And 255), 2)
                 For i = 0 To 7
                     ' Addresses run 192, 272, … 752.
-                    Address = i * 80 + 136 + 56
+                    Address = i * 80 + EEChanStart + EE_AuxInGainOffset
                     ' Each block receives the fraction low byte first, then its high byte, then
                     ' the integer part.
                     SendCmd("*47" & formattedHexInt(Address, 4) & CC & msb & lsb & vbCr, 16, 1, 3)
                 Next
-                Address = CC2 * 80 + 136 + 56
+                Address = CarrierIdx * 80 + EEChanStart + EE_AuxInGainOffset
                 ' After all eight blocks get *47, the block of the carrier reported by *96 is
                 ' written again with *02.
                 SendCmd("*02" & formattedHexInt(Address, 4) & CC & msb & lsb & vbCr, 16, 1, 3)
@@ -396,26 +396,26 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UpdateTXGN_2()
-        Dim lsb, msb As String
+        Dim FracPart, WholePart As String
         ' A whole number such as "2" has no point and is sent with "00" as its decimals.
         If InStr(rtbTXGN.Text, ".") < 1 Then
-            msb = formattedString(rtbTXGN.Text, 2)
-            lsb = "00"
+            WholePart = formattedString(rtbTXGN.Text, 2)
+            FracPart = "00"
         ElseIf Val(rtbTXGN.Text) = 0 Then
-            msb = "00"
-            lsb = "00"
+            WholePart = "00"
+            FracPart = "00"
         Else
             ' A value like ".5" is rewritten as "0.500" so an integer digit exists before the
             ' point.
             If Val(rtbTXGN.Text) < 1 Then rtbTXGN.Text = Format(Val(rtbTXGN.Text), "#0.000")
             ' *15 takes the integer part and the first two decimals; "1.5" sends the integer "1"
             ' with "50", and a third decimal is dropped.
-            msb = formattedString(Mid(rtbTXGN.Text, 1, InStr(rtbTXGN.Text, ".") - 1), 2)
-            lsb = Mid(rtbTXGN.Text, InStr(rtbTXGN.Text, ".") + 1, 2)
-            If Len(lsb) = 1 Then lsb &= "0"
+            WholePart = formattedString(Mid(rtbTXGN.Text, 1, InStr(rtbTXGN.Text, ".") - 1), 2)
+            FracPart = Mid(rtbTXGN.Text, InStr(rtbTXGN.Text, ".") + 1, 2)
+            If Len(FracPart) = 1 Then FracPart &= "0"
         End If
         rtbTXGN.SelectionAlignment = HorizontalAlignment.Center
-        SendCmd("*15" & msb & lsb & vbCr, 10, 2, 3)                     'send to Rb
+        SendCmd("*15" & WholePart & FracPart & vbCr, 10, 2, 3)                     'send to Rb
     End Sub
 
     ''' <summary>

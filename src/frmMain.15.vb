@@ -16,7 +16,7 @@ Partial Public Class frmMain
         OldValue = sender.Text
     End Sub
     Private Sub rtbTXFreq_4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtbTXFreq_4.KeyPress
-        ' TX boxes pass -1 and RX boxes pass 0 to EnterFreq. Keep that pairing when adding
+        ' TX boxes pass TX and RX boxes pass RX to EnterFreq. Keep that pairing when adding
         ' channels.
         Call EnterFreq(e, TX, sender)
         rtbTXFreq_4.SelectionAlignment = HorizontalAlignment.Center
@@ -154,7 +154,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Function ProgEEFLAG() As Boolean
         Dim Command As String
-        Dim CharCnt As Integer
         Dim CmdStatus As Boolean
 
         CmdStatus = False
@@ -187,8 +186,6 @@ Partial Public Class frmMain
         If TX_Aud_In_Mute_En = False Then EEFlag1_1 = EEFlag1_1 Or &H40
         If RX_Aud_Out_Mute_En = False Then EEFlag1_1 = EEFlag1_1 Or &H80
 
-        Echo = Echo
-
         Command = "*02" & formattedHex(1, 4) & formattedHex(EEFlag1_1, 2) & vbCr
         If SendCmd(Command, 10, 2, 3) = False Then GoTo DataWriteError
 
@@ -205,12 +202,11 @@ Partial Public Class frmMain
             SQwPwrSvrStr = "0000"
         End If
         ' (last byte changes HPF to SQwPwrSvr, issue # 68)
-        Command = "*02" & formattedHexInt(1184, 4) & SQwPwrSvrStr & SQwPwrSvrStr & vbCr  ' address is 1184 dec = 4A0 hex
+        Command = "*02" & formattedHexInt(EE_SQwPwrSvr_En, 4) & SQwPwrSvrStr & SQwPwrSvrStr & vbCr  ' address is 1184 dec = 4A0 hex
         ' This write carries the same four-digit string twice after the address, and its second
         ' argument differs from the single-byte writes above.
         If SendCmd(Command, 17, 2, 3) = False Then GoTo DataWriteError
 
-        CharCnt = Len(Echo)
 
         ' The local mirror is updated only after every write has succeeded. The inBuf indexes
         ' equal the settings addresses: 0, 1 and 2 here, then 4, 6 and 22 in the LED and timer
@@ -545,7 +541,7 @@ DataWriteError:
             If SendCmd("*420" & vbCr, 6, 2, 3) = False Then
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
             End If
-            inBuf(6) = GreenLedCntl
+            inBuf(ROMGreenLedCntl) = GreenLedCntl
             ChangesMade = ChangesMade Or &H2
             Cursor = Cursors.Default
         End If
@@ -568,7 +564,7 @@ DataWriteError:
             If SendCmd("*421" & vbCr, 6, 2, 3) = False Then
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
             End If
-            inBuf(6) = GreenLedCntl
+            inBuf(ROMGreenLedCntl) = GreenLedCntl
             ChangesMade = ChangesMade Or &H2
             Cursor = Cursors.Default
         End If
@@ -585,7 +581,7 @@ DataWriteError:
             If SendCmd("*422" & vbCr, 6, 2, 3) = False Then
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
             End If
-            inBuf(6) = GreenLedCntl
+            inBuf(ROMGreenLedCntl) = GreenLedCntl
             ChangesMade = ChangesMade Or &H2
             Cursor = Cursors.Default
         End If
@@ -602,7 +598,7 @@ DataWriteError:
             If SendCmd("*423" & vbCr, 6, 2, 3) = False Then
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
             End If
-            inBuf(6) = GreenLedCntl
+            inBuf(ROMGreenLedCntl) = GreenLedCntl
             ChangesMade = ChangesMade Or &H2
             Cursor = Cursors.Default
         End If
@@ -615,7 +611,7 @@ DataWriteError:
             If SendCmd("*410" & vbCr, 6, 2, 3) = False Then
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
             End If
-            inBuf(4) = RedLedCntl
+            inBuf(ROMRedLedCntl) = RedLedCntl
             ChangesMade = ChangesMade Or &H2
             Cursor = Cursors.Default
         End If
@@ -628,7 +624,7 @@ DataWriteError:
             If SendCmd("*411" & vbCr, 6, 2, 3) = False Then
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
             End If
-            inBuf(4) = RedLedCntl
+            inBuf(ROMRedLedCntl) = RedLedCntl
             ChangesMade = ChangesMade Or &H2
             Cursor = Cursors.Default
         End If
@@ -681,10 +677,10 @@ DataWriteError:
 
             ' The timer-off state is written as data byte 00 at settings address 22. inBuf(22)
             ' below mirrors it as TX_TimeOut = 0.
-            SendChar("*02" & formattedHex(22, 4) & "00" & vbCr, 300)
+            SendChar("*02" & formattedHex(EETXTOUT, 4) & "00" & vbCr, 300)
 
             Cursor = Cursors.Default
-            inBuf(22) = TX_TimeOut
+            inBuf(EETXTOUT) = TX_TimeOut
             ChangesMade = ChangesMade Or &H4
         End If
     End Sub

@@ -29,32 +29,32 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub UpdateRXGN()
-        Dim T1 As String
-        Dim T2 As String
-        ' A one-character value such as "3" has no decimal point. The whole text becomes T1 and
+        Dim WholePart As String
+        Dim FracPart As String
+        ' A one-character value such as "3" has no decimal point. The whole text becomes WholePart and
         ' the hundredths are "00".
         If Len(rtbRXGN.Text) = 1 Then
-            T1 = formattedString(rtbRXGN.Text, 2)
-            T2 = "00"
+            WholePart = formattedString(rtbRXGN.Text, 2)
+            FracPart = "00"
         ElseIf Val(rtbRXGN.Text) = 0 Then
-            T1 = "00"
-            T2 = "00"
+            WholePart = "00"
+            FracPart = "00"
         Else
             ' A value below 1, such as ".5", is reformatted to "0.50". This leaves a digit before
             ' the point for Left to take.
             If Val(rtbRXGN.Text) < 1 Then
                 rtbRXGN.Text = Format(Val(rtbRXGN.Text), "f")
             End If
-            ' "2.50" splits into T1 from "2" and T2 "50". A single fractional digit, as in "2.5",
+            ' "2.50" splits into WholePart from "2" and FracPart "50". A single fractional digit, as in "2.5",
             ' is padded to "50" below.
-            T1 = formattedString(Microsoft.VisualBasic.Left(rtbRXGN.Text, InStr(rtbRXGN.Text, ".") - 1), 2)
-            T2 = Mid(rtbRXGN.Text, InStr(rtbRXGN.Text, ".") + 1, 2)
-            If Len(T2) = 1 Then
-                T2 = T2 + "0"
+            WholePart = formattedString(Microsoft.VisualBasic.Left(rtbRXGN.Text, InStr(rtbRXGN.Text, ".") - 1), 2)
+            FracPart = Mid(rtbRXGN.Text, InStr(rtbRXGN.Text, ".") + 1, 2)
+            If Len(FracPart) = 1 Then
+                FracPart = FracPart + "0"
             End If
         End If
         rtbRXGN.SelectionAlignment = HorizontalAlignment.Center
-        Comm.SendCmd("*10" + T1 + T2 + vbCr, 10, 2, 3)
+        Comm.SendCmd("*10" + WholePart + FracPart + vbCr, 10, 2, 3)
     End Sub
     Private Sub rbAuxOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbAuxOutFine.Click, rbAuxOutCourse.Click
         If rbAuxOutFine.Checked = True Then
@@ -310,28 +310,28 @@ Partial Public Class frmMain
         ' The String operand is converted to Double, so adding 150 is numeric, and the sum is
         ' stored back as a String. An entry of -200 gives "-50", so the command's sign follows the
         ' offset sum, not the entered value.
-        Dim ttt As String = rtbTXFreq.Text + 150
-        If Val(ttt) < 0 Then
+        Dim OffsetSum As String = rtbTXFreq.Text + 150
+        If Val(OffsetSum) < 0 Then
             If DIR = 8 Then
-                ' The magnitude sent is ttt * 15 after the sign: "-50" gives 750, so the command
+                ' The magnitude sent is OffsetSum * 15 after the sign: "-50" gives 750, so the command
                 ' is "*16-" plus formattedString("750", 4).
-                Comm.SendCmd("*16-" & formattedString(CStr(Abs(Val(ttt * 15))), 4) & vbCr, 11, 1, 3)
+                Comm.SendCmd("*16-" & formattedString(CStr(Abs(Val(OffsetSum * 15))), 4) & vbCr, 11, 1, 3)
             Else
                 ' When that bit is clear, *16 is sent between *13 and *14 with 100 ms pauses. When
                 ' it is set, *16 goes out alone.
                 Comm.SendCmd("*13" & vbCr, 6, 1, 3)
                 Thread.Sleep(100)
-                Comm.SendCmd("*16-" & formattedString(CStr(Abs(Val(ttt * 15))), 4) & vbCr, 11, 1, 3)
+                Comm.SendCmd("*16-" & formattedString(CStr(Abs(Val(OffsetSum * 15))), 4) & vbCr, 11, 1, 3)
                 Thread.Sleep(100)
                 Comm.SendCmd("*14" & vbCr, 6, 1, 3)
             End If
         Else
             If DIR = 8 Then
-                Comm.SendCmd("*16+" & formattedString(CStr(Val(ttt * 15)), 4) & vbCr, 11, 1, 3)
+                Comm.SendCmd("*16+" & formattedString(CStr(Val(OffsetSum * 15)), 4) & vbCr, 11, 1, 3)
             Else
                 Comm.SendCmd("*13" & vbCr, 6, 1, 3)
                 Thread.Sleep(100)
-                Comm.SendCmd("*16+" & formattedString(CStr(Val(ttt * 15)), 4) & vbCr, 11, 1, 3)
+                Comm.SendCmd("*16+" & formattedString(CStr(Val(OffsetSum * 15)), 4) & vbCr, 11, 1, 3)
                 Thread.Sleep(100)
                 Comm.SendCmd("*14" & vbCr, 6, 1, 3)
             End If
@@ -360,9 +360,9 @@ Partial Public Class frmMain
                         ' FreqCh(STAT, 1) is divided by 1000000, then 43.65 is added for VHF
                         ' models and subtracted otherwise. 150000000 shows as 193.65 on a VHF
                         ' model.
-                        cmbSelectChan.Text = "Hardware Chan Select " & STAT + 1 & " *Local Oscillator:  " & (FreqCh(STAT, 1) / 1000000 + 43.65) & " MHz  * "
+                        cmbSelectChan.Text = "Hardware Chan Select " & STAT + 1 & " *Local Oscillator:  " & (FreqCh(STAT, DataArrayHandler.TX_Rx.RX) / 1000000 + 43.65) & " MHz  * "
                     Else
-                        cmbSelectChan.Text = "Hardware Chan Select " & STAT + 1 & " *Local Oscillator:  " & (FreqCh(STAT, 1) / 1000000 - 43.65) & " MHz  * "
+                        cmbSelectChan.Text = "Hardware Chan Select " & STAT + 1 & " *Local Oscillator:  " & (FreqCh(STAT, DataArrayHandler.TX_Rx.RX) / 1000000 - 43.65) & " MHz  * "
                     End If
                 ElseIf cmbSelectChan.SelectedIndex = 9 Then
                     If VHFmodel Then
@@ -380,9 +380,9 @@ Partial Public Class frmMain
                     End If
                 Else
                     If VHFmodel Then
-                        cmbSelectChan.Text = "Hardware Chan Select " & (cmbSelectChan.SelectedIndex + 1) & " *Local Oscillator:  " & (FreqCh(cmbSelectChan.SelectedIndex, 1) / 1000000 + 43.65) & " MHz  * "
+                        cmbSelectChan.Text = "Hardware Chan Select " & (cmbSelectChan.SelectedIndex + 1) & " *Local Oscillator:  " & (FreqCh(cmbSelectChan.SelectedIndex, DataArrayHandler.TX_Rx.RX) / 1000000 + 43.65) & " MHz  * "
                     Else
-                        cmbSelectChan.Text = "Hardware Chan Select " & (cmbSelectChan.SelectedIndex + 1) & " *Local Oscillator:  " & (FreqCh(cmbSelectChan.SelectedIndex, 1) / 1000000 - 43.65) & " MHz  * "
+                        cmbSelectChan.Text = "Hardware Chan Select " & (cmbSelectChan.SelectedIndex + 1) & " *Local Oscillator:  " & (FreqCh(cmbSelectChan.SelectedIndex, DataArrayHandler.TX_Rx.RX) / 1000000 - 43.65) & " MHz  * "
                     End If
                 End If
             Else

@@ -74,12 +74,12 @@ Partial Public Class frmMain
         ' The radio gets (value + 150) × 15, as an explicit sign and four digits. For example, 10
         ' gives 160 × 15 = 2400, sent as "*16+" with 2400, and -200 gives -50, sent as "*16-" with
         ' 750.
-        Dim use As String = CStr(CDbl(rtbRXFreq.Text) + 150)
+        Dim OffsetSum As String = CStr(CDbl(rtbRXFreq.Text) + 150)
 
-        If Val(use) < 0 Then
-            SendCmd("*16-" + formattedString(Math.Abs(Val(CDbl(use) * 15)), 4) & vbCr, 11, 1, 3)
+        If Val(OffsetSum) < 0 Then
+            SendCmd("*16-" + formattedString(Math.Abs(Val(CDbl(OffsetSum) * 15)), 4) & vbCr, 11, 1, 3)
         Else
-            SendCmd("*16+" & formattedString(Val(CDbl(use) * 15), 4) + vbCr, 11, 1, 3)
+            SendCmd("*16+" & formattedString(Val(CDbl(OffsetSum) * 15), 4) + vbCr, 11, 1, 3)
         End If
         Return True
     End Function
@@ -167,7 +167,7 @@ Partial Public Class frmMain
             If CustDev And 2 ^ i Then
                 ' The address per channel is i × 80 + 191, in four hex digits, so channel 0 is 191
                 ' and channel 7 is 751.
-                If Not SendCmd20(TuningComm.formattedHexInt(i * 80 + 136 + 54 + 1, 4), _
+                If Not SendCmd20(TuningComm.formattedHexInt(i * 80 + EEChanStart + EE_DeviationOffset + 1, 4), _
                                  TuningComm.formattedString(currAlignmentData.DEVIATION(i, 0) * 3, 4), CByte(i)) Then
                     ' A failed write ends the loop, so the CustDEV flags of later channels keep
                     ' their previous values.
@@ -175,7 +175,7 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
                 ' This mirrors bit i of CustDev: &H80 when the bit is set, 0 when it is clear.
-                currAlignmentData.CustDEV(i) = &H80S
+                currAlignmentData.CustDEV(i) = &H80
             Else
                 currAlignmentData.CustDEV(i) = 0
             End If
@@ -249,12 +249,12 @@ Partial Public Class frmMain
         'Write to the chip if necessary to make the table read - only
         For i As Integer = 0 To 7
             If CustDev And 2 ^ i Then
-                If Not SendCmd20(TuningComm.formattedHexInt(i * 80 + 136 + 54 + 1, 4), _
+                If Not SendCmd20(TuningComm.formattedHexInt(i * 80 + EEChanStart + EE_DeviationOffset + 1, 4), _
                                  TuningComm.formattedString(currAlignmentData.DEVIATION(i, 0) * 3, 4), CByte(i)) Then
                     BadWrite()
                     Exit Sub
                 End If
-                currAlignmentData.CustDEV(i) = &H80S
+                currAlignmentData.CustDEV(i) = &H80
             Else
                 currAlignmentData.CustDEV(i) = 0
             End If
@@ -347,13 +347,13 @@ Partial Public Class frmMain
             If CustModBAL And 2 ^ i Then
                 ' The address is i × 80 + 189, two below the deviation address of the same
                 ' channel.
-                If Not SendCmd19(TuningComm.formattedHexInt(i * 80 + 136 + 52 + 1, 4), _
+                If Not SendCmd19(TuningComm.formattedHexInt(i * 80 + EEChanStart + EE_ModBalOffset + 1, 4), _
                                  formattedString(CInt(currAlignmentData.MODBAL(i, 0)), 4), CByte(i)) Then
                     ' BadWrite does not end this loop, so the channel is still flagged &H80 and
                     ' later channels are still written.
                     BadWrite()
                 End If
-                currAlignmentData.CustMODBAL(i) = &H80S
+                currAlignmentData.CustMODBAL(i) = &H80
             Else
                 currAlignmentData.CustMODBAL(i) = 0
             End If
@@ -421,11 +421,11 @@ Partial Public Class frmMain
         'Write to the chip if necessary to make the table read - only
         For i As Integer = 0 To 7
             If CustModBAL And 2 ^ i Then
-                If Not SendCmd19(TuningComm.formattedHexInt(i * 80 + 136 + 52 + 1, 4), _
+                If Not SendCmd19(TuningComm.formattedHexInt(i * 80 + EEChanStart + EE_ModBalOffset + 1, 4), _
                                  formattedString(CInt(currAlignmentData.MODBAL(i, 0)), 4), CByte(i)) Then
                     BadWrite()
                 End If
-                currAlignmentData.CustMODBAL(i) = &H80S
+                currAlignmentData.CustMODBAL(i) = &H80
             Else
                 currAlignmentData.CustMODBAL(i) = 0
             End If
@@ -546,7 +546,7 @@ Partial Public Class frmMain
             Dim ChIndex As Integer = CInt(Microsoft.VisualBasic.Right(sender.Name, 1)) - 1
             OldValue = sender.Text
             Cursor = Cursors.WaitCursor
-            If Not SendCmd20(formattedHexInt(ChIndex * 80 + 136 + 54 + 1, 4), formattedString(CDbl(sender.Text) * 3, 4), ChIndex) Then
+            If Not SendCmd20(formattedHexInt(ChIndex * 80 + EEChanStart + EE_DeviationOffset + 1, 4), formattedString(CDbl(sender.Text) * 3, 4), ChIndex) Then
                 BadWrite()
             End If
             currAlignmentData.DEVIATION(ChIndex, 0) = CInt(sender.Text)
@@ -574,7 +574,7 @@ Partial Public Class frmMain
             Dim ChIndex As Integer = CInt(Microsoft.VisualBasic.Right(sender.Name, 1)) - 1
             OldValue = sender.Text
             Cursor = Cursors.WaitCursor
-            If Not SendCmd19(formattedHexInt(ChIndex * 80 + 136 + 52 + 1, 4), formattedString(CInt(sender.Text), 4), ChIndex) Then
+            If Not SendCmd19(formattedHexInt(ChIndex * 80 + EEChanStart + EE_ModBalOffset + 1, 4), formattedString(CInt(sender.Text), 4), ChIndex) Then
                 BadWrite()
             End If
             currAlignmentData.MODBAL(ChIndex, 0) = CByte(sender.Text)

@@ -283,10 +283,10 @@ Partial Public Class frmMain
             ' Each channel record is 80 bytes from offset 136. Bytes 0 to 8 hold one frequency as
             ' ASCII digits in Hz, for example "155250000" / 1000000 = 155.25. Bytes 9 to 17 hold
             ' the second frequency.
-            sBoth = Chr(outBuf((Index * 80) + 136 + 0)) & Chr(outBuf((Index * 80) + 136 + 1)) & Chr(outBuf((Index * 80) + 136 + 2)) _
-                        & Chr(outBuf((Index * 80) + 136 + 3)) & Chr(outBuf((Index * 80) + 136 + 4)) & Chr(outBuf((Index * 80) + 136 + 5)) _
-                        & Chr(outBuf((Index * 80) + 136 + 6)) & Chr(outBuf((Index * 80) + 136 + 7)) & Chr(outBuf((Index * 80) + 136 + 8))
-            Comm.FreqSetting(-1, CDbl(sBoth) / 1000000)
+            sBoth = Chr(outBuf((Index * 80) + EEChanStart + 0)) & Chr(outBuf((Index * 80) + EEChanStart + 1)) & Chr(outBuf((Index * 80) + EEChanStart + 2)) _
+                        & Chr(outBuf((Index * 80) + EEChanStart + 3)) & Chr(outBuf((Index * 80) + EEChanStart + 4)) & Chr(outBuf((Index * 80) + EEChanStart + 5)) _
+                        & Chr(outBuf((Index * 80) + EEChanStart + 6)) & Chr(outBuf((Index * 80) + EEChanStart + 7)) & Chr(outBuf((Index * 80) + EEChanStart + 8))
+            Comm.FreqSetting(TX, CDbl(sBoth) / 1000000)
             System.Threading.Thread.Sleep(10)
             ProgressBar1.Value += ProgBar1Num
 
@@ -296,10 +296,10 @@ Partial Public Class frmMain
         For Index = 0 To 7
             ChanIndex = Index + 1
 
-            sBoth = Chr(outBuf((Index * 80) + 136 + 9)) & Chr(outBuf((Index * 80) + 136 + 10)) & Chr(outBuf((Index * 80) + 136 + 11)) _
-                        & Chr(outBuf((Index * 80) + 136 + 12)) & Chr(outBuf((Index * 80) + 136 + 13)) & Chr(outBuf((Index * 80) + 136 + 14)) _
-                        & Chr(outBuf((Index * 80) + 136 + 15)) & Chr(outBuf((Index * 80) + 136 + 16)) & Chr(outBuf((Index * 80) + 136 + 17))
-            Comm.FreqSetting(0, CDbl(sBoth) / 1000000)
+            sBoth = Chr(outBuf((Index * 80) + EEChanStart + 9)) & Chr(outBuf((Index * 80) + EEChanStart + 10)) & Chr(outBuf((Index * 80) + EEChanStart + 11)) _
+                        & Chr(outBuf((Index * 80) + EEChanStart + 12)) & Chr(outBuf((Index * 80) + EEChanStart + 13)) & Chr(outBuf((Index * 80) + EEChanStart + 14)) _
+                        & Chr(outBuf((Index * 80) + EEChanStart + 15)) & Chr(outBuf((Index * 80) + EEChanStart + 16)) & Chr(outBuf((Index * 80) + EEChanStart + 17))
+            Comm.FreqSetting(RX, CDbl(sBoth) / 1000000)
             System.Threading.Thread.Sleep(10)
             ProgressBar1.Value += ProgBar1Num
 
@@ -316,8 +316,8 @@ Partial Public Class frmMain
             ' Each legacy frequency is 3 bytes, printed as two hex digits each with "000" added.
             ' Bytes &H15 &H52 &H50 give "155250000", which is 155.25 MHz. A nibble above 9 gives
             ' letters that CDbl cannot parse.
-            sBoth = formattedHex(outBuf(((Index * 3) + 86) + 0), 2) & formattedHex(outBuf(((Index * 3) + 86) + 1), 2) & formattedHex(outBuf(((Index * 3) + 86) + 2), 2) & "000"
-            Comm.FreqSetting(-1, CDbl(sBoth) / 1000000)
+            sBoth = formattedHex(outBuf(((Index * 3) + TxFreqArray) + 0), 2) & formattedHex(outBuf(((Index * 3) + TxFreqArray) + 1), 2) & formattedHex(outBuf(((Index * 3) + TxFreqArray) + 2), 2) & "000"
+            Comm.FreqSetting(TX, CDbl(sBoth) / 1000000)
             System.Threading.Thread.Sleep(10)
             ProgressBar1.Value += ProgBar1Num
 
@@ -326,8 +326,8 @@ Partial Public Class frmMain
         Next
         For Index = 0 To 7
             ChanIndex = Index + 1
-            sBoth = formattedHex(outBuf(((Index * 3) + 158) + 0), 2) & formattedHex(outBuf(((Index * 3) + 158) + 1), 2) & formattedHex(outBuf(((Index * 3) + 158) + 2), 2) & "000"
-            Comm.FreqSetting(0, CDbl(sBoth) / 1000000)
+            sBoth = formattedHex(outBuf(((Index * 3) + RxFreqArray) + 0), 2) & formattedHex(outBuf(((Index * 3) + RxFreqArray) + 1), 2) & formattedHex(outBuf(((Index * 3) + RxFreqArray) + 2), 2) & "000"
+            Comm.FreqSetting(RX, CDbl(sBoth) / 1000000)
             System.Threading.Thread.Sleep(10)
             ProgressBar1.Value += ProgBar1Num
 
@@ -345,18 +345,18 @@ Partial Public Class frmMain
         Comm.SendChar("*47" & formattedHex(0, 4) & sTX & vbCr, 300)
         ProgressBar1.Value += ProgBar1Num
         Refresh()
-        sTX = formattedHex(outBuf(1184), 2) & "00"
+        sTX = formattedHex(outBuf(EE_SQwPwrSvr_En), 2) & "00"
         ' Byte 1184 is sent with "00", and that pair is sent twice.
-        Comm.SendChar("*47" & formattedHexInt(1184, 4) & sTX & sTX & vbCr, 300)
+        Comm.SendChar("*47" & formattedHexInt(EE_SQwPwrSvr_En, 4) & sTX & sTX & vbCr, 300)
         ProgressBar1.Value += ProgBar1Num
         Refresh()
         ' Addresses 4 to 7 are written as byte 4, 0, byte 6, 0.
-        sTX = formattedHex(outBuf(4), 2) & "00"
-        sTX = sTX & formattedHex(outBuf(6), 2) & "00"
-        Comm.SendChar("*47" & formattedHex(4, 4) & sTX & vbCr, 300)
+        sTX = formattedHex(outBuf(ROMRedLedCntl), 2) & "00"
+        sTX = sTX & formattedHex(outBuf(ROMGreenLedCntl), 2) & "00"
+        Comm.SendChar("*47" & formattedHex(ROMRedLedCntl, 4) & sTX & vbCr, 300)
         ProgressBar1.Value += ProgBar1Num
         Refresh()
-        Comm.SendChar("*47" & formattedHex(22, 4) & formattedHex(outBuf(22), 2) & vbCr, 300)
+        Comm.SendChar("*47" & formattedHex(EETXTOUT, 4) & formattedHex(outBuf(EETXTOUT), 2) & vbCr, 300)
         ProgressBar1.Value += ProgBar1Num
         Refresh()
     End Sub
@@ -385,7 +385,7 @@ Partial Public Class frmMain
         Refresh()
         ' Legacy byte 326 is written to address 22, the same address that byte 22 of a current
         ' file goes to.
-        Comm.SendChar("*47" & formattedHex(22, 4) & formattedHex(outBuf(326), 2) & vbCr, 300)
+        Comm.SendChar("*47" & formattedHex(EETXTOUT, 4) & formattedHex(outBuf(EETXTOUTArray), 2) & vbCr, 300)
 
 
         ProgressBar1.Value += ProgBar1Num
@@ -397,7 +397,7 @@ Partial Public Class frmMain
         Dim Index As Integer
         Dim sBoth As String
         Dim audgain As Single
-        Dim sq_level As String
+        Dim FracDigits As String
         Dim WholeVal As Byte
 
         ' Per-channel tuning, audio gains and RAM words 1130 and 1132 are written only on a full
@@ -406,13 +406,13 @@ Partial Public Class frmMain
             For Index = 0 To 7
                 ' The high byte is formatted first, so offsets 69 and 68 rebuild a little-endian
                 ' word. &H12 at 69 and &H34 at 68 give "1234", which is 4660.
-                sBoth = hex2num(formattedHex(outBuf(Index * 80 + 136 + 68 + 1), 2) & formattedHex(outBuf(Index * 80 + 136 + 68), 2))
+                sBoth = hex2num(formattedHex(outBuf(Index * 80 + EEChanStart + EE_PowHiOffset + 1), 2) & formattedHex(outBuf(Index * 80 + EEChanStart + EE_PowHiOffset), 2))
                 Comm.SendCmd("*17" & formattedString(sBoth, 4) & Index & vbCr, 11, 2, 3)
                 ProgressBar1.Value += ProgBar1Num
                 Refresh()
             Next
             For Index = 0 To 7
-                sBoth = hex2num(formattedHex(outBuf(Index * 80 + 136 + 66 + 1), 2) & formattedHex(outBuf(Index * 80 + 136 + 66), 2))
+                sBoth = hex2num(formattedHex(outBuf(Index * 80 + EEChanStart + EE_PowLowOffset + 1), 2) & formattedHex(outBuf(Index * 80 + EEChanStart + EE_PowLowOffset), 2))
                 Comm.SendCmd("*18" & formattedString(sBoth, 4) & Index & vbCr, 11, 2, 3)
                 ProgressBar1.Value += ProgBar1Num
                 Refresh()
@@ -442,12 +442,12 @@ Partial Public Class frmMain
             End If
             ProgressBar1.Value += ProgBar1Num
             Refresh()
-            sBoth = hex2num(formattedHex(outBuf(1131), 2) & formattedHex(outBuf(1130), 2))
-            Comm.RamWrite(1130, HexFormat(CInt(sBoth), "0000"))
+            sBoth = hex2num(formattedHex(outBuf(1131), 2) & formattedHex(outBuf(Ram_COMNLOPWR), 2))
+            Comm.RamWrite(Ram_COMNLOPWR, HexFormat(CInt(sBoth), "0000"))
             ProgressBar1.Value += ProgBar1Num
             Refresh()
-            sBoth = hex2num(formattedHex(outBuf(1133), 2) & formattedHex(outBuf(1132), 2))
-            Comm.RamWrite(1132, HexFormat(CInt(sBoth), "0000"))
+            sBoth = hex2num(formattedHex(outBuf(1133), 2) & formattedHex(outBuf(Ram_COMNHIPWR), 2))
+            Comm.RamWrite(Ram_COMNHIPWR, HexFormat(CInt(sBoth), "0000"))
             ProgressBar1.Value += ProgBar1Num
             Refresh()
         End If
@@ -455,43 +455,43 @@ Partial Public Class frmMain
         ' Bytes &HC0/&HC1 are a fraction of 32768, kept to at most three decimals. 16384 gives
         ' 0.5, and with whole part &HC2 = 3 the result is "3.5", sent as "*15" "03" "50".
         audgain = Math.Round((((outBuf(&HC1) * 256 + outBuf(&HC0)) / 32768) * 100), 1) / 100
-        Dim WholeHz As String = CStr(outBuf(&HC2) + audgain)
+        Dim GainText As String = CStr(outBuf(&HC2) + audgain)
         ' The split searches for "."; if CStr produces no "." the fraction is sent as "00". Only
         ' the first two fraction digits are kept.
-        If InStr(WholeHz, ".") < 1 Then
-            sBoth = formattedString(WholeHz, 2)
-            sq_level = "00"
+        If InStr(GainText, ".") < 1 Then
+            sBoth = formattedString(GainText, 2)
+            FracDigits = "00"
         Else
-            sBoth = formattedString(Mid(WholeHz, 1, InStr(WholeHz, ".") - 1), 2)
-            sq_level = Mid(WholeHz, InStr(WholeHz, ".") + 1, 2)
-            If Len(sq_level) = 1 Then
-                sq_level = sq_level & "0"
+            sBoth = formattedString(Mid(GainText, 1, InStr(GainText, ".") - 1), 2)
+            FracDigits = Mid(GainText, InStr(GainText, ".") + 1, 2)
+            If Len(FracDigits) = 1 Then
+                FracDigits = FracDigits & "0"
             End If
         End If
 
-        Comm.SendCmd("*15" & sBoth & sq_level & vbCr, 10, 2, 3)
+        Comm.SendCmd("*15" & sBoth & FracDigits & vbCr, 10, 2, 3)
         ProgressBar1.Value += ProgBar1Num
         Refresh()
 
         WholeVal = outBuf(&HC6)
         audgain = Math.Round((((outBuf(&HC5) * 256 + outBuf(&HC4)) / 32768) * 100), 1) / 100
-        WholeHz = CStr(WholeVal + audgain)
-        If InStr(WholeHz, ".") < 1 Then
-            sBoth = formattedString(WholeHz, 2)
-            sq_level = "00"
+        GainText = CStr(WholeVal + audgain)
+        If InStr(GainText, ".") < 1 Then
+            sBoth = formattedString(GainText, 2)
+            FracDigits = "00"
         Else
-            sBoth = formattedString(Mid(WholeHz, 1, InStr(WholeHz, ".") - 1), 2)
-            sq_level = Mid(WholeHz, InStr(WholeHz, ".") + 1, 2)
-            If Len(sq_level) = 1 Then
-                sq_level = sq_level & "0"
+            sBoth = formattedString(Mid(GainText, 1, InStr(GainText, ".") - 1), 2)
+            FracDigits = Mid(GainText, InStr(GainText, ".") + 1, 2)
+            If Len(FracDigits) = 1 Then
+                FracDigits = FracDigits & "0"
             End If
         End If
-        Comm.SendCmd("*10" & sBoth & sq_level & vbCr, 10, 2, 3)
+        Comm.SendCmd("*10" & sBoth & FracDigits & vbCr, 10, 2, 3)
         ProgressBar1.Value += ProgBar1Num
         Refresh()
         For Index = 0 To 7
             ' Offset 64 of each channel record is sent with the 0-based channel index.
-            Comm.SendCmd("*43" & formattedString(outBuf((Index * 80) + 136 + 64), 4) & Index & vbCr, 11, 2, 3)
+            Comm.SendCmd("*43" & formattedString(outBuf((Index * 80) + EEChanStart + EE_AfPaGainOffset), 4) & Index & vbCr, 11, 2, 3)
 
             ProgressBar1.Value += ProgBar1Num
             Refresh()
@@ -500,42 +500,42 @@ Partial Public Class frmMain
     Public Sub InitOldTuneInfo()
 
         Dim audgain As Integer
-        Dim WholeHz, sBoth, sq_level As String
+        Dim GainText, sBoth, FracDigits As String
 
 
         ' Storing into an Integer rounds the product. Byte 100 gives 2356.25, then 2356, then
         ' "23.56", which is sent as "2356".
-        audgain = outBuf(270) * 23.5625
-        WholeHz = CStr(audgain / 100)
-        If InStr(WholeHz, ".") < 1 Then
-            sBoth = formattedString(WholeHz, 2)
-            sq_level = "00"
+        audgain = outBuf(EE_TXGain) * 23.5625
+        GainText = CStr(audgain / 100)
+        If InStr(GainText, ".") < 1 Then
+            sBoth = formattedString(GainText, 2)
+            FracDigits = "00"
         Else
-            sBoth = formattedString(Mid(WholeHz, 1, InStr(WholeHz, ".") - 1), 2)
-            sq_level = Mid(WholeHz, InStr(WholeHz, ".") + 1, 2)
-            If Len(sq_level) = 1 Then
-                sq_level = sq_level & "0"
+            sBoth = formattedString(Mid(GainText, 1, InStr(GainText, ".") - 1), 2)
+            FracDigits = Mid(GainText, InStr(GainText, ".") + 1, 2)
+            If Len(FracDigits) = 1 Then
+                FracDigits = FracDigits & "0"
             End If
         End If
 
-        Comm.SendCmd("*15" & sBoth & sq_level & vbCr, 10, 2, 3)
+        Comm.SendCmd("*15" & sBoth & FracDigits & vbCr, 10, 2, 3)
 
         ProgressBar1.Value += ProgBar1Num
         Refresh()
 
 
         ' Byte 40 gives 506.25, stored as 506, which is "5.06" and is sent as "0506".
-        audgain = outBuf(278) * 12.65625
-        WholeHz = CStr(audgain / 100)
-        If InStr(WholeHz, ".") < 1 Then
-            sBoth = formattedString(WholeHz, 2)
-            sq_level = "00"
+        audgain = outBuf(EE_RXGain) * 12.65625
+        GainText = CStr(audgain / 100)
+        If InStr(GainText, ".") < 1 Then
+            sBoth = formattedString(GainText, 2)
+            FracDigits = "00"
         Else
-            sBoth = formattedString(Mid(WholeHz, 1, InStr(WholeHz, ".") - 1), 2)
-            sq_level = Mid(WholeHz, InStr(WholeHz, ".") + 1, 2)
-            If Len(sq_level) = 1 Then sq_level = sq_level & "0"
+            sBoth = formattedString(Mid(GainText, 1, InStr(GainText, ".") - 1), 2)
+            FracDigits = Mid(GainText, InStr(GainText, ".") + 1, 2)
+            If Len(FracDigits) = 1 Then FracDigits = FracDigits & "0"
         End If
-        Comm.SendCmd("*10" & sBoth & sq_level & vbCr, 10, 2, 3)
+        Comm.SendCmd("*10" & sBoth & FracDigits & vbCr, 10, 2, 3)
 
         ProgressBar1.Value += ProgBar1Num
         Refresh()

@@ -19,13 +19,13 @@ Partial Public Class frmMain
                 ' cmbPwrTblFreq_KeyPress formats frequencies to.
                 Comm.SendChar("*64000000000" & vbCr, 300) 'write value when freq zero (no power table data)
             Else
-                Comm.SendChar("*64" & CStr(PwrTblFreq(i)) & vbCr, 300) 'write value to psoc
+                Comm.SendChar("*64" & PwrTblFreq(i) & vbCr, 300) 'write value to psoc
             End If
         Next i
         ' Sent after the table so that the first table frequency becomes the current TX/RX
         ' frequency.
-        Comm.SendChar("*09" & CStr(PwrTblFreq(0)) & "t" & vbCr, 1000) 'set tx freq to first freq in power table (else ones from power table not selectable)
-        Comm.SendChar("*09" & CStr(PwrTblFreq(0)) & "r" & vbCr, 1000) 'set rx freq to first freq in power table
+        Comm.SendChar("*09" & PwrTblFreq(0) & "t" & vbCr, 1000) 'set tx freq to first freq in power table (else ones from power table not selectable)
+        Comm.SendChar("*09" & PwrTblFreq(0) & "r" & vbCr, 1000) 'set rx freq to first freq in power table
         Comm.SendChar("*998" & vbCr, 1000) ' end assigning usage for zero freq
 
     End Sub
@@ -217,7 +217,7 @@ Partial Public Class frmMain
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub cmbSelectChan2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbSelectChan2.SelectedIndexChanged
-        Dim MHz As String
+        Dim FreqHz As String
 
         If Reading = True Then
             Exit Sub
@@ -250,9 +250,9 @@ Partial Public Class frmMain
                 ' between edges and channels keeps the current mode.
                 If TempRamChan = 0 Then Comm.SendChar("*21" & vbCr, 1000) 'for custom ramp rates
                 ' Band edge in MHz converted to Hz, e.g. 136.5 becomes "136500000".
-                MHz = CStr(Structures.RadioData.ReadOnlys.RADFRQL * 1000000)
-                Comm.SendChar("*09" & MHz & "t" & vbCr, 100) '  Write TX Freq in Hz
-                Comm.SendChar("*09" & MHz & "r" & vbCr, 100) '  Write RX Freq in Hz
+                FreqHz = CStr(Structures.RadioData.ReadOnlys.RADFRQL * 1000000)
+                Comm.SendChar("*09" & FreqHz & "t" & vbCr, 100) '  Write TX Freq in Hz
+                Comm.SendChar("*09" & FreqHz & "r" & vbCr, 100) '  Write RX Freq in Hz
                 TempRamChan = 1
                 LastChannel = 9
                 gbAALBE.Enabled = True
@@ -262,9 +262,9 @@ Partial Public Class frmMain
             Case 10 ' edit band edge
                 Me.Cursor = Cursors.WaitCursor
                 If TempRamChan = 0 Then Comm.SendChar("*21" & vbCr, 1000) 'for custom ramp rates
-                MHz = CStr(Structures.RadioData.ReadOnlys.RADFRQH * 1000000)
-                Comm.SendChar("*09" & MHz & "t" & vbCr, 100) '  Write TX Freq in Hz
-                Comm.SendChar("*09" & MHz & "r" & vbCr, 100) '  Write RX Freq in Hz
+                FreqHz = CStr(Structures.RadioData.ReadOnlys.RADFRQH * 1000000)
+                Comm.SendChar("*09" & FreqHz & "t" & vbCr, 100) '  Write TX Freq in Hz
+                Comm.SendChar("*09" & FreqHz & "r" & vbCr, 100) '  Write RX Freq in Hz
                 TempRamChan = 2
                 LastChannel = 10
                 gbAALBE.Enabled = False
@@ -272,7 +272,7 @@ Partial Public Class frmMain
                 EdgeAlignEnable()
 
             Case Else
-                If FreqCh(sender.SelectedIndex, 0) = 0 And FreqCh(sender.SelectedIndex, 1) = 0 Then
+                If FreqCh(sender.SelectedIndex, DataArrayHandler.TX_Rx.TX) = 0 And FreqCh(sender.SelectedIndex, DataArrayHandler.TX_Rx.RX) = 0 Then
                     MsgBox("The selected channel does not have frequency data.", MsgBoxStyle.OkOnly, "No Channel Data")
                     ' This raises the handler again with index 8, which only acts if TempRamChan
                     ' is not 0.
@@ -283,10 +283,10 @@ Partial Public Class frmMain
 
                     Me.Cursor = Cursors.WaitCursor
                     If TempRamChan = 0 Then Comm.SendChar("*21" & vbCr, 1000) 'for custom ramp rates
-                    MHz = CStr(FreqCh(sender.SelectedIndex, 0))
-                    Comm.SendChar("*09" & MHz & "t" & vbCr, 100) '  Write TX Freq in Hz
-                    MHz = CStr(FreqCh(sender.SelectedIndex, 1))
-                    Comm.SendChar("*09" & MHz & "r" & vbCr, 100) '  Write RX Freq in Hz
+                    FreqHz = CStr(FreqCh(sender.SelectedIndex, DataArrayHandler.TX_Rx.TX))
+                    Comm.SendChar("*09" & FreqHz & "t" & vbCr, 100) '  Write TX Freq in Hz
+                    FreqHz = CStr(FreqCh(sender.SelectedIndex, DataArrayHandler.TX_Rx.RX))
+                    Comm.SendChar("*09" & FreqHz & "r" & vbCr, 100) '  Write RX Freq in Hz
                     ' TempRamChan codes: 0 none, 1 lower edge, 2 upper edge, 3 channel.
                     TempRamChan = 3
                     LastChannel = sender.SelectedIndex

@@ -106,10 +106,10 @@ AddPwr:
             Exit Sub
         End If
         ' Setting KeyChar to Chr(0) drops the key. Backspace passes through unchanged.
-        If e.KeyChar = Chr(&H20S) Then e.KeyChar = Chr(0) ' ignore spaces.
-        If e.KeyChar = Chr(&H1BS) Then e.KeyChar = Chr(0) ' ignore ESC.
-        If e.KeyChar = Chr(&H8S) Then Exit Sub
-        If e.KeyChar = Chr(&HDS) Then
+        If e.KeyChar = Chr(&H20) Then e.KeyChar = Chr(0) ' ignore spaces.
+        If e.KeyChar = Chr(&H1B) Then e.KeyChar = Chr(0) ' ignore ESC.
+        If e.KeyChar = Chr(&H8) Then Exit Sub
+        If e.KeyChar = Chr(&HD) Then
             Cursor = Cursors.WaitCursor
             ' Enter commits the edit. The table is sorted, levels and pots are written, then the
             ' lists are reloaded with Reading set so the combo handlers skip during the refill.
@@ -155,8 +155,7 @@ AddPwr:
             ' are frequencies and cells are power levels.
             PwrTblPot(cmbPwrTblFreq.SelectedIndex, cmbPwrTblPwrLvl.SelectedIndex) = CInt(rtbPwrTblPot.Text)
             Cursor = Cursors.WaitCursor
-            Dim StrWrite As String = "*46" & formattedHexInt(CInt(rtbPwrTblPot.Text), 2) & vbCr
-            Comm.SendCmd(StrWrite, 1, 2, 3)
+            Comm.SendCmd("*46" & formattedHexInt(CInt(rtbPwrTblPot.Text), 2) & vbCr, 1, 2, 3)
             dgvPwrPot.Rows(cmbPwrTblFreq.SelectedIndex).Cells(cmbPwrTblPwrLvl.SelectedIndex).Value = PwrTblPot(cmbPwrTblFreq.SelectedIndex, cmbPwrTblPwrLvl.SelectedIndex)
             Cursor = Cursors.Default
         End If
@@ -207,54 +206,54 @@ AddPwr:
 
         If rtbTXFreq_1.Focused Then
             rtbTXFreq_1.Text = Clipboard.GetText()
-            ' Pasted text goes through AcceptFreq as typed text does. TX boxes pass -1 and RX
-            ' boxes pass 0.
-            AcceptFreq(-1, rtbTXFreq_1)
+            ' Pasted text goes through AcceptFreq as typed text does. TX boxes pass TX and RX
+            ' boxes pass RX.
+            AcceptFreq(TX, rtbTXFreq_1)
         ElseIf rtbTXFreq_2.Focused Then
             rtbTXFreq_2.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_2)
+            AcceptFreq(TX, rtbTXFreq_2)
         ElseIf rtbTXFreq_3.Focused Then
             rtbTXFreq_3.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_3)
+            AcceptFreq(TX, rtbTXFreq_3)
         ElseIf rtbTXFreq_4.Focused Then
             rtbTXFreq_4.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_4)
+            AcceptFreq(TX, rtbTXFreq_4)
         ElseIf rtbTXFreq_5.Focused Then
             rtbTXFreq_5.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_5)
+            AcceptFreq(TX, rtbTXFreq_5)
         ElseIf rtbTXFreq_6.Focused Then
             rtbTXFreq_6.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_6)
+            AcceptFreq(TX, rtbTXFreq_6)
         ElseIf rtbTXFreq_7.Focused Then
             rtbTXFreq_7.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_7)
+            AcceptFreq(TX, rtbTXFreq_7)
         ElseIf rtbTXFreq_8.Focused Then
             rtbTXFreq_8.Text = Clipboard.GetText()
-            AcceptFreq(-1, rtbTXFreq_8)
+            AcceptFreq(TX, rtbTXFreq_8)
         ElseIf rtbRXFreq_1.Focused Then
             rtbRXFreq_1.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_1)
+            AcceptFreq(RX, rtbRXFreq_1)
         ElseIf rtbRXFreq_2.Focused Then
             rtbRXFreq_2.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_2)
+            AcceptFreq(RX, rtbRXFreq_2)
         ElseIf rtbRXFreq_3.Focused Then
             rtbRXFreq_3.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_3)
+            AcceptFreq(RX, rtbRXFreq_3)
         ElseIf rtbRXFreq_4.Focused Then
             rtbRXFreq_4.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_4)
+            AcceptFreq(RX, rtbRXFreq_4)
         ElseIf rtbRXFreq_5.Focused Then
             rtbRXFreq_5.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_5)
+            AcceptFreq(RX, rtbRXFreq_5)
         ElseIf rtbRXFreq_6.Focused Then
             rtbRXFreq_6.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_6)
+            AcceptFreq(RX, rtbRXFreq_6)
         ElseIf rtbRXFreq_7.Focused Then
             rtbRXFreq_7.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_7)
+            AcceptFreq(RX, rtbRXFreq_7)
         ElseIf rtbRXFreq_8.Focused Then
             rtbRXFreq_8.Text = Clipboard.GetText()
-            AcceptFreq(0, rtbRXFreq_8)
+            AcceptFreq(RX, rtbRXFreq_8)
         End If
     End Sub
 
@@ -317,7 +316,7 @@ AddPwr:
     Private Sub rbClipFilt(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbClipFilt_B.Click, rbClipFilt_W.Click, rbClipFilt_N.Click, rbClipFilt_S.Click
         Dim txtTemp As String = ""
         Dim addr As Integer
-        Dim MemOffset As Integer = &H88
+        Dim MemOffset As Integer = EEChanStart
         Dim i As Integer
         txtClipFilt.ReadOnly = True
         ' The caption's first character is sent as its ASCII code in two hex digits, so "B" gives
@@ -330,7 +329,7 @@ AddPwr:
             ' There are eight blocks of &H50 bytes starting at &H88, with the setting at offset
             ' &H4E in each. That gives &HD6 for block 0 up to &H306 for block 7.
             addr = i * &H50 + MemOffset
-            If Comm.SendCmd("*47" & formattedHexInt(addr + &H4E, 4) & txtTemp & vbCr, 10, 2, 3) Then
+            If Comm.SendCmd("*47" & formattedHexInt(addr + EE_ChanBandWidthOffset, 4) & txtTemp & vbCr, 10, 2, 3) Then
                 'pass
             Else
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
@@ -353,16 +352,16 @@ AddPwr:
     Private Sub txtClipFilt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtClipFilt.KeyPress
         Dim txtTemp As String = ""
         Dim addr As Integer
-        Dim MemOffset As Integer = &H88
+        Dim MemOffset As Integer = EEChanStart
         Dim i As Integer
-        If e.KeyChar = Chr(&HDS) Then
+        If e.KeyChar = Chr(&HD) Then
             e.KeyChar = Chr(0) ' swallow Enter.
             ' The typed text is sent unconverted, so it must already be in the two-digit hex form
             ' the buttons show.
             txtTemp = sender.text
             For i = 0 To 7
                 addr = i * &H50 + MemOffset
-                If Comm.SendCmd("*47" & formattedHexInt(addr + &H4E, 4) & txtTemp & vbCr, 10, 2, 3) Then
+                If Comm.SendCmd("*47" & formattedHexInt(addr + EE_ChanBandWidthOffset, 4) & txtTemp & vbCr, 10, 2, 3) Then
                     'pass
                 Else
                     MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
@@ -415,15 +414,13 @@ AddPwr:
 
 #Region "Regulator Setting Buttons"
     Private Sub rbReg(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbReg_H.Click, rbReg_L.Click, rbReg_I.Click, rbReg_D.Click
-        Dim strWrite As String = ""
         Dim txtTemp As String = ""
         txtRegulator.ReadOnly = True
         ' Same encoding as the clip filter buttons, written once to address &H53.
         txtTemp = formattedHex(Asc(sender.text), 2)
         txtRegulator.Text = txtTemp
-        strWrite = "*47" & "0053" & txtTemp & vbCr
 
-        If Comm.SendCmd(strWrite, 10, 2, 3) Then
+        If Comm.SendCmd("*470053" & txtTemp & vbCr, 10, 2, 3) Then
             Comm.SendCmd("*04" & vbCr, 1, 2, 3)
         Else
             MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
@@ -438,10 +435,10 @@ AddPwr:
     End Sub
 
     Private Sub txtRegulator_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRegulator.KeyPress
-        If e.KeyChar = Chr(&HDS) Then
+        If e.KeyChar = Chr(&HD) Then
             e.KeyChar = Chr(0) ' swallow Enter.
             ' The typed text is sent as is, as with the clip filter entry.
-            If Comm.SendCmd("*47" & "0053" & sender.text & vbCr, 10, 2, 3) Then
+            If Comm.SendCmd("*470053" & sender.text & vbCr, 10, 2, 3) Then
                 Comm.SendCmd("*04" & vbCr, 1, 2, 3)
             Else
                 MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")

@@ -9,10 +9,9 @@ Partial Public Class frmMain
     Private Sub txtFREQLOWLIM_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFREQLOWLIM.KeyPress
 
         Dim C1 As String
-        Dim EEAddrH As Byte
-        Dim EEaddrl As Byte
+        Dim PairPos As Byte
+        Dim FirstPairLen As Byte
         Dim outstr As String
-        Dim nFc As Double
 
         Select Case e.KeyChar
             Case Chr(32)
@@ -31,45 +30,44 @@ Partial Public Class frmMain
                 ' 0. The padded string is written back so the box shows exactly what gets sent.
                 outstr = formattedString2(Val(sender.text), 9)
                 txtFREQLOWLIM.Text = outstr
-                nFc = CDbl(outstr)
-                C1 = formattedHex(nFc, 7)
+                C1 = formattedHex(CDbl(outstr), 7)
 
                 ' Hex, padded with zeros to 7 digits, gives 7 digits up to 268435455 and 8 digits
                 ' above that. With 7 digits the top byte is the single first digit, so the later
                 ' pairs start at offset 2 rather than 3.
                 If Len(C1) = 7 Then
-                    EEAddrH = 0
-                    EEaddrl = 1
+                    PairPos = 0
+                    FirstPairLen = 1
                 Else
-                    EEAddrH = 1
-                    EEaddrl = 2
+                    PairPos = 1
+                    FirstPairLen = 2
                 End If
 
                 ' A failed write exits before the later bytes, STOP_CMD and the cursor reset, so
                 ' the radio can be left holding part of the new value.
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(27, 4) & formattedString(Mid(C1, 1, EEaddrl), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(27, 4) & formattedString(Mid(C1, 1, FirstPairLen), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
                 ' This advances to the next two-digit pair of C1. The 8-digit case reads pairs at
                 ' offsets 3, 5 and 7; the 7-digit case reads them at 2, 4 and 6.
-                EEAddrH = EEAddrH + 2
+                PairPos = PairPos + 2
 
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(26, 4) & Mid(C1, EEAddrH, 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(26, 4) & Mid(C1, PairPos, 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                EEAddrH = EEAddrH + 2
+                PairPos = PairPos + 2
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(25, 4) & Mid(C1, EEAddrH, 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(25, 4) & Mid(C1, PairPos, 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                EEAddrH = EEAddrH + 2
+                PairPos = PairPos + 2
 
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(24, 4) & Mid(C1, EEAddrH, 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(EEFREQLOW, 4) & Mid(C1, PairPos, 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
@@ -90,10 +88,9 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub txtFREQHILIM_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFREQHILIM.KeyPress
         Dim C1 As String
-        Dim EEAddrH As Byte
-        Dim EEaddrl As Byte
+        Dim PairPos As Byte
+        Dim FirstPairLen As Byte
         Dim outstr As String
-        Dim nFc As Double
 
         Select Case e.KeyChar
             Case Chr(32)
@@ -108,37 +105,36 @@ Partial Public Class frmMain
                 e.KeyChar = ""
                 outstr = formattedString2(Val(sender.text), 9)
                 txtFREQHILIM.Text = outstr
-                nFc = CDbl(outstr)
-                C1 = formattedHex(nFc, 7)
+                C1 = formattedHex(CDbl(outstr), 7)
 
                 If Len(C1) = 7 Then
-                    EEAddrH = 0
-                    EEaddrl = 1
+                    PairPos = 0
+                    FirstPairLen = 1
                 Else
-                    EEAddrH = 1
-                    EEaddrl = 2
+                    PairPos = 1
+                    FirstPairLen = 2
                 End If
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(31, 4) & formattedString(Mid(C1, 1, EEaddrl), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(31, 4) & formattedString(Mid(C1, 1, FirstPairLen), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                EEAddrH = EEAddrH + 2
+                PairPos = PairPos + 2
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(30, 4) & Mid(C1, EEAddrH, 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(30, 4) & Mid(C1, PairPos, 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                EEAddrH = EEAddrH + 2
+                PairPos = PairPos + 2
 
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(29, 4) & Mid(C1, EEAddrH, 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(29, 4) & Mid(C1, PairPos, 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                EEAddrH = EEAddrH + 2
+                PairPos = PairPos + 2
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(28, 4) & Mid(C1, EEAddrH, 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(EEFREQHI, 4) & Mid(C1, PairPos, 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
@@ -178,16 +174,16 @@ Partial Public Class frmMain
 
                 kstr = formattedString(txtAFreqLow.Text, 3)
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(44, 4) & formattedHex(Asc(Mid(kstr, 1, 1)), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(44, 4) & formattedHex(Asc(Mid(kstr, 1, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(45, 4) & formattedHex(Asc(Mid(kstr, 2, 1)), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(45, 4) & formattedHex(Asc(Mid(kstr, 2, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(46, 4) & formattedHex(Asc(Mid(kstr, 3, 1)), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(46, 4) & formattedHex(Asc(Mid(kstr, 3, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
@@ -225,16 +221,16 @@ Partial Public Class frmMain
 
                 kstr = formattedString(txtAFreqHigh.Text, 3)
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(50, 4) & formattedHex(Asc(Mid(kstr, 1, 1)), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(50, 4) & formattedHex(Asc(Mid(kstr, 1, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(51, 4) & formattedHex(Asc(Mid(kstr, 2, 1)), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(51, 4) & formattedHex(Asc(Mid(kstr, 2, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
 
-                If Not SendCmd((START_CMD & "4" & "7" & formattedHexInt(52, 4) & formattedHex(Asc(Mid(kstr, 3, 1)), 2) & CR), 10, 2, 3) Then
+                If Not SendCmd((START_CMD & "47" & formattedHexInt(52, 4) & formattedHex(Asc(Mid(kstr, 3, 1)), 2) & CR), 10, 2, 3) Then
                     MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
                     Exit Sub
                 End If
@@ -265,7 +261,7 @@ Partial Public Class frmMain
         End If
         ' STOP_CMD is sent only after a successful write. On failure the user is told and nothing
         ' more is sent.
-        If SendCmd((START_CMD & "4" & "7" & "004E" & k & CR), 10, 2, 3) Then
+        If SendCmd((START_CMD & "47" & "004E" & k & CR), 10, 2, 3) Then
             SendCmd((STOP_CMD), 1, 2, 3)
         Else
             MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -292,7 +288,7 @@ Partial Public Class frmMain
         ' entry.
         txtSubBand.ReadOnly = True
         txtSubBand.Text = k
-        If SendCmd((START_CMD & "4" & "7" & "004F" & k & CR), 10, 2, 3) Then
+        If SendCmd((START_CMD & "47" & "004F" & k & CR), 10, 2, 3) Then
             SendCmd((STOP_CMD), 1, 2, 3)
         Else
             MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -313,7 +309,7 @@ Partial Public Class frmMain
             e.KeyChar = ""
             ' The typed text is sent unchanged as the data field, so it has to be in the same
             ' two-hex-digit form the buttons send.
-            If SendCmd((START_CMD & "4" & "7" & "004F" & sender.text & CR), 10, 2, 3) Then
+            If SendCmd((START_CMD & "47" & "004F" & sender.text & CR), 10, 2, 3) Then
                 SendCmd((STOP_CMD), 1, 2, 3)
             Else
                 MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -334,7 +330,7 @@ Partial Public Class frmMain
         End If
         txtBandwidth.ReadOnly = True
         txtBandwidth.Text = k
-        If SendCmd((START_CMD & "4" & "7" & "0051" & k & CR), 10, 2, 3) Then
+        If SendCmd((START_CMD & "47" & "0051" & k & CR), 10, 2, 3) Then
             SendCmd((STOP_CMD), 1, 2, 3)
         Else
             MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -355,7 +351,7 @@ Partial Public Class frmMain
             e.KeyChar = ""
             ' The typed text is sent unchanged as the bandwidth data field, in the same form as
             ' the button codes.
-            If SendCmd((START_CMD & "4" & "7" & "0051" & sender.text & CR), 10, 2, 3) Then
+            If SendCmd((START_CMD & "47" & "0051" & sender.text & CR), 10, 2, 3) Then
                 SendCmd((STOP_CMD), 1, 2, 3)
             Else
                 MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -376,7 +372,7 @@ Partial Public Class frmMain
         End If
         txtConnector.ReadOnly = True
         txtConnector.Text = k
-        If SendCmd((START_CMD & "4" & "7" & "0050" & k & CR), 10, 2, 3) Then
+        If SendCmd((START_CMD & "47" & "0050" & k & CR), 10, 2, 3) Then
             SendCmd((STOP_CMD), 1, 2, 3)
         Else
             MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -396,7 +392,7 @@ Partial Public Class frmMain
         If e.KeyChar = vbCr Then
             e.KeyChar = ""
             ' The typed text is sent unchanged as the connector data field.
-            If SendCmd((START_CMD & "4" & "7" & "0050" & sender.text & CR), 10, 2, 3) Then
+            If SendCmd((START_CMD & "47" & "0050" & sender.text & CR), 10, 2, 3) Then
                 SendCmd((STOP_CMD), 1, 2, 3)
             Else
                 MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -417,7 +413,7 @@ Partial Public Class frmMain
         End If
         txtPower.ReadOnly = True
         txtPower.Text = k
-        If SendCmd((START_CMD & "4" & "7" & "0052" & k & CR), 10, 2, 3) Then
+        If SendCmd((START_CMD & "47" & "0052" & k & CR), 10, 2, 3) Then
             SendCmd((STOP_CMD), 1, 2, 3)
         Else
             MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -437,7 +433,7 @@ Partial Public Class frmMain
         If e.KeyChar = vbCr Then
             e.KeyChar = ""
             ' The typed text is sent unchanged as the power data field.
-            If SendCmd((START_CMD & "4" & "7" & "0052" & sender.text & CR), 10, 2, 3) Then
+            If SendCmd((START_CMD & "47" & "0052" & sender.text & CR), 10, 2, 3) Then
                 SendCmd((STOP_CMD), 1, 2, 3)
             Else
                 MsgBox("Error Writing Data!", vbCritical, "Data Write Error!")
@@ -462,7 +458,7 @@ Partial Public Class frmMain
     ''' This uploads outBuf indexes 0 through 1362, which is 1363 bytes. outBuf must hold at least
     ''' that many.
     ''' </summary>
-    Private Sub RadioButton1_Click(sender As System.Object, e As System.EventArgs) Handles rbProgAll.Click, rbProgAll2.Click
+    Private Sub rbProgAll_Click(sender As System.Object, e As System.EventArgs) Handles rbProgAll.Click, rbProgAll2.Click
         Dim Found As Boolean
         Dim j As Integer
         Dim TempS As String
@@ -502,8 +498,8 @@ Partial Public Class frmMain
                     ' A chunk is tried twice before the write error ends the upload. The second
                     ' SendCmd argument grows with the two hex characters per byte. These frames end
                     ' in vbCrLf rather than the CR used by single writes.
-                    If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then
-                        If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then BadWrite() : Exit Sub
+                    If Not SendCmd((START_CMD & "47" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then
+                        If Not SendCmd((START_CMD & "47" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then BadWrite() : Exit Sub
                     End If
                     Label20.Text = j : Label20.Refresh()
                     Label21.Text = j : Label21.Refresh()
@@ -513,8 +509,8 @@ Partial Public Class frmMain
                     ' is one byte at address 0000. Each later chunk is 50 bytes starting at the
                     ' previous j + 1, for example bytes 1 to 50 at address 1.
                     If j Mod 50 = 0 Then
-                        If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then
-                            If Not SendCmd((START_CMD & "4" & "7" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then BadWrite() : Exit Sub
+                        If Not SendCmd((START_CMD & "47" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then
+                            If Not SendCmd((START_CMD & "47" & EEAddrs & Tempstring & vbCrLf), Len(Tempstring) + 10, 2, 3) Then BadWrite() : Exit Sub
                         End If
                         Tempstring = ""
                         Label20.Text = j : Label20.Refresh()
@@ -561,9 +557,9 @@ Partial Public Class frmMain
                     ' instead of reverting it.
                     OldValue = hsRX_Offset.Value
                     Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-                    ' The offset write uses the "4" & "9" command with FREQ_POT, not the byte
+                    ' The offset write uses the "49" command with FREQ_POT, not the byte
                     ' write used elsewhere, and no STOP_CMD follows.
-                    SendCmd((START_CMD & "4" & "9" & FREQ_POT(Val(rtbRX_Offset.Text)) & CR), 10, 2, 3)  'SET RX_OFFSET
+                    SendCmd((START_CMD & "49" & FREQ_POT(Val(rtbRX_Offset.Text)) & CR), 10, 2, 3)  'SET RX_OFFSET
                     ' RcvOff is ORed into ChangesMade so other flags already set are kept.
                     ChangesMade = ChangesMade Or RcvOff
                     Me.Cursor = System.Windows.Forms.Cursors.WaitCursor

@@ -23,7 +23,7 @@ Partial Public Class frmMain
             rtbRX_Offset.SelectionAlignment = HorizontalAlignment.Center
             Cursor = Cursors.WaitCursor
             Call SendCmd("*49" & FREQ_POT(Val(rtbRX_Offset.Text)) & vbCr, 10, 2, 3)
-            ChangesMade = ChangesMade Or 256
+            ChangesMade = ChangesMade Or RcvOff
             Cursor = Cursors.Default
         End If
     End Sub
@@ -112,8 +112,8 @@ Partial Public Class frmMain
     ''' Always gives an explicit sign, "+" for zero, so -25 becomes "-" &amp; formattedString("25",
     ''' 4).
     ''' </summary>
-    Public Function FREQ_POT(ByRef BIT As Integer) As String
-        Dim ST As String = CStr(BIT)
+    Public Function FREQ_POT(ByRef OffsetValue As Integer) As String
+        Dim ST As String = CStr(OffsetValue)
         Dim SG As String
 
         If Val(ST) < 0 Then
