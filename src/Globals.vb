@@ -301,9 +301,9 @@ Module Globals
     Public RadioList(RadioListSize) As RadioListItemType
 
     Public AvComPorts(256) As String
-    Public inBuf(6144) As Byte
-    Public inBuf2(6144) As Byte
-    Public outBuf(6144) As Byte
+    Public inBuf(END_OF_DATA) As Byte
+    Public inBuf2(END_OF_DATA) As Byte
+    Public outBuf(END_OF_DATA) As Byte
     Public OutMessage As String
     Public InMessage As String
     Public MessageRecd As Boolean

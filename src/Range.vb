@@ -151,7 +151,7 @@ EH:
     End Function
 
     'The message informs the user of the data entry range.
-    Public Function ParseFieldMinMax2(ByVal varstr As String) As String
+    Public Function ParseFieldMinMaxText(ByVal varstr As String) As String
 
         Dim tempNumber As String                    ' Temporary number as string
         Dim [Char] As String                         ' Character at a given point in the string
@@ -189,7 +189,7 @@ EH:
             End If
             cntr = cntr + 1                           ' Increment the index for each symbol
         Loop While [Char] <> ""                   ' until the end of the string character
-        ParseFieldMinMax2 = (thisMin & " to " & thisMax)
+        ParseFieldMinMaxText = (thisMin & " to " & thisMax)
 
     End Function
 
@@ -342,7 +342,6 @@ EH:
         RangeCheck = False
 
         If field.Text = "" Then Exit Function
-        Dim temp As String = field.Text
         ' Make sure that the min and max values are 
         ' current for this field
         ParseFieldMinMax(field.Tag)

@@ -41,7 +41,7 @@ Module TuningComm
     ''' <summary>
     ''' A frequency in Hz as whole digits, padded to digits characters (9 for the radio's fields).
     ''' </summary>
-    Public Function formattedString2(ByVal value As Double, ByVal digits As Integer) As String
+    Public Function formattedWholeNumber(ByVal value As Double, ByVal digits As Integer) As String
         Return Format(Int(value), New String("0"c, digits))
     End Function
 

@@ -440,7 +440,7 @@ Partial Public Class frmMain
 
                 ' Zero is left as it is so that SortPwrTblbyFreq treats it as a removal.
                 If Val(eventSender.Text) <> 0 Then
-                    eventSender.text = formattedString2(Val(eventSender.text), 9)
+                    eventSender.text = formattedWholeNumber(Val(eventSender.text), 9)
                 End If
                 SortPwrTblbyFreq(eventSender)
                 WritePwrTblFreq()

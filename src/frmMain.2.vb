@@ -1,8 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Public RadioRead As Boolean = False
     Public alignwarn As Boolean = True
 

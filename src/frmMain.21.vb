@@ -28,7 +28,7 @@ Partial Public Class frmMain
                 e.KeyChar = ""
                 ' Val reads digits up to the first non-numeric character, so an empty box becomes
                 ' 0. The padded string is written back so the box shows exactly what gets sent.
-                outstr = formattedString2(Val(sender.text), 9)
+                outstr = formattedWholeNumber(Val(sender.text), 9)
                 txtFREQLOWLIM.Text = outstr
                 C1 = formattedHex(CDbl(outstr), 7)
 
@@ -103,7 +103,7 @@ Partial Public Class frmMain
             Case Chr(13)
                 'A carriage return was entered in the box. 
                 e.KeyChar = ""
-                outstr = formattedString2(Val(sender.text), 9)
+                outstr = formattedWholeNumber(Val(sender.text), 9)
                 txtFREQHILIM.Text = outstr
                 C1 = formattedHex(CDbl(outstr), 7)
 

@@ -7,55 +7,55 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Each range tooltip is built from the control's Tag, so every Tag must carry the text that
-    ''' Range.ParseFieldMinMax2 reads.
+    ''' Range.ParseFieldMinMaxText reads.
     ''' </summary>
     Private Sub Load_Tool_Tips()
         ToolTip1.SetToolTip(rtbCustID, "Allows customer name, ID number or unit ID number to be stored in radio memory")
-        ToolTip1.SetToolTip(rtbTXGN, Range.ParseFieldMinMax2(rtbTXGN.Tag))
-        ToolTip1.SetToolTip(rtbRXGN, Range.ParseFieldMinMax2(rtbRXGN.Tag))
-        ToolTip1.SetToolTip(rtbHiSq, Range.ParseFieldMinMax2(rtbHiSq.Tag))
-        ToolTip1.SetToolTip(rtbLoSqSet, Range.ParseFieldMinMax2(rtbLoSqSet.Tag))
-        ToolTip1.SetToolTip(rtbTXFreq, Range.ParseFieldMinMax2(rtbTXFreq.Tag))
-        ToolTip1.SetToolTip(rtbRXFreq, Range.ParseFieldMinMax2(rtbRXFreq.Tag))
-        ToolTip1.SetToolTip(rtbAudPAGN, Range.ParseFieldMinMax2(rtbAudPAGN.Tag))
-        ToolTip1.SetToolTip(rtbADEVH, Range.ParseFieldMinMax2(rtbADEVH.Tag))
-        ToolTip1.SetToolTip(rtbADEVL, Range.ParseFieldMinMax2(rtbADEVL.Tag))
-        ToolTip1.SetToolTip(rtbABALH, Range.ParseFieldMinMax2(rtbABALH.Tag))
-        ToolTip1.SetToolTip(rtbABALL, Range.ParseFieldMinMax2(rtbABALL.Tag))
-        ToolTip1.SetToolTip(rtbCOMNLOPWR, Range.ParseFieldMinMax2(rtbCOMNLOPWR.Tag))
-        ToolTip1.SetToolTip(rtbCOMNHIPWR, Range.ParseFieldMinMax2(rtbCOMNHIPWR.Tag))
-        ToolTip1.SetToolTip(rtbDevCh1, Range.ParseFieldMinMax2(rtbDevCh1.Tag))
-        ToolTip1.SetToolTip(rtbDevCh2, Range.ParseFieldMinMax2(rtbDevCh2.Tag))
-        ToolTip1.SetToolTip(rtbDevCh3, Range.ParseFieldMinMax2(rtbDevCh3.Tag))
-        ToolTip1.SetToolTip(rtbDevCh4, Range.ParseFieldMinMax2(rtbDevCh4.Tag))
-        ToolTip1.SetToolTip(rtbDevCh5, Range.ParseFieldMinMax2(rtbDevCh5.Tag))
-        ToolTip1.SetToolTip(rtbDevCh6, Range.ParseFieldMinMax2(rtbDevCh6.Tag))
-        ToolTip1.SetToolTip(rtbDevCh7, Range.ParseFieldMinMax2(rtbDevCh7.Tag))
-        ToolTip1.SetToolTip(rtbDevCh8, Range.ParseFieldMinMax2(rtbDevCh8.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh1, Range.ParseFieldMinMax2(rtbMODBALCh1.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh2, Range.ParseFieldMinMax2(rtbMODBALCh2.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh3, Range.ParseFieldMinMax2(rtbMODBALCh3.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh4, Range.ParseFieldMinMax2(rtbMODBALCh4.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh5, Range.ParseFieldMinMax2(rtbMODBALCh5.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh6, Range.ParseFieldMinMax2(rtbMODBALCh6.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh7, Range.ParseFieldMinMax2(rtbMODBALCh7.Tag))
-        ToolTip1.SetToolTip(rtbMODBALCh8, Range.ParseFieldMinMax2(rtbMODBALCh8.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh1, Range.ParseFieldMinMax2(rtbPWRLCh1.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh2, Range.ParseFieldMinMax2(rtbPWRLCh2.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh3, Range.ParseFieldMinMax2(rtbPWRLCh3.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh4, Range.ParseFieldMinMax2(rtbPWRLCh4.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh5, Range.ParseFieldMinMax2(rtbPWRLCh5.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh6, Range.ParseFieldMinMax2(rtbPWRLCh6.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh7, Range.ParseFieldMinMax2(rtbPWRLCh7.Tag))
-        ToolTip1.SetToolTip(rtbPWRLCh8, Range.ParseFieldMinMax2(rtbPWRLCh8.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh1, Range.ParseFieldMinMax2(rtbPWRHCh1.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh2, Range.ParseFieldMinMax2(rtbPWRHCh2.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh3, Range.ParseFieldMinMax2(rtbPWRHCh3.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh4, Range.ParseFieldMinMax2(rtbPWRHCh4.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh5, Range.ParseFieldMinMax2(rtbPWRHCh5.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh6, Range.ParseFieldMinMax2(rtbPWRHCh6.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh7, Range.ParseFieldMinMax2(rtbPWRHCh7.Tag))
-        ToolTip1.SetToolTip(rtbPWRHCh8, Range.ParseFieldMinMax2(rtbPWRHCh8.Tag))
+        ToolTip1.SetToolTip(rtbTXGN, Range.ParseFieldMinMaxText(rtbTXGN.Tag))
+        ToolTip1.SetToolTip(rtbRXGN, Range.ParseFieldMinMaxText(rtbRXGN.Tag))
+        ToolTip1.SetToolTip(rtbHiSq, Range.ParseFieldMinMaxText(rtbHiSq.Tag))
+        ToolTip1.SetToolTip(rtbLoSqSet, Range.ParseFieldMinMaxText(rtbLoSqSet.Tag))
+        ToolTip1.SetToolTip(rtbTXFreq, Range.ParseFieldMinMaxText(rtbTXFreq.Tag))
+        ToolTip1.SetToolTip(rtbRXFreq, Range.ParseFieldMinMaxText(rtbRXFreq.Tag))
+        ToolTip1.SetToolTip(rtbAudPAGN, Range.ParseFieldMinMaxText(rtbAudPAGN.Tag))
+        ToolTip1.SetToolTip(rtbADEVH, Range.ParseFieldMinMaxText(rtbADEVH.Tag))
+        ToolTip1.SetToolTip(rtbADEVL, Range.ParseFieldMinMaxText(rtbADEVL.Tag))
+        ToolTip1.SetToolTip(rtbABALH, Range.ParseFieldMinMaxText(rtbABALH.Tag))
+        ToolTip1.SetToolTip(rtbABALL, Range.ParseFieldMinMaxText(rtbABALL.Tag))
+        ToolTip1.SetToolTip(rtbCOMNLOPWR, Range.ParseFieldMinMaxText(rtbCOMNLOPWR.Tag))
+        ToolTip1.SetToolTip(rtbCOMNHIPWR, Range.ParseFieldMinMaxText(rtbCOMNHIPWR.Tag))
+        ToolTip1.SetToolTip(rtbDevCh1, Range.ParseFieldMinMaxText(rtbDevCh1.Tag))
+        ToolTip1.SetToolTip(rtbDevCh2, Range.ParseFieldMinMaxText(rtbDevCh2.Tag))
+        ToolTip1.SetToolTip(rtbDevCh3, Range.ParseFieldMinMaxText(rtbDevCh3.Tag))
+        ToolTip1.SetToolTip(rtbDevCh4, Range.ParseFieldMinMaxText(rtbDevCh4.Tag))
+        ToolTip1.SetToolTip(rtbDevCh5, Range.ParseFieldMinMaxText(rtbDevCh5.Tag))
+        ToolTip1.SetToolTip(rtbDevCh6, Range.ParseFieldMinMaxText(rtbDevCh6.Tag))
+        ToolTip1.SetToolTip(rtbDevCh7, Range.ParseFieldMinMaxText(rtbDevCh7.Tag))
+        ToolTip1.SetToolTip(rtbDevCh8, Range.ParseFieldMinMaxText(rtbDevCh8.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh1, Range.ParseFieldMinMaxText(rtbMODBALCh1.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh2, Range.ParseFieldMinMaxText(rtbMODBALCh2.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh3, Range.ParseFieldMinMaxText(rtbMODBALCh3.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh4, Range.ParseFieldMinMaxText(rtbMODBALCh4.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh5, Range.ParseFieldMinMaxText(rtbMODBALCh5.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh6, Range.ParseFieldMinMaxText(rtbMODBALCh6.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh7, Range.ParseFieldMinMaxText(rtbMODBALCh7.Tag))
+        ToolTip1.SetToolTip(rtbMODBALCh8, Range.ParseFieldMinMaxText(rtbMODBALCh8.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh1, Range.ParseFieldMinMaxText(rtbPWRLCh1.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh2, Range.ParseFieldMinMaxText(rtbPWRLCh2.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh3, Range.ParseFieldMinMaxText(rtbPWRLCh3.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh4, Range.ParseFieldMinMaxText(rtbPWRLCh4.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh5, Range.ParseFieldMinMaxText(rtbPWRLCh5.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh6, Range.ParseFieldMinMaxText(rtbPWRLCh6.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh7, Range.ParseFieldMinMaxText(rtbPWRLCh7.Tag))
+        ToolTip1.SetToolTip(rtbPWRLCh8, Range.ParseFieldMinMaxText(rtbPWRLCh8.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh1, Range.ParseFieldMinMaxText(rtbPWRHCh1.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh2, Range.ParseFieldMinMaxText(rtbPWRHCh2.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh3, Range.ParseFieldMinMaxText(rtbPWRHCh3.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh4, Range.ParseFieldMinMaxText(rtbPWRHCh4.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh5, Range.ParseFieldMinMaxText(rtbPWRHCh5.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh6, Range.ParseFieldMinMaxText(rtbPWRHCh6.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh7, Range.ParseFieldMinMaxText(rtbPWRHCh7.Tag))
+        ToolTip1.SetToolTip(rtbPWRHCh8, Range.ParseFieldMinMaxText(rtbPWRHCh8.Tag))
         ' Both buttons of each option pair get the same text, so hovering over either one explains
         ' the setting.
         ToolTip1.SetToolTip(rbHiLoPwr, "The A/B input will select between High and Low power, or between channels 1 and 2.")
@@ -119,7 +119,7 @@ Partial Public Class frmMain
                 If ReadEEFile() Then 'If we successfully complete the communication with the radio...
                     ' The bounds are inclusive, so this copies 6145 entries (0 through 6144). Both
                     ' inBuf and outBuf must hold at least that many, or the copy throws.
-                    For y As Integer = 0 To 6144
+                    For y As Integer = START_OF_DATA To END_OF_DATA
                         inBuf(y) = outBuf(y)
                     Next
                     InBuftoRadioData(RadioData, inBuf)
@@ -147,7 +147,7 @@ Partial Public Class frmMain
     Private Sub frmMain_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
 
-        Dim MyPort As Integer
+        Dim iniFileNum As Integer
         Dim Args() As String
 
 
@@ -286,7 +286,7 @@ Partial Public Class frmMain
 
         Try  'see if setup data folder exists, and if not, then create one
             ' With no Catch block, a failure to create the folder still propagates out of Load.
-            If Not Directory.Exists(MyPath) Then Dim dirs As DirectoryInfo = Directory.CreateDirectory(MyPath)
+            If Not Directory.Exists(MyPath) Then Directory.CreateDirectory(MyPath)
         Finally
         End Try
 
@@ -296,12 +296,12 @@ Partial Public Class frmMain
             ' Dir returns an empty string when the file is not found, so a nonzero length means
             ' rcps.ini exists.
             If Len(Dir(MyPath & "\rcps.ini", vbNormal)) Then 'if file exists read master setup data
-                MyPort = FreeFile()
-                FileOpen(MyPort, MyPath & "\rcps.ini", OpenMode.Binary, OpenAccess.Default)
+                iniFileNum = FreeFile()
+                FileOpen(iniFileNum, MyPath & "\rcps.ini", OpenMode.Binary, OpenAccess.Default)
                 ' FileGet reads the IniData structure in binary, in the same layout that FilePut
                 ' writes. If the fields of IniData change, existing rcps.ini files will no longer
                 ' read back correctly.
-                FileGet(MyPort, IniData)
+                FileGet(iniFileNum, IniData)
 
                 CurrComPort = IniData.CurrComPort
                 CurrFingerCode = RTrim(IniData.CurrFingerCode)
@@ -309,18 +309,18 @@ Partial Public Class frmMain
 
                 'Error trapping in case the system changes here or ini file is from a different PC
                 If CurrComPort = 0 Or CurrComPort > 16 Then
-                    FileClose(MyPort)
+                    FileClose(iniFileNum)
                     CurrComPort = Mid$(cbComPorts.Items(0), 5)  'parse comport number
                     CurrFingerCode = "ATE"
                     ModelName = "DTXP-X60"
-                    MyPort = FreeFile()
+                    iniFileNum = FreeFile()
                     ' The file is reopened and the defaults are written over the record at its
                     ' start.
-                    FileOpen(MyPort, MyPath & "\rcps.ini", OpenMode.Binary, OpenAccess.Default)
+                    FileOpen(iniFileNum, MyPath & "\rcps.ini", OpenMode.Binary, OpenAccess.Default)
                     IniData.CurrComPort = CurrComPort
                     IniData.CurrFingerCode = CurrFingerCode
                     IniData.ModelName = ModelName
-                    FilePut(MyPort, IniData)
+                    FilePut(iniFileNum, IniData)
                 End If
 
             Else
@@ -332,7 +332,7 @@ Partial Public Class frmMain
 
             End If  'end of .ini setup file found
 
-            FileClose(MyPort)
+            FileClose(iniFileNum)
 
             Refresh()
 
@@ -359,13 +359,13 @@ Partial Public Class frmMain
                 CurrComPort = Val(strarg)  'comport number from the argument
                 CurrFingerCode = "ATE"
                 ModelName = "DTXP-X60"
-                MyPort = FreeFile()
-                FileOpen(MyPort, MyPath & "\rcps.ini", OpenMode.Binary, OpenAccess.Default)
+                iniFileNum = FreeFile()
+                FileOpen(iniFileNum, MyPath & "\rcps.ini", OpenMode.Binary, OpenAccess.Default)
                 IniData.CurrComPort = CurrComPort
                 IniData.CurrFingerCode = CurrFingerCode
                 IniData.ModelName = ModelName
-                FilePut(MyPort, IniData)
-                FileClose(MyPort)
+                FilePut(iniFileNum, IniData)
+                FileClose(iniFileNum)
             End If
             ' alignwarn is cleared before PerformClick so the click handler sees the new value.
             ' The click starts programming without waiting for the user.

@@ -56,7 +56,6 @@ Partial Public Class frmMain
         End If
     End Function
     Private Sub FindPath()
-        Dim di As DirectoryInfo
         ' The empty Finally catches nothing, so a failure to create the directory still reaches
         ' the caller.
         Try
@@ -64,7 +63,7 @@ Partial Public Class frmMain
             ' Determine whether the directory exists.
             If Not Exists(MyPath) Then
                 ' Create the directory.
-                di = CreateDirectory(MyPath)
+                CreateDirectory(MyPath)
             End If
         Finally
         End Try
@@ -90,11 +89,7 @@ Partial Public Class frmMain
         ' POSSIBLE PHYSICAL COM PORTS
         On Error Resume Next
 
-        Dim FNum As Integer
-
         IsComPortAvailable = False
-
-        FNum = FreeFile()
 
         ' This changes the shared SerialPort1, which is left pointing at the last port probed.
         SerialPort1.PortName = ("COM" & portNum)
@@ -140,10 +135,10 @@ Partial Public Class frmMain
         Reading = True
         Me.Cursor = Cursors.WaitCursor
 
-        Dim FWRev As Single
+        Dim modelRev As Single
         Dim ModeDataIn As Byte
         ' The model must be recognized before any configuration command is sent.
-        If ListenForModel(ModeDataIn, model, FWRev, MemMapId) = False Then
+        If ListenForModel(ModeDataIn, model, modelRev, MemMapId) = False Then
             Beep()
             MsgBox("Model not recognized!", MsgBoxStyle.Critical, "Model Error!")
             gbStatus.SendToBack()
@@ -217,7 +212,7 @@ Partial Public Class frmMain
         ' calls start.
         gbStatus.Refresh()
 
-        Dim FWRev As Single
+        Dim modelRev As Single
         Dim ModeDataIn As Byte
 
 
@@ -236,7 +231,7 @@ Partial Public Class frmMain
         End If
         'gets version of EEPROM used
         '   this is different for different radios
-        If ListenForModel(ModeDataIn, model, FWRev, MemMapId) = False Then
+        If ListenForModel(ModeDataIn, model, modelRev, MemMapId) = False Then
             Beep()
             MsgBox("Model not recognized!", MsgBoxStyle.Critical, "Model Error!")
             gbStatus.SendToBack()
@@ -359,7 +354,7 @@ Partial Public Class frmMain
         'If the Firmware is too low, goes to FWUpgradeExtras
 
         Dim addrx As Integer
-        Dim bytec As Byte
+        Dim segmentMode As Byte
         Dim n As Integer
         Dim i As Integer
         Dim ioffset As Integer
@@ -389,7 +384,7 @@ Partial Public Class frmMain
         EndofSRecord = 0
         ' Both end markers start at 0, so if no data record is stored they stay 0.
         EndofPLRecord = 0
-        bytec = 0
+        segmentMode = 0
         ioffset = 0
         'This part gets the File to be Programmed.
         If open_HEXFileDialog.ShowDialog() = DialogResult.OK Then
@@ -453,29 +448,29 @@ Partial Public Class frmMain
                             ' 2, the address at 4, the type at 8 and the data from 10. A type 04
                             ' record sets the upper 16 bits of the address.
                             ioffset = 0
-                            bytec = 0
+                            segmentMode = 0
 
 
                         ElseIf Mid(strInRecord, 8, 2) = "04" And hex2num(Mid(strInRecord, 10, 4)) < &H1F0 Then
                             ' pc900 upgrade
                             ioffset = hex2num(Mid(strInRecord, 10, 4)) * &H10000
 
-                            ' bytec selects how the data records that follow are handled. Records
-                            ' read while bytec is 2 are parsed but not stored.
-                            bytec = 1
+                            ' segmentMode selects how the data records that follow are handled. Records
+                            ' read while segmentMode is 2 are parsed but not stored.
+                            segmentMode = 1
 
                         ElseIf Mid(strInRecord, 8, 2) = "04" And hex2num(Mid(strInRecord, 10, 4)) >= &H1F0 Then
                             ' pc800 upgrade
                             ioffset = hex2num(Mid(strInRecord, 10, 4))
 
                             ' This value is used as the offset without shifting, unlike the branch
-                            ' above. It is only recorded, because data under bytec 2 is skipped.
-                            bytec = 2
+                            ' above. It is only recorded, because data under segmentMode 2 is skipped.
+                            segmentMode = 2
 
                         ElseIf Mid(strInRecord, 8, 2) = "00" Then
 
 
-                            If bytec = 0 Or bytec = 1 Then
+                            If segmentMode = 0 Or segmentMode = 1 Then
                                 'Group all data that is to be programmed.
                                 addrx = ((ioffset + hex2num(UCase(Mid(strInRecord, 4, 4)))) / 2) 'Cf*16bit
 
@@ -549,7 +544,7 @@ Partial Public Class frmMain
                                         recOffset = recOffset + 2
                                     Next
                                 End If
-                            ElseIf bytec = 2 Then
+                            ElseIf segmentMode = 2 Then
 
                                 ' This is an upper bit upgrade for the config bits of eeprom...after 0xC00000
                                 ' current manufacturing code below should handle this.

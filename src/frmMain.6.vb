@@ -15,7 +15,7 @@ Partial Public Class frmMain
         End If
 
         Me.Refresh()
-        Dim num As Int16
+        Dim verifyFailures As Int16
         Me.Cursor = Cursors.WaitCursor
         ProgressBar1.Maximum = 33
         ProgressBar1.Step = 1
@@ -39,9 +39,9 @@ Partial Public Class frmMain
         endAddress = &H9000&
         bytesPerPage = 1024
 
-        num = 0
-' Page 0 at address 0 is written on its own before the main loop, and Score is its retry point.
-Score:
+        verifyFailures = 0
+' Page 0 at address 0 is written on its own before the main loop, and RetryFirstPage is its retry point.
+RetryFirstPage:
         Dim pageAddress As Int32
         pageAddress = 0
 
@@ -56,7 +56,7 @@ Score:
 
         ' Command 3 is followed by a 24-bit address, high byte first. Mid splits the six hex
         ' digits into pairs, e.g. "000C00" gives 00, 0C, 00.
-        Buf = {3}
+        Buf = {Command_Write_PM}
         ReDim Preserve Buf(UBound(Buf) + 3)
         Dim structPtrHex As String = formattedHexInt(structPtr, 6)
         Buf(1) = hex2num(Mid(structPtrHex, 1, 2))
@@ -90,21 +90,21 @@ Score:
         SerialPort1.Write(Buf, 0, 1536)
 
         'echo check
-        Dim z2 As Int32, RetryTime, TestTime As Double
+        Dim bytesWaiting As Int32, RetryTime, TestTime As Double
 
 
         Thread.Sleep(10)
 
-        z2 = 0
+        bytesWaiting = 0
         TestTime = DateAndTime.Timer
         ' Waits up to about 5 seconds for the full 1541-byte reply: 4 command bytes, 1536 data
         ' bytes and the status byte. A shorter reply counts as a timeout.
-        Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
-            z2 = SerialPort1.BytesToRead
+        Do Until (bytesWaiting >= 1541) Or (RetryTime > TestTime + 5)
+            bytesWaiting = SerialPort1.BytesToRead
             RetryTime = DateAndTime.Timer
         Loop
 
-        If z2 >= 1541 Then
+        If bytesWaiting >= 1541 Then
             y = SerialPort1.BytesToRead
             ReDim echoBuf(y)
 
@@ -138,7 +138,7 @@ Score:
 
             ' Byte 1540 of the reply is the radio's write status, and only 1 counts as written.
             ' Any other value ends the whole run at once, with no retry.
-            If echoBuf(1540) = 1 Then
+            If echoBuf(1540) = Command_Ack Then
                 'Success!
                 ReadPage(structPtr)
 
@@ -153,18 +153,18 @@ Score:
             If Echo = Echo2 Then
                 GoTo next_page 'success
             Else
-                ' num counts failures for this page only. The second verify mismatch or timeout
+                ' verifyFailures counts failures for this page only. The second verify mismatch or timeout
                 ' aborts, so each page gets at most one retry.
-                num = num + 1
-                If num = 2 Then
+                verifyFailures = verifyFailures + 1
+                If verifyFailures = 2 Then
                     MsgBox("The flash failed to verify 2 times for location " & structPtr)
                     Success = False
                     GoTo ProgError
                 End If
             End If
         Else 'Timeout occured
-            num = num + 1
-            If num = 2 Then
+            verifyFailures = verifyFailures + 1
+            If verifyFailures = 2 Then
                 MsgBox("The flash failed to verify 2 times for location " & structPtr)
                 Success = False
                 GoTo ProgError
@@ -172,7 +172,7 @@ Score:
         End If
 
 
-        GoTo Score 'Try again
+        GoTo RetryFirstPage 'Try again
 
         'Walk through the remaining pages with verification
 next_page:
@@ -186,7 +186,7 @@ next_page:
         lastpage = (endAddress - pageAddress) / bytesPerPage
 
         For page = 0 To lastpage
-            num = 0
+            verifyFailures = 0
 ' The retry label sits above the address calculation, so a retry sends the same page again from
 ' the start.
 ForceRetryIncrement:
@@ -196,7 +196,7 @@ ForceRetryIncrement:
 
             structPtr = (pageAddress + (bytesPerPage * page))
 
-            Buf = {3}
+            Buf = {Command_Write_PM}
 
             ReDim Preserve Buf(UBound(Buf) + 3)
             Dim structPtrHex2 As String = formattedHexInt(structPtr, 6)
@@ -232,18 +232,18 @@ ForceRetryIncrement:
             'echo check
 
 
-            z2 = 0
+            bytesWaiting = 0
             TestTime = DateAndTime.Timer
-            Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
-                z2 = SerialPort1.BytesToRead
+            Do Until (bytesWaiting >= 1541) Or (RetryTime > TestTime + 5)
+                bytesWaiting = SerialPort1.BytesToRead
                 RetryTime = DateAndTime.Timer
             Loop
 
-            If z2 >= 1541 Then
-                z2 = SerialPort1.BytesToRead()
-                ReDim echoBuf(z2)
+            If bytesWaiting >= 1541 Then
+                bytesWaiting = SerialPort1.BytesToRead()
+                ReDim echoBuf(bytesWaiting)
 
-                SerialPort1.Read(echoBuf, 0, z2)
+                SerialPort1.Read(echoBuf, 0, bytesWaiting)
 
                 Echo = ""
 
@@ -253,13 +253,13 @@ ForceRetryIncrement:
 
                     Echo = Echo & ";" & echoBuf(k)
 
-                    If (k + 1) > z2 Then
+                    If (k + 1) > bytesWaiting Then
                         Exit For
                     Else
                         Echo = Echo & ";" & echoBuf(k + 1)
                     End If
 
-                    If (k + 2) > z2 Then
+                    If (k + 2) > bytesWaiting Then
                         Exit For
                     Else
                         Echo = Echo & ";" & echoBuf(k + 2)
@@ -269,7 +269,7 @@ ForceRetryIncrement:
 
                 Next k
 
-                If echoBuf(1540) = 1 Then
+                If echoBuf(1540) = Command_Ack Then
                     'Success!
                     ReadPage(structPtr)
 
@@ -282,11 +282,11 @@ ForceRetryIncrement:
                 If Echo = Echo2 Then
                     GoTo next_page2  'success
                 Else
-                    num = num + 1
-                    If num = 2 Then
+                    verifyFailures = verifyFailures + 1
+                    If verifyFailures = 2 Then
 
                         MsgBox("The flash failed to verify 2 times for location " & structPtr)
-                        num = 0
+                        verifyFailures = 0
                         Success = False
                         GoTo ProgError
 
@@ -296,10 +296,10 @@ ForceRetryIncrement:
                     GoTo ForceRetryIncrement 'Try again
                 End If
             Else 'Timeout occured
-                num = num + 1
-                If num = 2 Then
+                verifyFailures = verifyFailures + 1
+                If verifyFailures = 2 Then
                     MsgBox("The flash failed to verify 2 times for location " & structPtr)
-                    num = 0
+                    verifyFailures = 0
                     Success = False
                     GoTo ProgError
                 End If
@@ -323,7 +323,7 @@ next_page2:
             pageAddress = &H9C00&
 
             For page = 0 To 2 - 1
-                num = 0
+                verifyFailures = 0
                 ' Progress is advanced before the retry label, so a retry does not add another 10.
                 ' Four pages give 40 of the maximum 41.
                 ProgressBar1.Value = ProgressBar1.Value + 10
@@ -332,7 +332,7 @@ ForceRetryIncrement1:
 
                 structPtr = (pageAddress + (bytesPerPage * page))
 
-                Buf = {3}
+                Buf = {Command_Write_PM}
 
                 ReDim Preserve Buf(UBound(Buf) + 3)
                 Dim structPtrHex3 As String = formattedHexInt(structPtr, 6)
@@ -350,35 +350,35 @@ ForceRetryIncrement1:
                 Echo3 = ""
 
                 y = 0
-                Dim aa As Int32
-                For aa = structPtr To (structPtr + bytesPerPage - 1) Step 2
+                Dim w As Int32
+                For w = structPtr To (structPtr + bytesPerPage - 1) Step 2
 
-                    Buf(y) = SrecPreLoad(aa, 0)
-                    Echo3 = Echo3 & ";" & SrecPreLoad(aa, 0)
-                    Buf(y + 1) = SrecPreLoad(aa, 1)
-                    Echo3 = Echo3 & ";" & SrecPreLoad(aa, 1)
-                    Buf(y + 2) = SrecPreLoad(aa, 2)
-                    Echo3 = Echo3 & ";" & SrecPreLoad(aa, 2)
+                    Buf(y) = SrecPreLoad(w, 0)
+                    Echo3 = Echo3 & ";" & SrecPreLoad(w, 0)
+                    Buf(y + 1) = SrecPreLoad(w, 1)
+                    Echo3 = Echo3 & ";" & SrecPreLoad(w, 1)
+                    Buf(y + 2) = SrecPreLoad(w, 2)
+                    Echo3 = Echo3 & ";" & SrecPreLoad(w, 2)
                     y = y + 3
-                Next aa
+                Next w
 
                 SerialPort1.Write(Buf, 0, 1536)
 
                 'echo check
 
 
-                z2 = 0
+                bytesWaiting = 0
                 TestTime = DateAndTime.Timer
-                Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
-                    z2 = SerialPort1.BytesToRead
+                Do Until (bytesWaiting >= 1541) Or (RetryTime > TestTime + 5)
+                    bytesWaiting = SerialPort1.BytesToRead
                     RetryTime = DateAndTime.Timer
                 Loop
 
-                If z2 >= 1541 Then
-                    z2 = SerialPort1.BytesToRead()
-                    ReDim echoBuf(z2)
+                If bytesWaiting >= 1541 Then
+                    bytesWaiting = SerialPort1.BytesToRead()
+                    ReDim echoBuf(bytesWaiting)
 
-                    SerialPort1.Read(echoBuf, 0, z2)
+                    SerialPort1.Read(echoBuf, 0, bytesWaiting)
 
                     Echo = ""
 
@@ -388,13 +388,13 @@ ForceRetryIncrement1:
 
                         Echo = Echo & ";" & echoBuf(k)
 
-                        If (k + 1) > z2 Then
+                        If (k + 1) > bytesWaiting Then
                             Exit For
                         Else
                             Echo = Echo & ";" & echoBuf(k + 1)
                         End If
 
-                        If (k + 2) > z2 Then
+                        If (k + 2) > bytesWaiting Then
                             Exit For
                         Else
                             Echo = Echo & ";" & echoBuf(k + 2)
@@ -405,7 +405,7 @@ ForceRetryIncrement1:
                     Next
 
 
-                    If echoBuf(1540) = 1 Then
+                    If echoBuf(1540) = Command_Ack Then
                         'Success!
                         ReadPage(structPtr)
 
@@ -418,10 +418,10 @@ ForceRetryIncrement1:
                     If Echo = Echo2 Then
                         GoTo next_preload  'success
                     Else
-                        num = num + 1
-                        If num = 2 Then
+                        verifyFailures = verifyFailures + 1
+                        If verifyFailures = 2 Then
                             MsgBox("The Pre-Load failed to verify 2 times for location " & structPtr)
-                            num = 0
+                            verifyFailures = 0
                             Success = False
                             GoTo ProgError
                         End If
@@ -430,10 +430,10 @@ ForceRetryIncrement1:
                         GoTo ForceRetryIncrement1 'Try again
                     End If
                 Else 'Timeout occured
-                    num = num + 1
-                    If num = 2 Then
+                    verifyFailures = verifyFailures + 1
+                    If verifyFailures = 2 Then
                         MsgBox("The Pre-Load failed to verify 2 times for location " & structPtr)
-                        num = 0
+                        verifyFailures = 0
                         Success = False
                         GoTo ProgError
                     End If
@@ -448,7 +448,7 @@ next_preload:
             pageAddress = &HA400&
 
             For page = 0 To 2 - 1
-                num = 0
+                verifyFailures = 0
                 ProgressBar1.Value = ProgressBar1.Value + 10
 ForceRetryIncrement2:
                 gbStatus.Refresh()
@@ -456,7 +456,7 @@ ForceRetryIncrement2:
 
                 structPtr = (pageAddress + (bytesPerPage * page))
 
-                Buf = {3}
+                Buf = {Command_Write_PM}
 
                 ReDim Preserve Buf(UBound(Buf) + 3)
                 Dim structPtrHex4 As String = formattedHexInt(structPtr, 6)
@@ -473,36 +473,36 @@ ForceRetryIncrement2:
                 Echo3 = ""
 
                 y = 0
-                Dim ab As Int32
+                Dim w As Int32
 
-                For ab = structPtr To (structPtr + bytesPerPage - 1) Step 2
+                For w = structPtr To (structPtr + bytesPerPage - 1) Step 2
 
-                    Buf(y) = SrecPreLoad(ab, 0)
-                    Echo3 = Echo3 & ";" & SrecPreLoad(ab, 0)
-                    Buf(y + 1) = SrecPreLoad(ab, 1)
-                    Echo3 = Echo3 & ";" & SrecPreLoad(ab, 1)
-                    Buf(y + 2) = SrecPreLoad(ab, 2)
-                    Echo3 = Echo3 & ";" & SrecPreLoad(ab, 2)
+                    Buf(y) = SrecPreLoad(w, 0)
+                    Echo3 = Echo3 & ";" & SrecPreLoad(w, 0)
+                    Buf(y + 1) = SrecPreLoad(w, 1)
+                    Echo3 = Echo3 & ";" & SrecPreLoad(w, 1)
+                    Buf(y + 2) = SrecPreLoad(w, 2)
+                    Echo3 = Echo3 & ";" & SrecPreLoad(w, 2)
                     y = y + 3
-                Next ab
+                Next w
 
                 SerialPort1.Write(Buf, 0, 1536)
 
                 'echo check
 
 
-                z2 = 0
+                bytesWaiting = 0
                 TestTime = DateAndTime.Timer
-                Do Until (z2 >= 1541) Or (RetryTime > TestTime + 5)
-                    z2 = SerialPort1.BytesToRead
+                Do Until (bytesWaiting >= 1541) Or (RetryTime > TestTime + 5)
+                    bytesWaiting = SerialPort1.BytesToRead
                     RetryTime = DateAndTime.Timer
                 Loop
 
-                If z2 >= 1541 Then
-                    z2 = SerialPort1.BytesToRead()
-                    ReDim echoBuf(z2)
+                If bytesWaiting >= 1541 Then
+                    bytesWaiting = SerialPort1.BytesToRead()
+                    ReDim echoBuf(bytesWaiting)
 
-                    SerialPort1.Read(echoBuf, 0, z2)
+                    SerialPort1.Read(echoBuf, 0, bytesWaiting)
 
                     Echo = ""
 
@@ -513,13 +513,13 @@ ForceRetryIncrement2:
 
                         Echo = Echo & ";" & echoBuf(k)
 
-                        If (k + 1) > z2 Then
+                        If (k + 1) > bytesWaiting Then
                             Exit For
                         Else
                             Echo = Echo & ";" & echoBuf(k + 1)
                         End If
 
-                        If (k + 2) > z2 Then
+                        If (k + 2) > bytesWaiting Then
                             Exit For
                         Else
                             Echo = Echo & ";" & echoBuf(k + 2)
@@ -529,7 +529,7 @@ ForceRetryIncrement2:
 
                     Next
 
-                    If echoBuf(1540) = 1 Then
+                    If echoBuf(1540) = Command_Ack Then
                         'Success!
                         ReadPage(structPtr)
 
@@ -542,10 +542,10 @@ ForceRetryIncrement2:
                     If Echo = Echo2 Then
                         GoTo next_preload2  'success
                     Else
-                        num = num + 1
-                        If num = 2 Then
+                        verifyFailures = verifyFailures + 1
+                        If verifyFailures = 2 Then
                             MsgBox("The Pre-Load failed to verify 2 times for location " & structPtr)
-                            num = 0
+                            verifyFailures = 0
                             Success = False
                             GoTo ProgError
                         End If
@@ -554,10 +554,10 @@ ForceRetryIncrement2:
                         GoTo ForceRetryIncrement2 'Try again
                     End If
                 Else 'Timeout occured
-                    num = num + 1
-                    If num = 2 Then
+                    verifyFailures = verifyFailures + 1
+                    If verifyFailures = 2 Then
                         MsgBox("The Pre-Load failed to verify 2 times for location " & structPtr)
-                        num = 0
+                        verifyFailures = 0
                         Success = False
                         GoTo ProgError
                     End If
@@ -598,7 +598,7 @@ ProgError:
 
 
         ' Command 2 is the read request, with the same 3-byte address layout as the write command.
-        Buf = {2}
+        Buf = {Command_Read_PM}
         ReDim Preserve Buf(UBound(Buf) + 3)
         Dim structPtrHex As String = formattedHexInt(StructPtr, 6)
         Buf(1) = hex2num(Mid(structPtrHex, 1, 2))
@@ -707,17 +707,17 @@ ProgError:
             FileName = Save_RDF_FileDialog.FileName
             Save_RDF_FileDialog.InitialDirectory = FileName
             Dim x As Int32
-            Dim Statusbox As System.IO.StreamWriter
+            Dim cfgWriter As System.IO.StreamWriter
             ' False overwrites an existing file rather than appending to it.
-            Statusbox = My.Computer.FileSystem.OpenTextFileWriter(FileName, False)
-            Statusbox.WriteLine("rrcp1")
-            Statusbox.WriteLine(Mid(lblModel.Text, 8, 9))
+            cfgWriter = My.Computer.FileSystem.OpenTextFileWriter(FileName, False)
+            cfgWriter.WriteLine("rrcp1")
+            cfgWriter.WriteLine(Mid(lblModel.Text, 8, 9))
             ' 0 To 6144 is 6145 bytes at two hex digits each, so 12290 characters with no line
             ' break.
-            For x = 0 To 6144
-                Statusbox.Write(formattedHexInt(outBuf(x), 2))
+            For x = START_OF_DATA To END_OF_DATA
+                cfgWriter.Write(formattedHexInt(outBuf(x), 2))
             Next
-            Statusbox.Close()
+            cfgWriter.Close()
         End If
     End Sub
 

@@ -118,7 +118,6 @@ Partial Public Class frmMain
 
             address = -1
             EEString = ""
-            Dim Resp As String = ""
 
             e.KeyChar = vbNullChar
             Timer1.Start()
@@ -156,8 +155,6 @@ Partial Public Class frmMain
     End Function
 
     Private Sub Load_Debug()
-        Dim Temp As Byte
-
         txtSerNumb.Text = RadioData.ReadOnlys.SERIALN
 
         ' EEModelNum bytes are compared with ASCII codes. Byte 0 selects the band, and both "4"
@@ -215,9 +212,7 @@ Partial Public Class frmMain
 
         ' Connector
         txtConnector.ReadOnly = True
-        Temp = EEModelNum(2)
-
-        Select Case Temp
+        Select Case EEModelNum(2)
             Case AscW("B"c)
                 rbCon_B.Checked = True
             Case AscW("M"c)
@@ -280,7 +275,7 @@ Partial Public Class frmMain
                 txtClipFilt.ReadOnly = False
         End Select
 
-        txtClipFilt.Text = TuningComm.formattedHex(CByte(currAlignmentData.ChanBandWidth(0, 0)), 2)
+        txtClipFilt.Text = TuningComm.formattedHex(currAlignmentData.ChanBandWidth(0, 0), 2)
 
         ' Determine Pre-Clip setting from the flag
         If (DTXP2_PCPS.EEFlag2_1 And &H2) = &H2 Then  'added =2 to prevent compare of number larger than length of variable 
@@ -595,8 +590,7 @@ ErrorResponse:
     ''' </summary>
     Private Sub Load_dgvPwrPot()
         Dim dgvP1 As DataGridViewRow, i, j As Integer
-        Dim Ubnd, Ules As Integer
-        Dim tb As DataGridView
+        Dim firstEmptyCol, firstEmptyRow As Integer
 
         ' Zeroing the counts first discards the old rows, columns and values before resizing.
         dgvPwrPot.RowCount = 0
@@ -604,8 +598,8 @@ ErrorResponse:
         dgvPwrPot.RowCount = 5
         dgvPwrPot.ColumnCount = 13
 
-        Ubnd = 0
-        Ules = 0
+        firstEmptyCol = 0
+        firstEmptyRow = 0
         dgvPwrPot.Focus()
 
         'Load Frequencies 
@@ -616,43 +610,41 @@ ErrorResponse:
             Else
                 If PwrTblFreq(i) <> 0 Then
                     dgvP1.HeaderCell.Value = PwrTblFreq(i)
-                ElseIf Ules = 0 Then
-                    ' Ules is the first row whose frequency is zero. It stays 0 when all five
+                ElseIf firstEmptyRow = 0 Then
+                    ' firstEmptyRow is the first row whose frequency is zero. It stays 0 when all five
                     ' frequencies are filled.
-                    Ules = i
+                    firstEmptyRow = i
                 End If
                 i += 1
             End If
         Next dgvP1
 
-        tb = dgvPwrPot
         'Load Power Levels
 
         For i = 0 To 12
             dgvPwrPot.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
-            ' Column 0 is always named. Ubnd is the first later column whose level is zero, and it
+            ' Column 0 is always named. firstEmptyCol is the first later column whose level is zero, and it
             ' stays 0 when none is.
             If PwrTblPwrLvl(i) / 100 = 0 And i <> 0 Then
-                tb.Columns(i).Name = ""
-                If Ubnd = 0 Then
-                    Ubnd = i
+                dgvPwrPot.Columns(i).Name = ""
+                If firstEmptyCol = 0 Then
+                    firstEmptyCol = i
                 End If
             Else
-                tb.Columns(i).Name = PwrTblPwrLvl(i) / 100
+                dgvPwrPot.Columns(i).Name = PwrTblPwrLvl(i) / 100
             End If
 
         Next i
-        tb.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        tb.MultiSelect = False
-        tb = Nothing
+        dgvPwrPot.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        dgvPwrPot.MultiSelect = False
 
         'Load Pot Vals
         For i = 0 To 4
             For j = 0 To 12
-                ' A zero pot shows "0" only inside the filled region (row < Ules and column <
-                ' Ubnd) and is blank otherwise. When Ules or Ubnd is 0, every zero pot is blank.
+                ' A zero pot shows "0" only inside the filled region (row < firstEmptyRow and column <
+                ' firstEmptyCol) and is blank otherwise. When firstEmptyRow or firstEmptyCol is 0, every zero pot is blank.
                 If PwrTblPot(i, j) = 0 Then
-                    If j < Ubnd And i < Ules Then
+                    If j < firstEmptyCol And i < firstEmptyRow Then
                         dgvPwrPot.Rows(i).Cells(j).Value = "0"
                     Else
                         dgvPwrPot.Rows(i).Cells(j).Value = ""

@@ -14,6 +14,10 @@ Partial Public Class frmMain
     ''' </summary>
     Private components As System.ComponentModel.IContainer
 
+    '==========================================
+    'Form and Controls Declarations
+    '==========================================
+
     Friend WithEvents rtbTXFreq As System.Windows.Forms.RichTextBox
     Friend WithEvents gbAudPAGN As System.Windows.Forms.GroupBox
     Friend WithEvents hsAudPAGN As System.Windows.Forms.HScrollBar
