@@ -5,1074 +5,887 @@ Partial Public Class frmMain
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart2()
-        '
-        ': tpFrequency
-        '
-        Me.tpFrequency.Name = "tpFrequency"
-        Me.tpFrequency.Padding = New System.Windows.Forms.Padding(3)
-        Me.tpFrequency.Size = New System.Drawing.Size(758, 427)
-        Me.tpFrequency.TabIndex = 0
-        Me.tpFrequency.Text = "Frequency"
-        Me.tpFrequency.UseVisualStyleBackColor = True
-        '
-        ': lblFrCh8a
-        '
-        Me.lblFrCh8a.AutoSize = True
-        Me.lblFrCh8a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh8a.Location = New System.Drawing.Point(121, 371)
-        Me.lblFrCh8a.Name = "lblFrCh8a"
-        Me.lblFrCh8a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh8a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh8a.TabIndex = 105
-        Me.lblFrCh8a.Text = "8"
-        '
-        ': lblFrCh7a
-        '
-        Me.lblFrCh7a.AutoSize = True
-        Me.lblFrCh7a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh7a.Location = New System.Drawing.Point(121, 329)
-        Me.lblFrCh7a.Name = "lblFrCh7a"
-        Me.lblFrCh7a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh7a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh7a.TabIndex = 104
-        Me.lblFrCh7a.Text = "7"
-        '
-        ': lblFrCh6a
-        '
-        Me.lblFrCh6a.AutoSize = True
-        Me.lblFrCh6a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh6a.Location = New System.Drawing.Point(121, 287)
-        Me.lblFrCh6a.Name = "lblFrCh6a"
-        Me.lblFrCh6a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh6a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh6a.TabIndex = 103
-        Me.lblFrCh6a.Text = "6"
-        '
-        ': lblFrCh5a
-        '
-        Me.lblFrCh5a.AutoSize = True
-        Me.lblFrCh5a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh5a.Location = New System.Drawing.Point(121, 245)
-        Me.lblFrCh5a.Name = "lblFrCh5a"
-        Me.lblFrCh5a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh5a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh5a.TabIndex = 102
-        Me.lblFrCh5a.Text = "5"
-        '
-        ': lblFrCh4a
-        '
-        Me.lblFrCh4a.AutoSize = True
-        Me.lblFrCh4a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh4a.Location = New System.Drawing.Point(121, 203)
-        Me.lblFrCh4a.Name = "lblFrCh4a"
-        Me.lblFrCh4a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh4a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh4a.TabIndex = 101
-        Me.lblFrCh4a.Text = "4"
-        '
-        ': lblFrCh3a
-        '
-        Me.lblFrCh3a.AutoSize = True
-        Me.lblFrCh3a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh3a.Location = New System.Drawing.Point(121, 161)
-        Me.lblFrCh3a.Name = "lblFrCh3a"
-        Me.lblFrCh3a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh3a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh3a.TabIndex = 100
-        Me.lblFrCh3a.Text = "3"
-        '
-        ': lblFrCh2a
-        '
-        Me.lblFrCh2a.AutoSize = True
-        Me.lblFrCh2a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh2a.Location = New System.Drawing.Point(121, 119)
-        Me.lblFrCh2a.Name = "lblFrCh2a"
-        Me.lblFrCh2a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh2a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh2a.TabIndex = 99
-        Me.lblFrCh2a.Text = "2"
-        '
-        ': lblFrCh1a
-        '
-        Me.lblFrCh1a.AutoSize = True
-        Me.lblFrCh1a.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblFrCh1a.Location = New System.Drawing.Point(121, 78)
-        Me.lblFrCh1a.Name = "lblFrCh1a"
-        Me.lblFrCh1a.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.lblFrCh1a.Size = New System.Drawing.Size(18, 22)
-        Me.lblFrCh1a.TabIndex = 98
-        Me.lblFrCh1a.Text = "1"
-        '
-        ': Label4
-        '
-        Me.Label4.AutoSize = True
-        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.Location = New System.Drawing.Point(89, 51)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.Label4.Size = New System.Drawing.Size(72, 22)
-        Me.Label4.TabIndex = 97
-        Me.Label4.Text = " Channel"
-        '
-        ': rtbRXFreq_8
-        '
-        Me.rtbRXFreq_8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_8.Location = New System.Drawing.Point(423, 368)
-        Me.rtbRXFreq_8.MaxLength = 10
-        Me.rtbRXFreq_8.Name = "rtbRXFreq_8"
-        Me.rtbRXFreq_8.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_8.TabIndex = 15
-        Me.rtbRXFreq_8.Text = ""
-        '
-        ': rtbRXFreq_7
-        '
-        Me.rtbRXFreq_7.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_7.Location = New System.Drawing.Point(423, 326)
-        Me.rtbRXFreq_7.MaxLength = 10
-        Me.rtbRXFreq_7.Name = "rtbRXFreq_7"
-        Me.rtbRXFreq_7.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_7.TabIndex = 13
-        Me.rtbRXFreq_7.Text = ""
-        '
-        ': rtbRXFreq_6
-        '
-        Me.rtbRXFreq_6.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_6.Location = New System.Drawing.Point(423, 284)
-        Me.rtbRXFreq_6.MaxLength = 10
-        Me.rtbRXFreq_6.Name = "rtbRXFreq_6"
-        Me.rtbRXFreq_6.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_6.TabIndex = 11
-        Me.rtbRXFreq_6.Text = ""
-        '
-        ': rtbRXFreq_5
-        '
-        Me.rtbRXFreq_5.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_5.Location = New System.Drawing.Point(423, 242)
-        Me.rtbRXFreq_5.MaxLength = 10
-        Me.rtbRXFreq_5.Name = "rtbRXFreq_5"
-        Me.rtbRXFreq_5.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_5.TabIndex = 9
-        Me.rtbRXFreq_5.Text = ""
-        '
-        ': rtbRXFreq_4
-        '
-        Me.rtbRXFreq_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_4.Location = New System.Drawing.Point(423, 200)
-        Me.rtbRXFreq_4.MaxLength = 10
-        Me.rtbRXFreq_4.Name = "rtbRXFreq_4"
-        Me.rtbRXFreq_4.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_4.TabIndex = 7
-        Me.rtbRXFreq_4.Text = ""
-        '
-        ': rtbRXFreq_2
-        '
-        Me.rtbRXFreq_2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_2.Location = New System.Drawing.Point(423, 116)
-        Me.rtbRXFreq_2.MaxLength = 10
-        Me.rtbRXFreq_2.Name = "rtbRXFreq_2"
-        Me.rtbRXFreq_2.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_2.TabIndex = 3
-        Me.rtbRXFreq_2.Text = ""
-        '
-        ': rtbRXFreq_1
-        '
-        Me.rtbRXFreq_1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_1.Location = New System.Drawing.Point(423, 74)
-        Me.rtbRXFreq_1.MaxLength = 10
-        Me.rtbRXFreq_1.Name = "rtbRXFreq_1"
-        Me.rtbRXFreq_1.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_1.TabIndex = 1
-        Me.rtbRXFreq_1.Text = ""
-        '
-        ': rtbTXFreq_8
-        '
-        Me.rtbTXFreq_8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_8.Location = New System.Drawing.Point(194, 368)
-        Me.rtbTXFreq_8.MaxLength = 10
-        Me.rtbTXFreq_8.Name = "rtbTXFreq_8"
-        Me.rtbTXFreq_8.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_8.TabIndex = 14
-        Me.rtbTXFreq_8.Text = ""
-        '
-        ': rtbTXFreq_7
-        '
-        Me.rtbTXFreq_7.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_7.Location = New System.Drawing.Point(194, 326)
-        Me.rtbTXFreq_7.MaxLength = 10
-        Me.rtbTXFreq_7.Name = "rtbTXFreq_7"
-        Me.rtbTXFreq_7.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_7.TabIndex = 12
-        Me.rtbTXFreq_7.Text = ""
-        '
-        ': rtbTXFreq_6
-        '
-        Me.rtbTXFreq_6.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_6.Location = New System.Drawing.Point(194, 284)
-        Me.rtbTXFreq_6.MaxLength = 10
-        Me.rtbTXFreq_6.Name = "rtbTXFreq_6"
-        Me.rtbTXFreq_6.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_6.TabIndex = 10
-        Me.rtbTXFreq_6.Text = ""
-        '
-        ': rtbTXFreq_5
-        '
-        Me.rtbTXFreq_5.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_5.Location = New System.Drawing.Point(194, 242)
-        Me.rtbTXFreq_5.MaxLength = 10
-        Me.rtbTXFreq_5.Name = "rtbTXFreq_5"
-        Me.rtbTXFreq_5.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_5.TabIndex = 8
-        Me.rtbTXFreq_5.Text = ""
-        '
-        ': rtbTXFreq_4
-        '
-        Me.rtbTXFreq_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_4.Location = New System.Drawing.Point(194, 200)
-        Me.rtbTXFreq_4.MaxLength = 10
-        Me.rtbTXFreq_4.Name = "rtbTXFreq_4"
-        Me.rtbTXFreq_4.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_4.TabIndex = 6
-        Me.rtbTXFreq_4.Text = ""
-        '
-        ': rtbTXFreq_3
-        '
-        Me.rtbTXFreq_3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_3.Location = New System.Drawing.Point(194, 158)
-        Me.rtbTXFreq_3.MaxLength = 10
-        Me.rtbTXFreq_3.Name = "rtbTXFreq_3"
-        Me.rtbTXFreq_3.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_3.TabIndex = 4
-        Me.rtbTXFreq_3.Text = ""
-        '
-        ': rtbTXFreq_2
-        '
-        Me.rtbTXFreq_2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_2.Location = New System.Drawing.Point(194, 116)
-        Me.rtbTXFreq_2.MaxLength = 10
-        Me.rtbTXFreq_2.Name = "rtbTXFreq_2"
-        Me.rtbTXFreq_2.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_2.TabIndex = 2
-        Me.rtbTXFreq_2.Text = ""
-        '
-        ': rtbTXFreq_1
-        '
-        Me.rtbTXFreq_1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbTXFreq_1.Location = New System.Drawing.Point(194, 74)
-        Me.rtbTXFreq_1.MaxLength = 10
-        Me.rtbTXFreq_1.Name = "rtbTXFreq_1"
-        Me.rtbTXFreq_1.Size = New System.Drawing.Size(129, 26)
-        Me.rtbTXFreq_1.TabIndex = 0
-        Me.rtbTXFreq_1.Text = ""
-        '
-        ': rtbRXFreq_3
-        '
-        Me.rtbRXFreq_3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbRXFreq_3.Location = New System.Drawing.Point(423, 158)
-        Me.rtbRXFreq_3.MaxLength = 10
-        Me.rtbRXFreq_3.Name = "rtbRXFreq_3"
-        Me.rtbRXFreq_3.Size = New System.Drawing.Size(129, 26)
-        Me.rtbRXFreq_3.TabIndex = 5
-        Me.rtbRXFreq_3.Text = ""
-        '
-        ': tpSettings
-        '
-        Me.tpSettings.Controls.Add(Me.gbHPF)
-        Me.tpSettings.Controls.Add(Me.GroupBox17)
-        Me.tpSettings.Controls.Add(Me.GroupBox10)
-        Me.tpSettings.Controls.Add(Me.GroupBox1)
-        Me.tpSettings.Controls.Add(Me.GroupBox7)
-        Me.tpSettings.Controls.Add(Me.gbMicGain)
-        Me.tpSettings.Controls.Add(Me.gbRedLed)
-        Me.tpSettings.Controls.Add(Me.gbGreenLed)
-        Me.tpSettings.Controls.Add(Me.GroupBox16)
-        Me.tpSettings.Controls.Add(Me.GroupBox9)
-        Me.tpSettings.Controls.Add(Me.GroupBox11)
-        Me.tpSettings.Controls.Add(Me.GroupBox12)
-        Me.tpSettings.Controls.Add(Me.GroupBox13)
-        Me.tpSettings.Controls.Add(Me.GroupBox14)
-        Me.tpSettings.Controls.Add(Me.GroupBox15)
-        Me.tpSettings.Controls.Add(Me.GroupBox8)
-        Me.tpSettings.Controls.Add(Me.gbTXPreEmphasis)
-        Me.tpSettings.Controls.Add(Me.GroupBox5)
-        Me.tpSettings.Controls.Add(Me.GroupBox4)
-        Me.tpSettings.Controls.Add(Me.gbAudioInput)
-        Me.tpSettings.Location = New System.Drawing.Point(4, 22)
-        Me.tpSettings.Name = "tpSettings"
-        Me.tpSettings.Padding = New System.Windows.Forms.Padding(3)
-        Me.tpSettings.Size = New System.Drawing.Size(758, 427)
-        Me.tpSettings.TabIndex = 1
-        Me.tpSettings.Text = "Settings 1"
-        Me.tpSettings.UseVisualStyleBackColor = True
-        '
-        ': gbHPF
-        '
-        Me.gbHPF.Controls.Add(Me.rbHPF50)
-        Me.gbHPF.Controls.Add(Me.rbHPF250)
-        Me.gbHPF.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbHPF.Location = New System.Drawing.Point(276, 177)
-        Me.gbHPF.Name = "gbHPF"
-        Me.gbHPF.Size = New System.Drawing.Size(214, 56)
-        Me.gbHPF.TabIndex = 9
-        Me.gbHPF.TabStop = False
-        Me.gbHPF.Text = "High Pass Filter"
-        '
-        ': rbHPF50
-        '
-        Me.rbHPF50.AutoSize = True
-        Me.rbHPF50.Location = New System.Drawing.Point(110, 19)
-        Me.rbHPF50.Name = "rbHPF50"
-        Me.rbHPF50.Size = New System.Drawing.Size(53, 17)
-        Me.rbHPF50.TabIndex = 3
-        Me.rbHPF50.TabStop = True
-        Me.rbHPF50.Text = "50 Hz"
-        Me.rbHPF50.UseVisualStyleBackColor = True
-        '
-        ': rbHPF250
-        '
-        Me.rbHPF250.AutoSize = True
-        Me.rbHPF250.Location = New System.Drawing.Point(12, 19)
-        Me.rbHPF250.Name = "rbHPF250"
-        Me.rbHPF250.Size = New System.Drawing.Size(59, 17)
-        Me.rbHPF250.TabIndex = 2
-        Me.rbHPF250.TabStop = True
-        Me.rbHPF250.Text = "250 Hz"
-        Me.rbHPF250.UseVisualStyleBackColor = True
-        '
-        ': GroupBox17
-        '
-        Me.GroupBox17.Controls.Add(Me.rbTX_Aud_In_UnMute)
-        Me.GroupBox17.Controls.Add(Me.rbTX_Aud_In_Mute)
-        Me.GroupBox17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox17.Location = New System.Drawing.Point(516, 409)
-        Me.GroupBox17.Name = "GroupBox17"
-        Me.GroupBox17.Size = New System.Drawing.Size(202, 56)
-        Me.GroupBox17.TabIndex = 17
-        Me.GroupBox17.TabStop = False
-        Me.GroupBox17.Text = "TX Audio Mute"
-        Me.GroupBox17.Visible = False
-        '
-        ': rbTX_Aud_In_UnMute
-        '
-        Me.rbTX_Aud_In_UnMute.AutoSize = True
-        Me.rbTX_Aud_In_UnMute.Location = New System.Drawing.Point(105, 20)
-        Me.rbTX_Aud_In_UnMute.Name = "rbTX_Aud_In_UnMute"
-        Me.rbTX_Aud_In_UnMute.Size = New System.Drawing.Size(68, 17)
-        Me.rbTX_Aud_In_UnMute.TabIndex = 3
-        Me.rbTX_Aud_In_UnMute.TabStop = True
-        Me.rbTX_Aud_In_UnMute.Text = "Unmuted"
-        Me.rbTX_Aud_In_UnMute.UseVisualStyleBackColor = True
-        '
-        ': rbTX_Aud_In_Mute
-        '
-        Me.rbTX_Aud_In_Mute.AutoSize = True
-        Me.rbTX_Aud_In_Mute.Location = New System.Drawing.Point(12, 20)
-        Me.rbTX_Aud_In_Mute.Name = "rbTX_Aud_In_Mute"
-        Me.rbTX_Aud_In_Mute.Size = New System.Drawing.Size(49, 17)
-        Me.rbTX_Aud_In_Mute.TabIndex = 2
-        Me.rbTX_Aud_In_Mute.TabStop = True
-        Me.rbTX_Aud_In_Mute.Text = "Mute"
-        Me.rbTX_Aud_In_Mute.UseVisualStyleBackColor = True
-        '
-        ': GroupBox10
-        '
-        Me.GroupBox10.Controls.Add(Me.rbCTS_Pol_Lo)
-        Me.GroupBox10.Controls.Add(Me.rbCTS_Pol_Hi)
-        Me.GroupBox10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox10.Location = New System.Drawing.Point(276, 289)
-        Me.GroupBox10.Name = "GroupBox10"
-        Me.GroupBox10.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox10.TabIndex = 11
-        Me.GroupBox10.TabStop = False
-        Me.GroupBox10.Text = "CTS Output Logic Level"
-        '
-        ': rbCTS_Pol_Lo
-        '
-        Me.rbCTS_Pol_Lo.AutoSize = True
-        Me.rbCTS_Pol_Lo.Location = New System.Drawing.Point(110, 19)
-        Me.rbCTS_Pol_Lo.Name = "rbCTS_Pol_Lo"
-        Me.rbCTS_Pol_Lo.Size = New System.Drawing.Size(78, 17)
-        Me.rbCTS_Pol_Lo.TabIndex = 3
-        Me.rbCTS_Pol_Lo.TabStop = True
-        Me.rbCTS_Pol_Lo.Text = "Active Low"
-        Me.rbCTS_Pol_Lo.UseVisualStyleBackColor = True
-        '
-        ': rbCTS_Pol_Hi
-        '
-        Me.rbCTS_Pol_Hi.AutoSize = True
-        Me.rbCTS_Pol_Hi.Location = New System.Drawing.Point(12, 19)
-        Me.rbCTS_Pol_Hi.Name = "rbCTS_Pol_Hi"
-        Me.rbCTS_Pol_Hi.Size = New System.Drawing.Size(80, 17)
-        Me.rbCTS_Pol_Hi.TabIndex = 2
-        Me.rbCTS_Pol_Hi.TabStop = True
-        Me.rbCTS_Pol_Hi.Text = "Active High"
-        Me.rbCTS_Pol_Hi.UseVisualStyleBackColor = True
-        '
-        ': GroupBox1
-        '
-        Me.GroupBox1.Controls.Add(Me.rbRX_Aud_Out_UnMute)
-        Me.GroupBox1.Controls.Add(Me.rbRX_Aud_Out_Mute)
-        Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox1.Location = New System.Drawing.Point(516, 420)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(202, 51)
-        Me.GroupBox1.TabIndex = 16
-        Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "RX Audio Mute"
-        Me.GroupBox1.Visible = False
-        '
-        ': rbRX_Aud_Out_UnMute
-        '
-        Me.rbRX_Aud_Out_UnMute.AutoSize = True
-        Me.rbRX_Aud_Out_UnMute.Location = New System.Drawing.Point(105, 20)
-        Me.rbRX_Aud_Out_UnMute.Name = "rbRX_Aud_Out_UnMute"
-        Me.rbRX_Aud_Out_UnMute.Size = New System.Drawing.Size(68, 17)
-        Me.rbRX_Aud_Out_UnMute.TabIndex = 3
-        Me.rbRX_Aud_Out_UnMute.TabStop = True
-        Me.rbRX_Aud_Out_UnMute.Text = "Unmuted"
-        Me.rbRX_Aud_Out_UnMute.UseVisualStyleBackColor = True
-        '
-        ': rbRX_Aud_Out_Mute
-        '
-        Me.rbRX_Aud_Out_Mute.AutoSize = True
-        Me.rbRX_Aud_Out_Mute.Location = New System.Drawing.Point(12, 20)
-        Me.rbRX_Aud_Out_Mute.Name = "rbRX_Aud_Out_Mute"
-        Me.rbRX_Aud_Out_Mute.Size = New System.Drawing.Size(49, 17)
-        Me.rbRX_Aud_Out_Mute.TabIndex = 2
-        Me.rbRX_Aud_Out_Mute.TabStop = True
-        Me.rbRX_Aud_Out_Mute.Text = "Mute"
-        Me.rbRX_Aud_Out_Mute.UseVisualStyleBackColor = True
-        '
-        ': GroupBox7
-        '
-        Me.GroupBox7.Controls.Add(Me.rbMonInputPolLo)
-        Me.GroupBox7.Controls.Add(Me.rbMonInputPolHi)
-        Me.GroupBox7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox7.Location = New System.Drawing.Point(525, 6)
-        Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox7.TabIndex = 13
-        Me.GroupBox7.TabStop = False
-        Me.GroupBox7.Text = "Monitor Polarity"
-        '
-        ': rbMonInputPolLo
-        '
-        Me.rbMonInputPolLo.AutoSize = True
-        Me.rbMonInputPolLo.Location = New System.Drawing.Point(110, 19)
-        Me.rbMonInputPolLo.Name = "rbMonInputPolLo"
-        Me.rbMonInputPolLo.Size = New System.Drawing.Size(78, 17)
-        Me.rbMonInputPolLo.TabIndex = 3
-        Me.rbMonInputPolLo.TabStop = True
-        Me.rbMonInputPolLo.Text = "Active Low"
-        Me.rbMonInputPolLo.UseVisualStyleBackColor = True
-        '
-        ': rbMonInputPolHi
-        '
-        Me.rbMonInputPolHi.AutoSize = True
-        Me.rbMonInputPolHi.Location = New System.Drawing.Point(12, 19)
-        Me.rbMonInputPolHi.Name = "rbMonInputPolHi"
-        Me.rbMonInputPolHi.Size = New System.Drawing.Size(80, 17)
-        Me.rbMonInputPolHi.TabIndex = 2
-        Me.rbMonInputPolHi.TabStop = True
-        Me.rbMonInputPolHi.Text = "Active High"
-        Me.rbMonInputPolHi.UseVisualStyleBackColor = True
-        '
-        ': gbMicGain
-        '
-        Me.gbMicGain.Controls.Add(Me.rbMicGainLo)
-        Me.gbMicGain.Controls.Add(Me.rbMicGainHi)
-        Me.gbMicGain.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbMicGain.Location = New System.Drawing.Point(276, 6)
-        Me.gbMicGain.Name = "gbMicGain"
-        Me.gbMicGain.Size = New System.Drawing.Size(214, 56)
-        Me.gbMicGain.TabIndex = 6
-        Me.gbMicGain.TabStop = False
-        Me.gbMicGain.Text = "Microphone Gain"
-        '
-        ': rbMicGainLo
-        '
-        Me.rbMicGainLo.AutoSize = True
-        Me.rbMicGainLo.Location = New System.Drawing.Point(110, 19)
-        Me.rbMicGainLo.Name = "rbMicGainLo"
-        Me.rbMicGainLo.Size = New System.Drawing.Size(45, 17)
-        Me.rbMicGainLo.TabIndex = 3
-        Me.rbMicGainLo.TabStop = True
-        Me.rbMicGainLo.Text = "Low"
-        Me.rbMicGainLo.UseVisualStyleBackColor = True
-        '
-        ': rbMicGainHi
-        '
-        Me.rbMicGainHi.AutoSize = True
-        Me.rbMicGainHi.Location = New System.Drawing.Point(12, 19)
-        Me.rbMicGainHi.Name = "rbMicGainHi"
-        Me.rbMicGainHi.Size = New System.Drawing.Size(47, 17)
-        Me.rbMicGainHi.TabIndex = 2
-        Me.rbMicGainHi.TabStop = True
-        Me.rbMicGainHi.Text = "High"
-        Me.rbMicGainHi.UseVisualStyleBackColor = True
-        '
-        ': gbRedLed
-        '
-        Me.gbRedLed.Controls.Add(Me.rbTX)
-        Me.gbRedLed.Controls.Add(Me.rbRdOff)
-        Me.gbRedLed.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbRedLed.Location = New System.Drawing.Point(525, 251)
-        Me.gbRedLed.Name = "gbRedLed"
-        Me.gbRedLed.Size = New System.Drawing.Size(214, 75)
-        Me.gbRedLed.TabIndex = 16
-        Me.gbRedLed.TabStop = False
-        Me.gbRedLed.Text = "Red LED"
-        '
-        ': rbTX
-        '
-        Me.rbTX.AutoSize = True
-        Me.rbTX.Location = New System.Drawing.Point(11, 45)
-        Me.rbTX.Name = "rbTX"
-        Me.rbTX.Size = New System.Drawing.Size(39, 17)
-        Me.rbTX.TabIndex = 3
-        Me.rbTX.TabStop = True
-        Me.rbTX.Text = "TX"
-        Me.rbTX.UseVisualStyleBackColor = True
-        '
-        ': rbRdOff
-        '
-        Me.rbRdOff.AutoSize = True
-        Me.rbRdOff.Location = New System.Drawing.Point(12, 20)
-        Me.rbRdOff.Name = "rbRdOff"
-        Me.rbRdOff.Size = New System.Drawing.Size(39, 17)
-        Me.rbRdOff.TabIndex = 2
-        Me.rbRdOff.TabStop = True
-        Me.rbRdOff.Text = "Off"
-        Me.rbRdOff.UseVisualStyleBackColor = True
-        '
-        ': gbGreenLed
-        '
-        Me.gbGreenLed.Controls.Add(Me.rbRXSynthLock)
-        Me.gbGreenLed.Controls.Add(Me.rbCarDet)
-        Me.gbGreenLed.Controls.Add(Me.rbPowerOn)
-        Me.gbGreenLed.Controls.Add(Me.rbGrOFF)
-        Me.gbGreenLed.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbGreenLed.Location = New System.Drawing.Point(525, 120)
-        Me.gbGreenLed.Name = "gbGreenLed"
-        Me.gbGreenLed.Size = New System.Drawing.Size(214, 129)
-        Me.gbGreenLed.TabIndex = 15
-        Me.gbGreenLed.TabStop = False
-        Me.gbGreenLed.Text = "Green LED"
-        '
-        ': rbRXSynthLock
-        '
-        Me.rbRXSynthLock.AutoSize = True
-        Me.rbRXSynthLock.Location = New System.Drawing.Point(12, 95)
-        Me.rbRXSynthLock.Name = "rbRXSynthLock"
-        Me.rbRXSynthLock.Size = New System.Drawing.Size(124, 17)
-        Me.rbRXSynthLock.TabIndex = 5
-        Me.rbRXSynthLock.TabStop = True
-        Me.rbRXSynthLock.Text = "RX Synthesizer Lock"
-        Me.rbRXSynthLock.UseVisualStyleBackColor = True
-        '
-        ': rbCarDet
-        '
-        Me.rbCarDet.AutoSize = True
-        Me.rbCarDet.Location = New System.Drawing.Point(12, 70)
-        Me.rbCarDet.Name = "rbCarDet"
-        Me.rbCarDet.Size = New System.Drawing.Size(90, 17)
-        Me.rbCarDet.TabIndex = 4
-        Me.rbCarDet.TabStop = True
-        Me.rbCarDet.Text = "Carrier Detect"
-        Me.rbCarDet.UseVisualStyleBackColor = True
-        '
-        ': rbPowerOn
-        '
-        Me.rbPowerOn.AutoSize = True
-        Me.rbPowerOn.Location = New System.Drawing.Point(12, 45)
-        Me.rbPowerOn.Name = "rbPowerOn"
-        Me.rbPowerOn.Size = New System.Drawing.Size(72, 17)
-        Me.rbPowerOn.TabIndex = 3
-        Me.rbPowerOn.TabStop = True
-        Me.rbPowerOn.Text = "Power On"
-        Me.rbPowerOn.UseVisualStyleBackColor = True
-        '
-        ': rbGrOFF
-        '
-        Me.rbGrOFF.AutoSize = True
-        Me.rbGrOFF.Location = New System.Drawing.Point(12, 20)
-        Me.rbGrOFF.Name = "rbGrOFF"
-        Me.rbGrOFF.Size = New System.Drawing.Size(39, 17)
-        Me.rbGrOFF.TabIndex = 2
-        Me.rbGrOFF.TabStop = True
-        Me.rbGrOFF.Text = "Off"
-        Me.rbGrOFF.UseVisualStyleBackColor = True
-        '
-        ': GroupBox16
-        '
-        Me.GroupBox16.Controls.Add(Me.rtbTXTimeOut)
-        Me.GroupBox16.Controls.Add(Me.lblTXTimeOut)
-        Me.GroupBox16.Controls.Add(Me.rbTXTimerOff)
-        Me.GroupBox16.Controls.Add(Me.rbTXTimerOn)
-        Me.GroupBox16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox16.Location = New System.Drawing.Point(276, 351)
-        Me.GroupBox16.Name = "GroupBox16"
-        Me.GroupBox16.Size = New System.Drawing.Size(463, 52)
-        Me.GroupBox16.TabIndex = 12
-        Me.GroupBox16.TabStop = False
-        Me.GroupBox16.Text = "TX Timeout Timer"
-        '
-        ': rtbTXTimeOut
-        '
-        Me.rtbTXTimeOut.Location = New System.Drawing.Point(219, 18)
-        Me.rtbTXTimeOut.MaxLength = 3
-        Me.rtbTXTimeOut.Name = "rtbTXTimeOut"
-        Me.rtbTXTimeOut.Size = New System.Drawing.Size(56, 19)
-        Me.rtbTXTimeOut.TabIndex = 5
-        Me.rtbTXTimeOut.Tag = "D|1|255|"
-        Me.rtbTXTimeOut.Text = ""
-        '
-        ': lblTXTimeOut
-        '
-        Me.lblTXTimeOut.AutoSize = True
-        Me.lblTXTimeOut.Location = New System.Drawing.Point(279, 20)
-        Me.lblTXTimeOut.Name = "lblTXTimeOut"
-        Me.lblTXTimeOut.Size = New System.Drawing.Size(136, 13)
-        Me.lblTXTimeOut.TabIndex = 4
-        Me.lblTXTimeOut.Text = "Timeout Time  1 - 255 (sec)"
-        '
-        ': rbTXTimerOff
-        '
-        Me.rbTXTimerOff.AutoSize = True
-        Me.rbTXTimerOff.Location = New System.Drawing.Point(105, 20)
-        Me.rbTXTimerOff.Name = "rbTXTimerOff"
-        Me.rbTXTimerOff.Size = New System.Drawing.Size(39, 17)
-        Me.rbTXTimerOff.TabIndex = 3
-        Me.rbTXTimerOff.TabStop = True
-        Me.rbTXTimerOff.Text = "Off"
-        Me.rbTXTimerOff.UseVisualStyleBackColor = True
-        '
-        ': rbTXTimerOn
-        '
-        Me.rbTXTimerOn.AutoSize = True
-        Me.rbTXTimerOn.Location = New System.Drawing.Point(12, 20)
-        Me.rbTXTimerOn.Name = "rbTXTimerOn"
-        Me.rbTXTimerOn.Size = New System.Drawing.Size(39, 17)
-        Me.rbTXTimerOn.TabIndex = 2
-        Me.rbTXTimerOn.TabStop = True
-        Me.rbTXTimerOn.Text = "On"
-        Me.rbTXTimerOn.UseVisualStyleBackColor = True
-        '
-        ': GroupBox9
-        '
-        Me.GroupBox9.Controls.Add(Me.rbBCLO_Off)
-        Me.GroupBox9.Controls.Add(Me.rbBCLO_On)
-        Me.GroupBox9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox9.Location = New System.Drawing.Point(20, 177)
-        Me.GroupBox9.Name = "GroupBox9"
-        Me.GroupBox9.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox9.TabIndex = 3
-        Me.GroupBox9.TabStop = False
-        Me.GroupBox9.Text = "Busy Channel TX Lockout"
-        '
-        ': rbBCLO_Off
-        '
-        Me.rbBCLO_Off.AutoSize = True
-        Me.rbBCLO_Off.Location = New System.Drawing.Point(110, 19)
-        Me.rbBCLO_Off.Name = "rbBCLO_Off"
-        Me.rbBCLO_Off.Size = New System.Drawing.Size(39, 17)
-        Me.rbBCLO_Off.TabIndex = 3
-        Me.rbBCLO_Off.TabStop = True
-        Me.rbBCLO_Off.Text = "Off"
-        Me.rbBCLO_Off.UseVisualStyleBackColor = True
-        '
-        ': rbBCLO_On
-        '
-        Me.rbBCLO_On.AutoSize = True
-        Me.rbBCLO_On.Location = New System.Drawing.Point(12, 19)
-        Me.rbBCLO_On.Name = "rbBCLO_On"
-        Me.rbBCLO_On.Size = New System.Drawing.Size(39, 17)
-        Me.rbBCLO_On.TabIndex = 2
-        Me.rbBCLO_On.TabStop = True
-        Me.rbBCLO_On.Text = "On"
-        Me.rbBCLO_On.UseVisualStyleBackColor = True
-        '
-        ': GroupBox11
-        '
-        Me.GroupBox11.Controls.Add(Me.rbPTT_Pol_Lo)
-        Me.GroupBox11.Controls.Add(Me.rbPTT_Pol_Hi)
-        Me.GroupBox11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox11.Location = New System.Drawing.Point(525, 63)
-        Me.GroupBox11.Name = "GroupBox11"
-        Me.GroupBox11.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox11.TabIndex = 14
-        Me.GroupBox11.TabStop = False
-        Me.GroupBox11.Text = "PTT (RTS) Input Logic Level"
-        '
-        ': rbPTT_Pol_Lo
-        '
-        Me.rbPTT_Pol_Lo.AutoSize = True
-        Me.rbPTT_Pol_Lo.Location = New System.Drawing.Point(110, 19)
-        Me.rbPTT_Pol_Lo.Name = "rbPTT_Pol_Lo"
-        Me.rbPTT_Pol_Lo.Size = New System.Drawing.Size(78, 17)
-        Me.rbPTT_Pol_Lo.TabIndex = 3
-        Me.rbPTT_Pol_Lo.TabStop = True
-        Me.rbPTT_Pol_Lo.Text = "Active Low"
-        Me.rbPTT_Pol_Lo.UseVisualStyleBackColor = True
-        '
-        ': rbPTT_Pol_Hi
-        '
-        Me.rbPTT_Pol_Hi.AutoSize = True
-        Me.rbPTT_Pol_Hi.Location = New System.Drawing.Point(12, 19)
-        Me.rbPTT_Pol_Hi.Name = "rbPTT_Pol_Hi"
-        Me.rbPTT_Pol_Hi.Size = New System.Drawing.Size(80, 17)
-        Me.rbPTT_Pol_Hi.TabIndex = 2
-        Me.rbPTT_Pol_Hi.TabStop = True
-        Me.rbPTT_Pol_Hi.Text = "Active High"
-        Me.rbPTT_Pol_Hi.UseVisualStyleBackColor = True
-        '
-        ': GroupBox12
-        '
-        Me.GroupBox12.Controls.Add(Me.rbAudioPAOff)
-        Me.GroupBox12.Controls.Add(Me.rbAudioPAOn)
-        Me.GroupBox12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox12.Location = New System.Drawing.Point(276, 63)
-        Me.GroupBox12.Name = "GroupBox12"
-        Me.GroupBox12.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox12.TabIndex = 7
-        Me.GroupBox12.TabStop = False
-        Me.GroupBox12.Text = "Audio PA"
-        '
-        ': rbAudioPAOff
-        '
-        Me.rbAudioPAOff.AutoSize = True
-        Me.rbAudioPAOff.Location = New System.Drawing.Point(110, 19)
-        Me.rbAudioPAOff.Name = "rbAudioPAOff"
-        Me.rbAudioPAOff.Size = New System.Drawing.Size(39, 17)
-        Me.rbAudioPAOff.TabIndex = 3
-        Me.rbAudioPAOff.TabStop = True
-        Me.rbAudioPAOff.Text = "Off"
-        Me.rbAudioPAOff.UseVisualStyleBackColor = True
-        '
-        ': rbAudioPAOn
-        '
-        Me.rbAudioPAOn.AutoSize = True
-        Me.rbAudioPAOn.Location = New System.Drawing.Point(12, 19)
-        Me.rbAudioPAOn.Name = "rbAudioPAOn"
-        Me.rbAudioPAOn.Size = New System.Drawing.Size(39, 17)
-        Me.rbAudioPAOn.TabIndex = 2
-        Me.rbAudioPAOn.TabStop = True
-        Me.rbAudioPAOn.Text = "On"
-        Me.rbAudioPAOn.UseVisualStyleBackColor = True
-        '
-        ': GroupBox13
-        '
-        Me.GroupBox13.Controls.Add(Me.rbRNET)
-        Me.GroupBox13.Controls.Add(Me.rbHiLoPwr)
-        Me.GroupBox13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox13.Location = New System.Drawing.Point(276, 233)
-        Me.GroupBox13.Name = "GroupBox13"
-        Me.GroupBox13.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox13.TabIndex = 10
-        Me.GroupBox13.TabStop = False
-        Me.GroupBox13.Text = "CSN Input"
-        '
-        ': rbRNET
-        '
-        Me.rbRNET.Location = New System.Drawing.Point(110, 12)
-        Me.rbRNET.Name = "rbRNET"
-        Me.rbRNET.Size = New System.Drawing.Size(91, 38)
-        Me.rbRNET.TabIndex = 0
-        Me.rbRNET.TabStop = True
-        Me.rbRNET.Text = "RNET Channel 1/2"
-        Me.rbRNET.UseVisualStyleBackColor = True
-        '
-        ': rbHiLoPwr
-        '
-        Me.rbHiLoPwr.Location = New System.Drawing.Point(12, 12)
-        Me.rbHiLoPwr.Name = "rbHiLoPwr"
-        Me.rbHiLoPwr.Size = New System.Drawing.Size(85, 38)
-        Me.rbHiLoPwr.TabIndex = 2
-        Me.rbHiLoPwr.TabStop = True
-        Me.rbHiLoPwr.Text = "High/Low Power"
-        Me.rbHiLoPwr.UseVisualStyleBackColor = True
-        '
-        ': GroupBox14
-        '
-        Me.GroupBox14.Controls.Add(Me.rbDiscCoupDC)
-        Me.GroupBox14.Controls.Add(Me.rbDiscCoupAC)
-        Me.GroupBox14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox14.Location = New System.Drawing.Point(276, 120)
-        Me.GroupBox14.Name = "GroupBox14"
-        Me.GroupBox14.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox14.TabIndex = 8
-        Me.GroupBox14.TabStop = False
-        Me.GroupBox14.Text = "RX Discriminator Coupling"
-        '
-        ': rbDiscCoupDC
-        '
-        Me.rbDiscCoupDC.AutoSize = True
-        Me.rbDiscCoupDC.Location = New System.Drawing.Point(110, 19)
-        Me.rbDiscCoupDC.Name = "rbDiscCoupDC"
-        Me.rbDiscCoupDC.Size = New System.Drawing.Size(40, 17)
-        Me.rbDiscCoupDC.TabIndex = 3
-        Me.rbDiscCoupDC.TabStop = True
-        Me.rbDiscCoupDC.Text = "DC"
-        Me.rbDiscCoupDC.UseVisualStyleBackColor = True
-        '
-        ': rbDiscCoupAC
-        '
-        Me.rbDiscCoupAC.AutoSize = True
-        Me.rbDiscCoupAC.Location = New System.Drawing.Point(12, 19)
-        Me.rbDiscCoupAC.Name = "rbDiscCoupAC"
-        Me.rbDiscCoupAC.Size = New System.Drawing.Size(39, 17)
-        Me.rbDiscCoupAC.TabIndex = 2
-        Me.rbDiscCoupAC.TabStop = True
-        Me.rbDiscCoupAC.Text = "AC"
-        Me.rbDiscCoupAC.UseVisualStyleBackColor = True
-        '
-        ': GroupBox15
-        '
-        Me.GroupBox15.Controls.Add(Me.rbNoise)
-        Me.GroupBox15.Controls.Add(Me.rbRSSI)
-        Me.GroupBox15.Enabled = False
-        Me.GroupBox15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox15.Location = New System.Drawing.Point(516, 419)
-        Me.GroupBox15.Name = "GroupBox15"
-        Me.GroupBox15.Size = New System.Drawing.Size(202, 52)
-        Me.GroupBox15.TabIndex = 6
-        Me.GroupBox15.TabStop = False
-        Me.GroupBox15.Text = "Squelch Type"
-        Me.GroupBox15.Visible = False
-        '
-        ': rbNoise
-        '
-        Me.rbNoise.AutoSize = True
-        Me.rbNoise.Location = New System.Drawing.Point(105, 20)
-        Me.rbNoise.Name = "rbNoise"
-        Me.rbNoise.Size = New System.Drawing.Size(52, 17)
-        Me.rbNoise.TabIndex = 3
-        Me.rbNoise.TabStop = True
-        Me.rbNoise.Text = "Noise"
-        Me.rbNoise.UseVisualStyleBackColor = True
-        '
-        ': rbRSSI
-        '
-        Me.rbRSSI.AutoSize = True
-        Me.rbRSSI.Location = New System.Drawing.Point(12, 20)
-        Me.rbRSSI.Name = "rbRSSI"
-        Me.rbRSSI.Size = New System.Drawing.Size(50, 17)
-        Me.rbRSSI.TabIndex = 2
-        Me.rbRSSI.TabStop = True
-        Me.rbRSSI.Text = "RSSI"
-        Me.rbRSSI.UseVisualStyleBackColor = True
-        '
-        ': GroupBox8
-        '
-        Me.GroupBox8.Controls.Add(Me.rbSQwPwrSvr_En)
-        Me.GroupBox8.Controls.Add(Me.rbSQ_En_Off)
-        Me.GroupBox8.Controls.Add(Me.rbSQ_En_On)
-        Me.GroupBox8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox8.Location = New System.Drawing.Point(20, 233)
-        Me.GroupBox8.Name = "GroupBox8"
-        Me.GroupBox8.Size = New System.Drawing.Size(214, 102)
-        Me.GroupBox8.TabIndex = 4
-        Me.GroupBox8.TabStop = False
-        Me.GroupBox8.Text = "Squelch Enable"
-        '
-        ': rbSQwPwrSvr_En
-        '
-        Me.rbSQwPwrSvr_En.AutoSize = True
-        Me.rbSQwPwrSvr_En.Location = New System.Drawing.Point(12, 70)
-        Me.rbSQwPwrSvr_En.Name = "rbSQwPwrSvr_En"
-        Me.rbSQwPwrSvr_En.Size = New System.Drawing.Size(122, 17)
-        Me.rbSQwPwrSvr_En.TabIndex = 4
-        Me.rbSQwPwrSvr_En.TabStop = True
-        Me.rbSQwPwrSvr_En.Text = "On with Power Save"
-        Me.rbSQwPwrSvr_En.UseVisualStyleBackColor = True
-        '
-        ': rbSQ_En_Off
-        '
-        Me.rbSQ_En_Off.AutoSize = True
-        Me.rbSQ_En_Off.Location = New System.Drawing.Point(12, 45)
-        Me.rbSQ_En_Off.Name = "rbSQ_En_Off"
-        Me.rbSQ_En_Off.Size = New System.Drawing.Size(81, 17)
-        Me.rbSQ_En_Off.TabIndex = 3
-        Me.rbSQ_En_Off.TabStop = True
-        Me.rbSQ_En_Off.Text = "Never Mute"
-        Me.rbSQ_En_Off.UseVisualStyleBackColor = True
-        '
-        ': rbSQ_En_On
-        '
-        Me.rbSQ_En_On.AutoSize = True
-        Me.rbSQ_En_On.Location = New System.Drawing.Point(12, 20)
-        Me.rbSQ_En_On.Name = "rbSQ_En_On"
-        Me.rbSQ_En_On.Size = New System.Drawing.Size(39, 17)
-        Me.rbSQ_En_On.TabIndex = 2
-        Me.rbSQ_En_On.TabStop = True
-        Me.rbSQ_En_On.Text = "On"
-        Me.rbSQ_En_On.UseVisualStyleBackColor = True
-        '
-        ': gbTXPreEmphasis
-        '
-        Me.gbTXPreEmphasis.Controls.Add(Me.rbTXFlat)
-        Me.gbTXPreEmphasis.Controls.Add(Me.rbTXPre)
-        Me.gbTXPreEmphasis.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbTXPreEmphasis.Location = New System.Drawing.Point(20, 63)
-        Me.gbTXPreEmphasis.Name = "gbTXPreEmphasis"
-        Me.gbTXPreEmphasis.Size = New System.Drawing.Size(214, 56)
-        Me.gbTXPreEmphasis.TabIndex = 1
-        Me.gbTXPreEmphasis.TabStop = False
-        Me.gbTXPreEmphasis.Text = "TX Pre-emphasis"
-        '
-        ': rbTXFlat
-        '
-        Me.rbTXFlat.AutoSize = True
-        Me.rbTXFlat.Location = New System.Drawing.Point(110, 19)
-        Me.rbTXFlat.Name = "rbTXFlat"
-        Me.rbTXFlat.Size = New System.Drawing.Size(42, 17)
-        Me.rbTXFlat.TabIndex = 3
-        Me.rbTXFlat.TabStop = True
-        Me.rbTXFlat.Text = "Flat"
-        Me.rbTXFlat.UseVisualStyleBackColor = True
-        '
-        ': rbTXPre
-        '
-        Me.rbTXPre.AutoSize = True
-        Me.rbTXPre.Location = New System.Drawing.Point(12, 19)
-        Me.rbTXPre.Name = "rbTXPre"
-        Me.rbTXPre.Size = New System.Drawing.Size(41, 17)
-        Me.rbTXPre.TabIndex = 2
-        Me.rbTXPre.TabStop = True
-        Me.rbTXPre.Text = "Pre"
-        Me.rbTXPre.UseVisualStyleBackColor = True
-        '
-        ': GroupBox5
-        '
-        Me.GroupBox5.Controls.Add(Me.rbRXFlat)
-        Me.GroupBox5.Controls.Add(Me.rbRXDE)
-        Me.GroupBox5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox5.Location = New System.Drawing.Point(20, 120)
-        Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox5.TabIndex = 2
-        Me.GroupBox5.TabStop = False
-        Me.GroupBox5.Text = "RX De-emphasis"
-        '
-        ': rbRXFlat
-        '
-        Me.rbRXFlat.AutoSize = True
-        Me.rbRXFlat.Location = New System.Drawing.Point(110, 19)
-        Me.rbRXFlat.Name = "rbRXFlat"
-        Me.rbRXFlat.Size = New System.Drawing.Size(42, 17)
-        Me.rbRXFlat.TabIndex = 3
-        Me.rbRXFlat.TabStop = True
-        Me.rbRXFlat.Text = "Flat"
-        Me.rbRXFlat.UseVisualStyleBackColor = True
-        '
-        ': rbRXDE
-        '
-        Me.rbRXDE.AutoSize = True
-        Me.rbRXDE.Location = New System.Drawing.Point(12, 19)
-        Me.rbRXDE.Name = "rbRXDE"
-        Me.rbRXDE.Size = New System.Drawing.Size(39, 17)
-        Me.rbRXDE.TabIndex = 2
-        Me.rbRXDE.TabStop = True
-        Me.rbRXDE.Text = "De"
-        Me.rbRXDE.UseVisualStyleBackColor = True
-        '
-        ': GroupBox4
-        '
-        Me.GroupBox4.Controls.Add(Me.rbCarDetLo)
-        Me.GroupBox4.Controls.Add(Me.rbCarDetHi)
-        Me.GroupBox4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox4.Location = New System.Drawing.Point(20, 341)
-        Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(214, 56)
-        Me.GroupBox4.TabIndex = 5
-        Me.GroupBox4.TabStop = False
-        Me.GroupBox4.Text = "DCD Output Logic Level"
-        '
-        ': rbCarDetLo
-        '
-        Me.rbCarDetLo.AutoSize = True
-        Me.rbCarDetLo.Location = New System.Drawing.Point(110, 19)
-        Me.rbCarDetLo.Name = "rbCarDetLo"
-        Me.rbCarDetLo.Size = New System.Drawing.Size(78, 17)
-        Me.rbCarDetLo.TabIndex = 3
-        Me.rbCarDetLo.TabStop = True
-        Me.rbCarDetLo.Text = "Active Low"
-        Me.rbCarDetLo.UseVisualStyleBackColor = True
-        '
-        ': rbCarDetHi
-        '
-        Me.rbCarDetHi.AutoSize = True
-        Me.rbCarDetHi.Location = New System.Drawing.Point(12, 19)
-        Me.rbCarDetHi.Name = "rbCarDetHi"
-        Me.rbCarDetHi.Size = New System.Drawing.Size(80, 17)
-        Me.rbCarDetHi.TabIndex = 2
-        Me.rbCarDetHi.TabStop = True
-        Me.rbCarDetHi.Text = "Active High"
-        Me.rbCarDetHi.UseVisualStyleBackColor = True
-        '
-        ': gbAudioInput
-        '
-        Me.gbAudioInput.Controls.Add(Me.rbUnmute)
-        Me.gbAudioInput.Controls.Add(Me.rbMute)
-        Me.gbAudioInput.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbAudioInput.Location = New System.Drawing.Point(20, 6)
-        Me.gbAudioInput.Name = "gbAudioInput"
-        Me.gbAudioInput.Size = New System.Drawing.Size(214, 56)
-        Me.gbAudioInput.TabIndex = 0
-        Me.gbAudioInput.TabStop = False
-        Me.gbAudioInput.Text = "Audio Input"
-        '
-        ': rbUnmute
-        '
-        Me.rbUnmute.AutoSize = True
-        Me.rbUnmute.Location = New System.Drawing.Point(110, 19)
-        Me.rbUnmute.Name = "rbUnmute"
-        Me.rbUnmute.Size = New System.Drawing.Size(81, 17)
-        Me.rbUnmute.TabIndex = 1
-        Me.rbUnmute.TabStop = True
-        Me.rbUnmute.Text = "Microphone"
-        Me.rbUnmute.UseVisualStyleBackColor = True
-        '
-        ': rbMute
-        '
-        Me.rbMute.AutoSize = True
-        Me.rbMute.Location = New System.Drawing.Point(12, 19)
-        Me.rbMute.Name = "rbMute"
-        Me.rbMute.Size = New System.Drawing.Size(55, 17)
-        Me.rbMute.TabIndex = 0
-        Me.rbMute.TabStop = True
-        Me.rbMute.Text = "Aux In"
-        Me.rbMute.UseVisualStyleBackColor = True
-        '
-        ': tpRXAlignment
-        '
-        Me.tpRXAlignment.Controls.Add(Me.TableLayoutPanel4)
-        Me.tpRXAlignment.Controls.Add(Me.gbCOMNLOPWR)
-        Me.tpRXAlignment.Controls.Add(Me.gbCOMNHIPWR)
-        Me.tpRXAlignment.Controls.Add(Me.gbAudPAGN)
-        Me.tpRXAlignment.Controls.Add(Me.gbTXFreq)
-        Me.tpRXAlignment.Controls.Add(Me.gbTXGN)
-        Me.tpRXAlignment.Controls.Add(Me.gbRXFreq)
-        Me.tpRXAlignment.Controls.Add(Me.gbLoSqSet)
-        Me.tpRXAlignment.Controls.Add(Me.gbRXGN)
-        Me.tpRXAlignment.Controls.Add(Me.gbHiSq)
-        Me.tpRXAlignment.Controls.Add(Me.cmbSelectChan)
-        Me.tpRXAlignment.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.tpRXAlignment.Location = New System.Drawing.Point(4, 22)
-        Me.tpRXAlignment.Name = "tpRXAlignment"
-        Me.tpRXAlignment.Padding = New System.Windows.Forms.Padding(3)
-        Me.tpRXAlignment.Size = New System.Drawing.Size(758, 427)
-        Me.tpRXAlignment.TabIndex = 2
-        Me.tpRXAlignment.Text = "Settings 2"
-        Me.tpRXAlignment.UseVisualStyleBackColor = True
-        '
-        ': TableLayoutPanel4
-        '
-        Me.TableLayoutPanel4.AutoSize = True
-        Me.TableLayoutPanel4.BackColor = System.Drawing.Color.Transparent
-        Me.TableLayoutPanel4.CellBorderStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.Outset
-        Me.TableLayoutPanel4.ColumnCount = 9
-        Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.rtbTXFreq = New System.Windows.Forms.RichTextBox()
+        Me.gbAudPAGN = New System.Windows.Forms.GroupBox()
+        Me.hsAudPAGN = New System.Windows.Forms.HScrollBar()
+        Me.lblAudPAGN = New System.Windows.Forms.Label()
+        Me.rtbAudPAGN = New System.Windows.Forms.RichTextBox()
+        Me.TableLayoutPanel4 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblPWRLCh = New System.Windows.Forms.Label()
+        Me.rtbPWRLCh8 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh7 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh6 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh5 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh4 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh3 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh2 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRLCh1 = New System.Windows.Forms.RichTextBox()
+        Me.lblPerChVal8 = New System.Windows.Forms.Label()
+        Me.lblPerChVal1 = New System.Windows.Forms.Label()
+        Me.lblPerChVal7 = New System.Windows.Forms.Label()
+        Me.lblPerChVal2 = New System.Windows.Forms.Label()
+        Me.lblPerChVal6 = New System.Windows.Forms.Label()
+        Me.lblPerChVal3 = New System.Windows.Forms.Label()
+        Me.lblPerChVal5 = New System.Windows.Forms.Label()
+        Me.lblPerChVal4 = New System.Windows.Forms.Label()
+        Me.rtbPWRHCh1 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh2 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh3 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh4 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh5 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh6 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh7 = New System.Windows.Forms.RichTextBox()
+        Me.rtbPWRHCh8 = New System.Windows.Forms.RichTextBox()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.lblPerChVal = New System.Windows.Forms.Label()
+        Me.gbCOMNLOPWR = New System.Windows.Forms.GroupBox()
+        Me.hsCOMNLOPWR = New System.Windows.Forms.HScrollBar()
+        Me.lblCOMNLOPWR = New System.Windows.Forms.Label()
+        Me.rtbCOMNLOPWR = New System.Windows.Forms.RichTextBox()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.QuitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RadioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReadRadioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CloneRadioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.TerminalModeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.UpgradeFirmwareToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RadioPersonalityToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProgramIDToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.PTuneRadioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.lblTX_Freq = New System.Windows.Forms.Label()
+        Me.gbterminal = New System.Windows.Forms.GroupBox()
+        Me.rtbTerminal = New System.Windows.Forms.RichTextBox()
+        Me.gbStatus = New System.Windows.Forms.GroupBox()
+        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
+        Me.lblProg = New System.Windows.Forms.Label()
+        Me.rtbCustID = New System.Windows.Forms.RichTextBox()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.OK_Button = New System.Windows.Forms.Button()
+        Me.Cancel_Button = New System.Windows.Forms.Button()
+        Me.lblModel = New System.Windows.Forms.Label()
+        Me.SelcallMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewHelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.cbComPorts = New System.Windows.Forms.ToolStripComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tcMain = New System.Windows.Forms.TabControl()
+        Me.tpFrequency = New System.Windows.Forms.TabPage()
+        Me.tpSettings = New System.Windows.Forms.TabPage()
+        Me.rtbRXFreq_8 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_7 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_6 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_5 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_4 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_2 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_1 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_8 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_7 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_6 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_5 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_4 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_3 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_2 = New System.Windows.Forms.RichTextBox()
+        Me.rtbTXFreq_1 = New System.Windows.Forms.RichTextBox()
+        Me.rtbRXFreq_3 = New System.Windows.Forms.RichTextBox()
+        Me.GroupBox16 = New System.Windows.Forms.GroupBox()
+        Me.rbTXTimerOff = New System.Windows.Forms.RadioButton()
+        Me.rbTXTimerOn = New System.Windows.Forms.RadioButton()
+        Me.GroupBox9 = New System.Windows.Forms.GroupBox()
+        Me.rbBCLO_Off = New System.Windows.Forms.RadioButton()
+        Me.rbBCLO_On = New System.Windows.Forms.RadioButton()
+        Me.GroupBox10 = New System.Windows.Forms.GroupBox()
+        Me.rbCTS_Pol_Lo = New System.Windows.Forms.RadioButton()
+        Me.rbCTS_Pol_Hi = New System.Windows.Forms.RadioButton()
+        Me.GroupBox11 = New System.Windows.Forms.GroupBox()
+        Me.rbPTT_Pol_Lo = New System.Windows.Forms.RadioButton()
+        Me.rbPTT_Pol_Hi = New System.Windows.Forms.RadioButton()
+        Me.GroupBox12 = New System.Windows.Forms.GroupBox()
+        Me.rbAudioPAOff = New System.Windows.Forms.RadioButton()
+        Me.rbAudioPAOn = New System.Windows.Forms.RadioButton()
+        Me.GroupBox13 = New System.Windows.Forms.GroupBox()
+        Me.rbRNET = New System.Windows.Forms.RadioButton()
+        Me.rbHiLoPwr = New System.Windows.Forms.RadioButton()
+        Me.GroupBox14 = New System.Windows.Forms.GroupBox()
+        Me.rbDiscCoupDC = New System.Windows.Forms.RadioButton()
+        Me.rbDiscCoupAC = New System.Windows.Forms.RadioButton()
+        Me.GroupBox15 = New System.Windows.Forms.GroupBox()
+        Me.rbNoise = New System.Windows.Forms.RadioButton()
+        Me.rbRSSI = New System.Windows.Forms.RadioButton()
+        Me.GroupBox8 = New System.Windows.Forms.GroupBox()
+        Me.rbSQ_En_Off = New System.Windows.Forms.RadioButton()
+        Me.rbSQ_En_On = New System.Windows.Forms.RadioButton()
+        Me.gbTXPreEmphasis = New System.Windows.Forms.GroupBox()
+        Me.rbTXFlat = New System.Windows.Forms.RadioButton()
+        Me.rbTXPre = New System.Windows.Forms.RadioButton()
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.rbRXFlat = New System.Windows.Forms.RadioButton()
+        Me.rbRXDE = New System.Windows.Forms.RadioButton()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.rbCarDetLo = New System.Windows.Forms.RadioButton()
+        Me.rbCarDetHi = New System.Windows.Forms.RadioButton()
+        Me.gbAudioInput = New System.Windows.Forms.GroupBox()
+        Me.rbUnmute = New System.Windows.Forms.RadioButton()
+        Me.rbMute = New System.Windows.Forms.RadioButton()
+        Me.rtbTXTimeOut = New System.Windows.Forms.RichTextBox()
+        Me.lblTXTimeOut = New System.Windows.Forms.Label()
+        Me.tpRXAlignment = New System.Windows.Forms.TabPage()
+        Me.cmdMonitor = New System.Windows.Forms.Button()
+        Me.cmdTX_RX = New System.Windows.Forms.Button()
+        Me.cmbSelectChan = New System.Windows.Forms.ComboBox()
+        Me.rtbRXFreq = New System.Windows.Forms.RichTextBox()
+        Me.hsRXFreq = New System.Windows.Forms.HScrollBar()
+        Me.lblRXFreq = New System.Windows.Forms.Label()
+        Me.gbRedLed = New System.Windows.Forms.GroupBox()
+        Me.rbTX = New System.Windows.Forms.RadioButton()
+        Me.rbRdOff = New System.Windows.Forms.RadioButton()
+        Me.gbGreenLed = New System.Windows.Forms.GroupBox()
+        Me.rbPowerOn = New System.Windows.Forms.RadioButton()
+        Me.rbGrOFF = New System.Windows.Forms.RadioButton()
+        Me.gbRXFreq = New System.Windows.Forms.GroupBox()
+        Me.gbLoSqSet = New System.Windows.Forms.GroupBox()
+        Me.hsLoSqSet = New System.Windows.Forms.HScrollBar()
+        Me.lbLoSq = New System.Windows.Forms.Label()
+        Me.rtbLoSqSet = New System.Windows.Forms.RichTextBox()
+        Me.gbRXGN = New System.Windows.Forms.GroupBox()
+        Me.hsRXGN = New System.Windows.Forms.HScrollBar()
+        Me.lblRXGN = New System.Windows.Forms.Label()
+        Me.rtbRXGN = New System.Windows.Forms.RichTextBox()
+        Me.gbHiSq = New System.Windows.Forms.GroupBox()
+        Me.hsHiSq = New System.Windows.Forms.HScrollBar()
+        Me.lblHiSq = New System.Windows.Forms.Label()
+        Me.rtbHiSq = New System.Windows.Forms.RichTextBox()
+        Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblFrCh8a = New System.Windows.Forms.Label()
+        Me.lblFrCh7a = New System.Windows.Forms.Label()
+        Me.lblFrCh6a = New System.Windows.Forms.Label()
+        Me.lblFrCh5a = New System.Windows.Forms.Label()
+        Me.lblFrCh4a = New System.Windows.Forms.Label()
+        Me.lblFrCh3a = New System.Windows.Forms.Label()
+        Me.lblFrCh2a = New System.Windows.Forms.Label()
+        Me.lblFrCh1a = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.tpSummary = New System.Windows.Forms.TabPage()
+        Me.lblModel2 = New System.Windows.Forms.Label()
+        Me.lblSN = New System.Windows.Forms.Label()
+        Me.lblSN3 = New System.Windows.Forms.Label()
+        Me.lblSN2 = New System.Windows.Forms.Label()
+        Me.lblModel3 = New System.Windows.Forms.Label()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblPWRLCh0 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal8 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal1 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal7 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal2 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal6 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal3 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal5 = New System.Windows.Forms.Label()
+        Me.lblSumPerChVal4 = New System.Windows.Forms.Label()
+        Me.lblDevCh = New System.Windows.Forms.Label()
+        Me.lblMODBALCh = New System.Windows.Forms.Label()
+        Me.lblPWRHCh = New System.Windows.Forms.Label()
+        Me.lblPWRHCh2 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh1 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh1 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh6 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh5 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh5 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh4 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh4 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh3 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh3 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh2 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh3 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh2 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh1 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh8 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh8 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh7 = New System.Windows.Forms.Label()
+        Me.lblPWRHCh7 = New System.Windows.Forms.Label()
+        Me.lblPWRLCh6 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh8 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh7 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh6 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh5 = New System.Windows.Forms.Label()
+        Me.lblMODBALCh4 = New System.Windows.Forms.Label()
+        Me.lblDevCh8 = New System.Windows.Forms.Label()
+        Me.lblDevCh1 = New System.Windows.Forms.Label()
+        Me.lblDevCh2 = New System.Windows.Forms.Label()
+        Me.lblDevCh3 = New System.Windows.Forms.Label()
+        Me.lblDevCh4 = New System.Windows.Forms.Label()
+        Me.lblDevCh5 = New System.Windows.Forms.Label()
+        Me.lblDevCh6 = New System.Windows.Forms.Label()
+        Me.lblDevCh7 = New System.Windows.Forms.Label()
+        Me.lblIFBandwidth2 = New System.Windows.Forms.Label()
+        Me.lblIFBandwidth = New System.Windows.Forms.Label()
+        Me.lblMaxPow2 = New System.Windows.Forms.Label()
+        Me.lblMaxPow = New System.Windows.Forms.Label()
+        Me.lblSupplyVolts2 = New System.Windows.Forms.Label()
+        Me.lblSupplyVolts = New System.Windows.Forms.Label()
+        Me.lblFreqRange = New System.Windows.Forms.Label()
+        Me.lblConnector2 = New System.Windows.Forms.Label()
+        Me.lblConnector = New System.Windows.Forms.Label()
+        Me.lblFreqRange2 = New System.Windows.Forms.Label()
+        Me.lblCTSPol2 = New System.Windows.Forms.Label()
+        Me.lblCTSPol = New System.Windows.Forms.Label()
+        Me.lblTXTimer2 = New System.Windows.Forms.Label()
+        Me.lblTXTimer = New System.Windows.Forms.Label()
+        Me.lblRX_Desc_Coup2 = New System.Windows.Forms.Label()
+        Me.lblRX_Desc_Coup = New System.Windows.Forms.Label()
+        Me.lblPTT_Pol = New System.Windows.Forms.Label()
+        Me.lblCarDetPolOut2 = New System.Windows.Forms.Label()
+        Me.lblCarDetPolOut = New System.Windows.Forms.Label()
+        Me.lblPTT_Pol2 = New System.Windows.Forms.Label()
+        Me.lblSqEn2 = New System.Windows.Forms.Label()
+        Me.lblSqEn = New System.Windows.Forms.Label()
+        Me.lblRXDeEmph2 = New System.Windows.Forms.Label()
+        Me.lblRXDeEmph = New System.Windows.Forms.Label()
+        Me.BCLO_2 = New System.Windows.Forms.Label()
+        Me.BCLO_ = New System.Windows.Forms.Label()
+        Me.lblTXPreEmph2 = New System.Windows.Forms.Label()
+        Me.lblTXPreEmph = New System.Windows.Forms.Label()
+        Me.lblMicMute2 = New System.Windows.Forms.Label()
+        Me.lblMicMute = New System.Windows.Forms.Label()
+        Me.lblRNET2 = New System.Windows.Forms.Label()
+        Me.lblRNET = New System.Windows.Forms.Label()
+        Me.lblTXGN3 = New System.Windows.Forms.Label()
+        Me.lblTXGN2 = New System.Windows.Forms.Label()
+        Me.lblGreenLed2 = New System.Windows.Forms.Label()
+        Me.lblGreenLed = New System.Windows.Forms.Label()
+        Me.lblAudPAGN3 = New System.Windows.Forms.Label()
+        Me.lblAudPAGN2 = New System.Windows.Forms.Label()
+        Me.lblRXFreq3 = New System.Windows.Forms.Label()
+        Me.lblRXFreq2 = New System.Windows.Forms.Label()
+        Me.lblTXFreq3 = New System.Windows.Forms.Label()
+        Me.lblTXFreq2 = New System.Windows.Forms.Label()
+        Me.lblLoSqSet3 = New System.Windows.Forms.Label()
+        Me.lblLoSqSet2 = New System.Windows.Forms.Label()
+        Me.lblHiSq3 = New System.Windows.Forms.Label()
+        Me.lblHiSq2 = New System.Windows.Forms.Label()
+        Me.lblRXGN3 = New System.Windows.Forms.Label()
+        Me.lblRXGN2 = New System.Windows.Forms.Label()
+        Me.Label70 = New System.Windows.Forms.Label()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.Label72 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_1 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_1 = New System.Windows.Forms.Label()
+        Me.lblFrCh1 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_2 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_2 = New System.Windows.Forms.Label()
+        Me.lblFrCh2 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_3 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_3 = New System.Windows.Forms.Label()
+        Me.lblFrCh3 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_4 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_4 = New System.Windows.Forms.Label()
+        Me.lblFrCh4 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_5 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_5 = New System.Windows.Forms.Label()
+        Me.lblFrCh5 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_6 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_6 = New System.Windows.Forms.Label()
+        Me.lblFrCh6 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_7 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_7 = New System.Windows.Forms.Label()
+        Me.lblFrCh7 = New System.Windows.Forms.Label()
+        Me.Label46 = New System.Windows.Forms.Label()
+        Me.lblTXFreq_8 = New System.Windows.Forms.Label()
+        Me.lblRXFreq_8 = New System.Windows.Forms.Label()
+        Me.lblFrCh8 = New System.Windows.Forms.Label()
+        Me.tpRestoreEE = New System.Windows.Forms.TabPage()
+        Me.rbPRestore = New System.Windows.Forms.RadioButton()
+        Me.rbFRestore = New System.Windows.Forms.RadioButton()
+        Me.cmdReadRadio = New System.Windows.Forms.Button()
+        Me.lblRedLed2 = New System.Windows.Forms.Label()
+        Me.lblRedLed = New System.Windows.Forms.Label()
+        Me.rbOldRestore = New System.Windows.Forms.RadioButton()
+        Me.panSplash = New System.Windows.Forms.Panel()
+        Me.lblcpyrt = New System.Windows.Forms.Label()
+        Me.gbTXGN = New System.Windows.Forms.GroupBox()
+        Me.lblTXGN = New System.Windows.Forms.Label()
+        Me.hsTXGN = New System.Windows.Forms.HScrollBar()
+        Me.rtbTXGN = New System.Windows.Forms.RichTextBox()
+        Me.gbTXFreq = New System.Windows.Forms.GroupBox()
+        Me.lblTXFreq = New System.Windows.Forms.Label()
+        Me.hsTXFreq = New System.Windows.Forms.HScrollBar()
+        Me.gbCOMNHIPWR = New System.Windows.Forms.GroupBox()
+        Me.hsCOMNHIPWR = New System.Windows.Forms.HScrollBar()
+        Me.lblCOMNHIPWR = New System.Windows.Forms.Label()
+        Me.rtbCOMNHIPWR = New System.Windows.Forms.RichTextBox()
+        Me.cmdCommitROM = New System.Windows.Forms.Button()
+        Me.gbMicGain = New System.Windows.Forms.GroupBox()
+        Me.rbMicGainLo = New System.Windows.Forms.RadioButton()
+        Me.rbMicGainHi = New System.Windows.Forms.RadioButton()
+        Me.GroupBox7 = New System.Windows.Forms.GroupBox()
+        Me.rbMonInputPolLo = New System.Windows.Forms.RadioButton()
+        Me.rbMonInputPolHi = New System.Windows.Forms.RadioButton()
+        Me.lblMicGain2 = New System.Windows.Forms.Label()
+        Me.lblMicGain = New System.Windows.Forms.Label()
+        Me.lblMonInputPol2 = New System.Windows.Forms.Label()
+        Me.lblMonInputPol = New System.Windows.Forms.Label()
+        Me.GroupBox17 = New System.Windows.Forms.GroupBox()
+        Me.rbTX_Aud_In_UnMute = New System.Windows.Forms.RadioButton()
+        Me.rbTX_Aud_In_Mute = New System.Windows.Forms.RadioButton()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.rbRX_Aud_Out_UnMute = New System.Windows.Forms.RadioButton()
+        Me.rbRX_Aud_Out_Mute = New System.Windows.Forms.RadioButton()
+        Me.ProgressBar2 = New System.Windows.Forms.ProgressBar()
+        Me.rbRXSynthLock = New System.Windows.Forms.RadioButton()
+        Me.rbCarDet = New System.Windows.Forms.RadioButton()
+        Me.lblFirmware2 = New System.Windows.Forms.Label()
+        Me.lblFirmware = New System.Windows.Forms.Label()
+        Me.lblRX_Aud_Out_Mute2 = New System.Windows.Forms.Label()
+        Me.lblRX_Aud_Out_Mute = New System.Windows.Forms.Label()
+        Me.lblTX_Aud_In_Mute2 = New System.Windows.Forms.Label()
+        Me.lblTX_Aud_In_Mute = New System.Windows.Forms.Label()
+        Me.lblAPASidetone2 = New System.Windows.Forms.Label()
+        Me.lblAPASidetone = New System.Windows.Forms.Label()
+        Me.lblSqType = New System.Windows.Forms.Label()
+        Me.lblSqType2 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lblWelcome = New System.Windows.Forms.Label()
+        Me.TableLayoutPanel5 = New System.Windows.Forms.TableLayoutPanel()
+        Me.cmdProgCfg = New System.Windows.Forms.Button()
+        Me.cmdProgRadio = New System.Windows.Forms.Button()
+        Me.cmdClone = New System.Windows.Forms.Button()
+        Me.gbHPF = New System.Windows.Forms.GroupBox()
+        Me.rbHPF50 = New System.Windows.Forms.RadioButton()
+        Me.rbHPF250 = New System.Windows.Forms.RadioButton()
+        Me.lblHPF2 = New System.Windows.Forms.Label()
+        Me.lblHPF = New System.Windows.Forms.Label()
+        Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.tpAlignment = New System.Windows.Forms.TabPage()
+        Me.tcAlign = New System.Windows.Forms.TabControl()
+        Me.tpDevBal = New System.Windows.Forms.TabPage()
+        Me.gbAAUBE = New System.Windows.Forms.GroupBox()
+        Me.gbADEVH = New System.Windows.Forms.GroupBox()
+        Me.hsADEVH = New System.Windows.Forms.HScrollBar()
+        Me.lblADEVH = New System.Windows.Forms.Label()
+        Me.rtbADEVH = New System.Windows.Forms.RichTextBox()
+        Me.gbABALH = New System.Windows.Forms.GroupBox()
+        Me.hsABALH = New System.Windows.Forms.HScrollBar()
+        Me.lblABALH = New System.Windows.Forms.Label()
+        Me.rtbABALH = New System.Windows.Forms.RichTextBox()
+        Me.gbAALBE = New System.Windows.Forms.GroupBox()
+        Me.gbADEVL = New System.Windows.Forms.GroupBox()
+        Me.hsADEVL = New System.Windows.Forms.HScrollBar()
+        Me.lblADEVL = New System.Windows.Forms.Label()
+        Me.rtbADEVL = New System.Windows.Forms.RichTextBox()
+        Me.gbABALL = New System.Windows.Forms.GroupBox()
+        Me.hsABALL = New System.Windows.Forms.HScrollBar()
+        Me.lblABALL = New System.Windows.Forms.Label()
+        Me.rtbABALL = New System.Windows.Forms.RichTextBox()
+        Me.tlpDevBal = New System.Windows.Forms.TableLayoutPanel()
+        Me.rtbMODBALCh8 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh7 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh6 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh5 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh4 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh3 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh2 = New System.Windows.Forms.RichTextBox()
+        Me.rtbMODBALCh1 = New System.Windows.Forms.RichTextBox()
+        Me.rtbDevCh8 = New System.Windows.Forms.RichTextBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.rtbDevCh2 = New System.Windows.Forms.RichTextBox()
+        Me.rtbDevCh3 = New System.Windows.Forms.RichTextBox()
+        Me.rtbDevCh4 = New System.Windows.Forms.RichTextBox()
+        Me.rtbDevCh5 = New System.Windows.Forms.RichTextBox()
+        Me.rtbDevCh6 = New System.Windows.Forms.RichTextBox()
+        Me.rtbDevCh7 = New System.Windows.Forms.RichTextBox()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.rtbDevCh1 = New System.Windows.Forms.RichTextBox()
+        Me.cmbSelectChan2 = New System.Windows.Forms.ComboBox()
+        Me.tpPwrTbl = New System.Windows.Forms.TabPage()
+        Me.dgvPwrPot = New System.Windows.Forms.DataGridView()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.GroupBox22 = New System.Windows.Forms.GroupBox()
+        Me.rtbPwrTblPot = New System.Windows.Forms.RichTextBox()
+        Me.hsPwrTblPot = New System.Windows.Forms.HScrollBar()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.cmbPwrTblFreq = New System.Windows.Forms.ComboBox()
+        Me.cmbPwrTblPwrLvl = New System.Windows.Forms.ComboBox()
+        Me.tpRSSI = New System.Windows.Forms.TabPage()
+        Me.lblCD_CAL_HI = New System.Windows.Forms.Label()
+        Me.lblCD_CAL_LOW = New System.Windows.Forms.Label()
+        Me.rtbCD_CAL_HI = New System.Windows.Forms.RichTextBox()
+        Me.rtbCD_CAL_LOW = New System.Windows.Forms.RichTextBox()
+        Me.tpRaidoUsg = New System.Windows.Forms.TabPage()
+        Me.lblRadioOnTime = New System.Windows.Forms.Label()
+        Me.lblRadioOnTime2 = New System.Windows.Forms.Label()
+        Me.lblTotal_TX_Time = New System.Windows.Forms.Label()
+        Me.lblTotal_TX_Time2 = New System.Windows.Forms.Label()
+        Me.TableLayoutPanel6 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblTimesTurnOn2 = New System.Windows.Forms.Label()
+        Me.lblTimesTurnOn = New System.Windows.Forms.Label()
+        Me.lblTXSynthOOL2 = New System.Windows.Forms.Label()
+        Me.lblRXSynthOOL2 = New System.Windows.Forms.Label()
+        Me.lblTOT_Act2 = New System.Windows.Forms.Label()
+        Me.lblTXSynthOOL = New System.Windows.Forms.Label()
+        Me.lblTimeOverFBTemp2 = New System.Windows.Forms.Label()
+        Me.lblNumofPTTs = New System.Windows.Forms.Label()
+        Me.lblTimeOver752 = New System.Windows.Forms.Label()
+        Me.lblMaxTemp = New System.Windows.Forms.Label()
+        Me.lblMinTemp2 = New System.Windows.Forms.Label()
+        Me.lblRXSynthOOL = New System.Windows.Forms.Label()
+        Me.lblMaxTemp2 = New System.Windows.Forms.Label()
+        Me.lblMinTemp = New System.Windows.Forms.Label()
+        Me.lblNumofPTTs2 = New System.Windows.Forms.Label()
+        Me.lblTimeOver75 = New System.Windows.Forms.Label()
+        Me.lblTOT_Act = New System.Windows.Forms.Label()
+        Me.lblTimeOverFBTemp = New System.Windows.Forms.Label()
+        Me.lblTimesTurnOff2 = New System.Windows.Forms.Label()
+        Me.lblTimesTurnOff = New System.Windows.Forms.Label()
+        Me.lblUOMdegC = New System.Windows.Forms.Label()
+        Me.lblUOMdegC2 = New System.Windows.Forms.Label()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox6 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox18 = New System.Windows.Forms.GroupBox()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.cmsFreq = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.tsmFreqCopy = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tmsFreqPaste = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tmsFreqDelete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RichTextBox1 = New System.Windows.Forms.RichTextBox()
+        Me.tpDebug = New System.Windows.Forms.TabPage()
+        Me.GroupBox28 = New System.Windows.Forms.GroupBox()
+        Me.cmdProgSerNumb = New System.Windows.Forms.Button()
+        Me.GroupBox20 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox31 = New System.Windows.Forms.GroupBox()
+        Me.rb_PreClip_No = New System.Windows.Forms.RadioButton()
+        Me.rb_PreClip_Yes = New System.Windows.Forms.RadioButton()
+        Me.GroupBox30 = New System.Windows.Forms.GroupBox()
+        Me.rbClipFilt_B = New System.Windows.Forms.RadioButton()
+        Me.rbClipFilt_Other = New System.Windows.Forms.RadioButton()
+        Me.rbClipFilt_W = New System.Windows.Forms.RadioButton()
+        Me.rbClipFilt_N = New System.Windows.Forms.RadioButton()
+        Me.rbClipFilt_S = New System.Windows.Forms.RadioButton()
+        Me.GroupBox29 = New System.Windows.Forms.GroupBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.GroupBox26 = New System.Windows.Forms.GroupBox()
+        Me.rbReg_Other = New System.Windows.Forms.RadioButton()
+        Me.rbReg_H = New System.Windows.Forms.RadioButton()
+        Me.rbReg_L = New System.Windows.Forms.RadioButton()
+        Me.rbReg_I = New System.Windows.Forms.RadioButton()
+        Me.rbReg_D = New System.Windows.Forms.RadioButton()
+        Me.GroupBox23 = New System.Windows.Forms.GroupBox()
+        Me.rbPwr_Other = New System.Windows.Forms.RadioButton()
+        Me.rbPwr_9 = New System.Windows.Forms.RadioButton()
+        Me.rbPwr_6 = New System.Windows.Forms.RadioButton()
+        Me.rbPwr_3 = New System.Windows.Forms.RadioButton()
+        Me.GroupBox24 = New System.Windows.Forms.GroupBox()
+        Me.rbCon_Other = New System.Windows.Forms.RadioButton()
+        Me.rbCon_S = New System.Windows.Forms.RadioButton()
+        Me.rbCon_M = New System.Windows.Forms.RadioButton()
+        Me.rbCon_B = New System.Windows.Forms.RadioButton()
+        Me.GroupBox21 = New System.Windows.Forms.GroupBox()
+        Me.rbSBOther = New System.Windows.Forms.RadioButton()
+        Me.rbSB_0 = New System.Windows.Forms.RadioButton()
+        Me.rbSB_M = New System.Windows.Forms.RadioButton()
+        Me.rbSB_G = New System.Windows.Forms.RadioButton()
+        Me.rbSB_B = New System.Windows.Forms.RadioButton()
+        Me.rbSB_A = New System.Windows.Forms.RadioButton()
+        Me.GroupBox25 = New System.Windows.Forms.GroupBox()
+        Me.rbBW_Other = New System.Windows.Forms.RadioButton()
+        Me.rbBW_W = New System.Windows.Forms.RadioButton()
+        Me.rbBW_N = New System.Windows.Forms.RadioButton()
+        Me.rbBW_S = New System.Windows.Forms.RadioButton()
+        Me.GroupBox19 = New System.Windows.Forms.GroupBox()
+        Me.rbUHF4 = New System.Windows.Forms.RadioButton()
+        Me.rbUHF3 = New System.Windows.Forms.RadioButton()
+        Me.rbVHF2 = New System.Windows.Forms.RadioButton()
+        Me.rbVHF1 = New System.Windows.Forms.RadioButton()
+        Me.GroupBox27 = New System.Windows.Forms.GroupBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.GroupBox32 = New System.Windows.Forms.GroupBox()
+        Me.txtClipFilt = New System.Windows.Forms.TextBox()
+        Me.txtRegulator = New System.Windows.Forms.TextBox()
+        Me.txtPower = New System.Windows.Forms.TextBox()
+        Me.txtConnector = New System.Windows.Forms.TextBox()
+        Me.txtSubBand = New System.Windows.Forms.TextBox()
+        Me.txtBandwidth = New System.Windows.Forms.TextBox()
+        Me.txtSerNumb = New System.Windows.Forms.TextBox()
+        Me.txtAFreqHigh = New System.Windows.Forms.TextBox()
+        Me.txtAFreqLow = New System.Windows.Forms.TextBox()
+        Me.txtFREQHILIM = New System.Windows.Forms.TextBox()
+        Me.txtFREQLOWLIM = New System.Windows.Forms.TextBox()
+        Me.GroupBox33 = New System.Windows.Forms.GroupBox()
+        Me.lblRX_AlignFreq = New System.Windows.Forms.Label()
+        Me.rtbRX_AlignFreq = New System.Windows.Forms.RichTextBox()
+        Me.gbSumPerChVal = New System.Windows.Forms.GroupBox()
+        Me.rbAuxInFine = New System.Windows.Forms.RadioButton()
+        Me.rbAuxInCourse = New System.Windows.Forms.RadioButton()
+        Me.rbAuxOutFine = New System.Windows.Forms.RadioButton()
+        Me.rbAuxOutCourse = New System.Windows.Forms.RadioButton()
+        Me.rbSQwPwrSvr_En = New System.Windows.Forms.RadioButton()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.rbProgAll = New System.Windows.Forms.RadioButton()
+        Me.pnlProgAll = New System.Windows.Forms.Panel()
+        Me.gbDC_OffSet = New System.Windows.Forms.GroupBox()
+        Me.hsTX_Offset = New System.Windows.Forms.HScrollBar()
+        Me.hsRX_Offset = New System.Windows.Forms.HScrollBar()
+        Me.lblTX_Offset = New System.Windows.Forms.Label()
+        Me.lblRX_Offset = New System.Windows.Forms.Label()
+        Me.rtbTX_Offset = New System.Windows.Forms.RichTextBox()
+        Me.rtbRX_Offset = New System.Windows.Forms.RichTextBox()
+        Me.lblBuild = New System.Windows.Forms.Label()
+        Me.lblBuild2 = New System.Windows.Forms.Label()
+        Me.tpAlignExtras = New System.Windows.Forms.TabPage()
+        Me.pnlProgAll2 = New System.Windows.Forms.Panel()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.rbProgAll2 = New System.Windows.Forms.RadioButton()
+        Me.rbUHF9 = New System.Windows.Forms.RadioButton()
+        Me.cmdDebugLoop = New System.Windows.Forms.Button()
+        Me.DialogsPrintDocument = New System.Drawing.Printing.PrintDocument()
+        InitializeComponentPart1()
+        InitializeComponentPart2()
+        InitializeComponentPart3()
+        InitializeComponentPart4()
+        InitializeComponentPart5()
+        InitializeComponentPart6()
+        InitializeComponentPart7()
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart1()
+        Me.MenuStrip1.SuspendLayout()
+        Me.gbterminal.SuspendLayout()
+        Me.gbStatus.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.tcMain.SuspendLayout()
+        Me.tpFrequency.SuspendLayout()
+        Me.tpSettings.SuspendLayout()
+        Me.gbHPF.SuspendLayout()
+        Me.GroupBox17.SuspendLayout()
+        Me.GroupBox10.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox7.SuspendLayout()
+        Me.gbMicGain.SuspendLayout()
+        Me.gbRedLed.SuspendLayout()
+        Me.gbGreenLed.SuspendLayout()
+        Me.GroupBox16.SuspendLayout()
+        Me.GroupBox9.SuspendLayout()
+        Me.GroupBox11.SuspendLayout()
+        Me.GroupBox12.SuspendLayout()
+        Me.GroupBox13.SuspendLayout()
+        Me.GroupBox14.SuspendLayout()
+        Me.GroupBox15.SuspendLayout()
+        Me.GroupBox8.SuspendLayout()
+        Me.gbTXPreEmphasis.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.gbAudioInput.SuspendLayout()
+        Me.tpRXAlignment.SuspendLayout()
+        Me.TableLayoutPanel4.SuspendLayout()
+        Me.gbCOMNLOPWR.SuspendLayout()
+        Me.gbCOMNHIPWR.SuspendLayout()
+        Me.gbAudPAGN.SuspendLayout()
+        Me.gbTXFreq.SuspendLayout()
+        Me.gbTXGN.SuspendLayout()
+        Me.gbRXFreq.SuspendLayout()
+        Me.gbLoSqSet.SuspendLayout()
+        Me.gbRXGN.SuspendLayout()
+        Me.gbHiSq.SuspendLayout()
+        Me.tpAlignment.SuspendLayout()
+        Me.tcAlign.SuspendLayout()
+        Me.tpDevBal.SuspendLayout()
+        Me.gbAAUBE.SuspendLayout()
+        Me.gbADEVH.SuspendLayout()
+        Me.gbABALH.SuspendLayout()
+        Me.gbAALBE.SuspendLayout()
+        Me.gbADEVL.SuspendLayout()
+        Me.gbABALL.SuspendLayout()
+        Me.tlpDevBal.SuspendLayout()
+        Me.tpPwrTbl.SuspendLayout()
+        CType(Me.dgvPwrPot, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox22.SuspendLayout()
+        Me.tpRSSI.SuspendLayout()
+        Me.tpAlignExtras.SuspendLayout()
+        Me.gbDC_OffSet.SuspendLayout()
+        Me.tpSummary.SuspendLayout()
+        Me.gbSumPerChVal.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.GroupBox18.SuspendLayout()
+        Me.GroupBox6.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.tpRaidoUsg.SuspendLayout()
+        Me.TableLayoutPanel6.SuspendLayout()
+        Me.tpRestoreEE.SuspendLayout()
+        Me.tpDebug.SuspendLayout()
+        Me.pnlProgAll.SuspendLayout()
+        Me.GroupBox33.SuspendLayout()
+        Me.GroupBox31.SuspendLayout()
+        Me.GroupBox30.SuspendLayout()
+        Me.GroupBox32.SuspendLayout()
+        Me.GroupBox27.SuspendLayout()
+        Me.GroupBox29.SuspendLayout()
+        Me.GroupBox28.SuspendLayout()
+        Me.GroupBox20.SuspendLayout()
+        Me.GroupBox26.SuspendLayout()
+        Me.GroupBox23.SuspendLayout()
+        Me.GroupBox24.SuspendLayout()
+        Me.GroupBox21.SuspendLayout()
+        Me.GroupBox25.SuspendLayout()
+        Me.GroupBox19.SuspendLayout()
+        Me.TableLayoutPanel2.SuspendLayout()
+        Me.panSplash.SuspendLayout()
+        Me.pnlProgAll2.SuspendLayout()
+        Me.TableLayoutPanel5.SuspendLayout()
+        Me.cmsFreq.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.RadioToolStripMenuItem, Me.EditToolStripMenuItem, Me.HelpToolStripMenuItem, Me.ToolStripSeparator2, Me.cbComPorts})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(765, 24)
+        Me.MenuStrip1.TabIndex = 0
+        '
+        'FileToolStripMenuItem
+        '
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenFileToolStripMenuItem, Me.SaveFileToolStripMenuItem, Me.ToolStripMenuItem1, Me.PrintToolStripMenuItem, Me.ToolStripMenuItem2, Me.QuitToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "&File"
+        Me.OpenFileToolStripMenuItem.Name = "OpenFileToolStripMenuItem"
+        Me.OpenFileToolStripMenuItem.Text = "&Open File"
+        Me.SaveFileToolStripMenuItem.Name = "SaveFileToolStripMenuItem"
+        Me.SaveFileToolStripMenuItem.Text = "&Save File"
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.PrintToolStripMenuItem.Name = "PrintToolStripMenuItem"
+        Me.PrintToolStripMenuItem.Text = "&Print"
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.QuitToolStripMenuItem.Name = "QuitToolStripMenuItem"
+        Me.QuitToolStripMenuItem.Text = "&Quit"
+        '
+        'RadioToolStripMenuItem
+        '
+        Me.RadioToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ReadRadioToolStripMenuItem, Me.CloneRadioToolStripMenuItem, Me.ToolStripMenuItem3, Me.TerminalModeToolStripMenuItem, Me.UpgradeFirmwareToolStripMenuItem})
+        Me.RadioToolStripMenuItem.Name = "RadioToolStripMenuItem"
+        Me.RadioToolStripMenuItem.Text = "&Radio"
+        Me.ReadRadioToolStripMenuItem.Name = "ReadRadioToolStripMenuItem"
+        Me.ReadRadioToolStripMenuItem.Text = "&Read Radio"
+        Me.CloneRadioToolStripMenuItem.Name = "CloneRadioToolStripMenuItem"
+        Me.CloneRadioToolStripMenuItem.Text = "&Clone Radio"
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.TerminalModeToolStripMenuItem.Name = "TerminalModeToolStripMenuItem"
+        Me.TerminalModeToolStripMenuItem.Text = "&Terminal Mode"
+        Me.UpgradeFirmwareToolStripMenuItem.Name = "UpgradeFirmwareToolStripMenuItem"
+        Me.UpgradeFirmwareToolStripMenuItem.Text = "&Upgrade Firmware"
+        '
+        'EditToolStripMenuItem
+        '
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RadioPersonalityToolStripMenuItem, Me.ProgramIDToolStripMenuItem, Me.ToolStripMenuItem4, Me.PTuneRadioToolStripMenuItem, Me.SelcallMenuItem})
+        Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
+        Me.EditToolStripMenuItem.Text = "&Edit"
+        Me.RadioPersonalityToolStripMenuItem.Name = "RadioPersonalityToolStripMenuItem"
+        Me.RadioPersonalityToolStripMenuItem.Text = "Radio &Personality"
+        Me.ProgramIDToolStripMenuItem.Name = "ProgramIDToolStripMenuItem"
+        Me.ProgramIDToolStripMenuItem.Text = "Program &ID"
+        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
+        Me.PTuneRadioToolStripMenuItem.Name = "PTuneRadioToolStripMenuItem"
+        Me.PTuneRadioToolStripMenuItem.Text = "P&Tune Radio"
+        Me.SelcallMenuItem.Name = "SelcallMenuItem"
+        Me.SelcallMenuItem.Text = "&Selcall"
+        '
+        'HelpToolStripMenuItem
+        '
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewHelpToolStripMenuItem})
+        Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
+        Me.HelpToolStripMenuItem.Text = "&Help"
+        Me.ViewHelpToolStripMenuItem.Name = "ViewHelpToolStripMenuItem"
+        Me.ViewHelpToolStripMenuItem.Text = "&View Help"
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        '
+        'cbComPorts
+        '
+        Me.cbComPorts.Name = "cbComPorts"
+        Me.cbComPorts.Size = New System.Drawing.Size(121, 23)
+        '
+        'tcMain
+        '
+        Me.tcMain.Controls.Add(Me.tpFrequency)
+        Me.tcMain.Controls.Add(Me.tpSettings)
+        Me.tcMain.Controls.Add(Me.tpRXAlignment)
+        Me.tcMain.Controls.Add(Me.tpAlignment)
+        Me.tcMain.Controls.Add(Me.tpSummary)
+        Me.tcMain.Controls.Add(Me.tpRaidoUsg)
+        Me.tcMain.Controls.Add(Me.tpRestoreEE)
+        Me.tcMain.Controls.Add(Me.tpDebug)
+        Me.tcMain.Location = New System.Drawing.Point(0, 43)
+        Me.tcMain.Name = "tcMain"
+        Me.tcMain.SelectedIndex = 0
+        Me.tcMain.Size = New System.Drawing.Size(766, 453)
+        Me.tcMain.TabIndex = 1
+        '
+        'tpFrequency
+        '
+        Me.tpFrequency.Controls.Add(Me.Label4)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh1a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh2a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh3a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh4a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh5a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh6a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh7a)
+        Me.tpFrequency.Controls.Add(Me.lblFrCh8a)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_1)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_1)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_2)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_2)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_3)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_3)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_4)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_4)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_5)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_5)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_6)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_6)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_7)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_7)
+        Me.tpFrequency.Controls.Add(Me.rtbTXFreq_8)
+        Me.tpFrequency.Controls.Add(Me.rtbRXFreq_8)
+        Me.tpFrequency.Location = New System.Drawing.Point(4, 22)
+        Me.rtbTXFreq_1.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_2.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_3.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_4.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_5.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_6.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_7.ContextMenuStrip = Me.cmsFreq
+        Me.rtbTXFreq_8.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_1.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_2.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_3.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_4.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_5.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_6.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_7.ContextMenuStrip = Me.cmsFreq
+        Me.rtbRXFreq_8.ContextMenuStrip = Me.cmsFreq
+        '
+        'gbStatus
+        '
+        Me.gbStatus.Controls.Add(Me.lblProg)
+        Me.gbStatus.Controls.Add(Me.ProgressBar1)
+        Me.gbStatus.Controls.Add(Me.ProgressBar2)
+        Me.gbStatus.Location = New System.Drawing.Point(232, 200)
+        Me.gbStatus.Name = "gbStatus"
+        Me.gbStatus.Size = New System.Drawing.Size(300, 96)
+        Me.gbStatus.TabIndex = 2
+        Me.gbStatus.TabStop = False
+        Me.gbStatus.Text = "Status"
+        Me.gbStatus.Visible = False
+        Me.lblProg.AutoSize = True
+        Me.lblProg.Location = New System.Drawing.Point(12, 18)
+        Me.lblProg.Name = "lblProg"
+        Me.lblProg.Size = New System.Drawing.Size(0, 13)
+        Me.ProgressBar1.Location = New System.Drawing.Point(12, 38)
+        Me.ProgressBar1.Name = "ProgressBar1"
+        Me.ProgressBar1.Size = New System.Drawing.Size(276, 20)
+        Me.ProgressBar2.Location = New System.Drawing.Point(12, 64)
+        Me.ProgressBar2.Name = "ProgressBar2"
+        Me.ProgressBar2.Size = New System.Drawing.Size(276, 20)
+        Me.ProgressBar2.Visible = False
+        '
+        'gbterminal
+        '
+        Me.gbterminal.Controls.Add(Me.rtbTerminal)
+        Me.gbterminal.Location = New System.Drawing.Point(2, 54)
+        Me.gbterminal.Name = "gbterminal"
+        Me.gbterminal.Size = New System.Drawing.Size(760, 438)
+        Me.gbterminal.TabIndex = 3
+        Me.gbterminal.TabStop = False
+        Me.gbterminal.Text = "Terminal"
+        Me.gbterminal.Visible = False
+        Me.rtbTerminal.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.rtbTerminal.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rtbTerminal.Name = "rtbTerminal"
+        Me.rtbTerminal.TabIndex = 0
+        Me.rtbTerminal.Text = ""
+        '
+        'lblModel
+        '
+        Me.lblModel.AutoSize = True
+        Me.lblModel.Location = New System.Drawing.Point(3, 24)
+        Me.lblModel.Name = "lblModel"
+        Me.lblModel.Size = New System.Drawing.Size(48, 13)
+        Me.lblModel.TabIndex = 4
+        Me.lblModel.Text = "Model: ..."
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(380, 24)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(68, 13)
+        Me.Label11.TabIndex = 5
+        Me.Label11.Text = "Customer ID:"
+        '
+        'rtbCustID
+        '
+        Me.rtbCustID.Location = New System.Drawing.Point(452, 24)
+        Me.rtbCustID.MaxLength = 20
+        Me.rtbCustID.Multiline = False
+        Me.rtbCustID.Name = "rtbCustID"
+        Me.rtbCustID.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.None
+        Me.rtbCustID.Size = New System.Drawing.Size(200, 18)
+        Me.rtbCustID.TabIndex = 6
+        Me.rtbCustID.Text = ""
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 2
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(610, 460)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 1
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(146, 29)
+        Me.TableLayoutPanel1.TabIndex = 7
+        Me.TableLayoutPanel1.Visible = False
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Text = "OK"
+        Me.Cancel_Button.Name = "Cancel_Button"
+        Me.Cancel_Button.Text = "Cancel"
+        '
+        'SerialPort1, Timer1, ToolTip1, PrintDialog1
+        '
+        Me.Timer1.Enabled = False
+        Me.Timer1.Interval = 200
+        Me.PrintDialog1.UseEXDialog = True
     End Sub
 
 End Class
