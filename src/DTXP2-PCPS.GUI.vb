@@ -363,7 +363,7 @@ Partial Public Class frmMain
             CC = Val(Mid(rtbTXGN.Text, InStr(rtbTXGN.Text, "."))) 'takes the decimal from the value (< 1)
             ' Only values with more than two significant decimals take this path: "0.125" leaves
             ' ".125" (length 4), while "0.120" shrinks to ".12" through Val and goes to
-            ' UpdateTXGN_2.
+            ' UpdateTXGNTwoDecimals.
             If Len(Mid(CC, InStr(CC, "."))) > 3 Then
                 SendChar("*96" & vbCr, 300)                      'read response from Rb
                 ' The low three bits of the second reply byte pick one of the eight carrier
@@ -388,14 +388,14 @@ Partial Public Class frmMain
                 ' written again with *02.
                 SendCmd("*02" & formattedHexInt(Address, 4) & CC & msb & lsb & vbCr, 16, 1, 3)
             Else
-                UpdateTXGN_2()
+                UpdateTXGNTwoDecimals()
             End If
         Else
-            UpdateTXGN_2()
+            UpdateTXGNTwoDecimals()
         End If
     End Sub
 
-    Private Sub UpdateTXGN_2()
+    Private Sub UpdateTXGNTwoDecimals()
         Dim FracPart, WholePart As String
         ' A whole number such as "2" has no point and is sent with "00" as its decimals.
         If InStr(rtbTXGN.Text, ".") < 1 Then
