@@ -200,8 +200,6 @@ Partial Public Class frmMain
     Private Sub SerialPort1_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
     End Sub
     Private Sub SerialPort1_PinChanged(sender As Object, e As SerialPinChangedEventArgs) Handles SerialPort1.PinChanged
-        If e.EventType = SerialPinChange.Break Then
-        End If
     End Sub
     Private Sub SerialPort1_ErrorReceived(sender As Object, e As SerialErrorReceivedEventArgs) Handles SerialPort1.ErrorReceived
         Do While e.EventType = SerialPinChange.Break
